@@ -8,12 +8,11 @@ Public Class Form1
     Private Sub btnByElements_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnByElements.Click
         Dim trainer As String = "Max"
         ' Converting the string gives an XNamespace, and ep + "name" builds names in that
-        ' namespace. The level attributes below are created without it, so they stay in no
-        ' namespace.
+        ' namespace, the level attributes too, as "Select level one" reads ep:level.
         Dim ep As XNamespace = "urn:ep:dev2007:workshops:linq"
         ' The attribute value 1 is written as the text "1".
-        Dim attLevel1 As XAttribute = New XAttribute("level", 1)
-        Dim attLevel2 As XAttribute = New XAttribute("level", 2)
+        Dim attLevel1 As XAttribute = New XAttribute(ep + "level", 1)
+        Dim attLevel2 As XAttribute = New XAttribute(ep + "level", 2)
         Dim xdoc As New XDocument(
                 New XElement(ep + "workshops",
                     New XElement(ep + "workshop",
@@ -45,13 +44,13 @@ Public Class Form1
         Dim xdoc As New XDocument(
                 New XElement(ep + "workshops",
                     New XElement(ep + "workshop",
-                        New XAttribute("level", 1),
+                        New XAttribute(ep + "level", 1),
                         New XElement(ep + "tag", "heute"),
                         New XElement(ep + "thema", "XML 1"),
                         New XElement(ep + "trainer", trainer),
                         New XElement(ep + "uhrzeit", "11:00")),
                     New XElement(ep + "workshop",
-                        New XAttribute("level", 2),
+                        New XAttribute(ep + "level", 2),
                         New XElement(ep + "tag", "heute"),
                         New XElement(ep + "thema", "XML 2"),
                         New XElement(ep + "trainer", trainer),
@@ -65,7 +64,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnByTags_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnByTags.Click
-        ' The ep prefix comes from the file-level Imports, so the saved file declares it. Unlike
+        ' The ep prefix comes from the file-level Imports, so the saved file declares it. As with
         ' the other two create buttons, level here is the namespaced ep:level.
         Dim doc As XDocument = <?xml version="1.0"?>
                                <ep:workshops>
