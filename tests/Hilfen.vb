@@ -19,13 +19,16 @@ Public Module Hilfen
         End Using
     End Function
 
-    ''' <summary>A fresh current folder with the folders c: and C: in it (the drive letter keeps its case).</summary>
+    ''' <summary>
+    ''' A fresh current folder with the folder c: in it and C: as a link to it (the drive letter
+    ''' keeps its case); returns the folder c:.
+    ''' </summary>
     Public Function LaufwerkC() As String
         Dim ordner = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(ordner, "c:"))
-        Directory.CreateDirectory(Path.Combine(ordner, "C:"))
+        Process.Start("ln", "-s c: " & Path.Combine(ordner, "C:")).WaitForExit()
         Directory.SetCurrentDirectory(ordner)
-        Return ordner
+        Return Path.Combine(ordner, "c:")
     End Function
 
     ''' <summary>

@@ -11,7 +11,7 @@ Public Class WindowsApplication1Tests
         Assert.Null(Klicke(form, form.btnCreateEmptyBook))
         form.Close()
 
-        Using paket = Package.Open(Path.Combine(c, "c:", "my.xlsx"), FileMode.Open, FileAccess.ReadWrite)
+        Using paket = Package.Open(Path.Combine(c, "my.xlsx"), FileMode.Open, FileAccess.ReadWrite)
             Dim mappe = paket.GetPart(New Uri("/xl/workbook.xml", UriKind.Relative))
             Assert.Equal("/xl/workbook.xml", paket.GetRelationship("myBook").TargetUri.ToString())
             Assert.Equal("worksheets/sheet2.xml", mappe.GetRelationship("mySheet2").TargetUri.ToString())

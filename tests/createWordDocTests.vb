@@ -12,7 +12,7 @@ Public Class createWordDocTests
         Assert.IsType(Of ComponentModel.Win32Exception)(Klicke(form, form.btnCreateDoc))
         form.Close()
 
-        Using paket = Package.Open(Path.Combine(c, "c:", "myDoc.docx.zip"), FileMode.Open, FileAccess.ReadWrite)
+        Using paket = Package.Open(Path.Combine(c, "myDoc.docx.zip"), FileMode.Open, FileAccess.ReadWrite)
             Dim teil = paket.GetPart(paket.GetRelationship("rId1").TargetUri)
             Assert.Equal("application/vnd.openxmlformats-officedocument.wordprocessingml.document.main+xml", teil.ContentType)
             Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"

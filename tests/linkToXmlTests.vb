@@ -11,7 +11,7 @@ Public Class linkToXmlTests
     <InlineData("btnByHierarchy")>
     <InlineData("btnByTags")>
     Public Sub ErstellenUndSelectLevelOne_LiefertDenWorkshopDerStufeEins(knopf As String)
-        Dim c = Path.Combine(LaufwerkC(), "c:")
+        Dim c = LaufwerkC()
         Dim form As New linkToXml.Form1()
 
         Assert.IsType(Of Win32Exception)(Klicke(form, CType(form.Controls(knopf), Button)))
@@ -34,7 +34,7 @@ Public Class linkToXmlTests
 
     <Fact>
     Public Sub TransformToSpreadsheetML_SchreibtJedenWorkshopAlsZeile()
-        Dim c = Path.Combine(LaufwerkC(), "C:")
+        Dim c = LaufwerkC()
         Dim form As New linkToXml.Form1()
 
         Assert.IsType(Of Win32Exception)(Klicke(form, form.btnTransform))
