@@ -40,4 +40,50 @@ Public Module Hilfen
         Return Record.Exception(Sub() button.PerformClick())
     End Function
 
+    ''' <summary>
+    ''' Runs a console program in a terminal (script), as its key menu reads single keys: once the
+    ''' menu shows, types the keys one by one and returns all it printed, without control codes.
+    ''' </summary>
+    Public Function ImTerminal(programm As String, menue As String, tasten As String, umgebung As IDictionary(Of String, String)) As String
+        Dim info As New ProcessStartInfo("script", "-qec ""mono '" & programm & "'"" /dev/null") With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
+        For Each eintrag In umgebung
+            info.EnvironmentVariables(eintrag.Key) = eintrag.Value
+        Next
+        Dim ausgabe As New Text.StringBuilder()
+        Using p = Process.Start(info)
+            Dim leser As New Threading.Thread(Sub()
+                                                  Dim zeichen = p.StandardOutput.Read()
+                                                  While zeichen >= 0
+                                                      SyncLock ausgabe
+                                                          ausgabe.Append(ChrW(zeichen))
+                                                      End SyncLock
+                                                      zeichen = p.StandardOutput.Read()
+                                                  End While
+                                              End Sub)
+            leser.Start()
+            Dim bis = Date.Now.AddSeconds(60)
+            Do Until Date.Now > bis OrElse ausgabe.ToString().Contains(menue)
+                Threading.Thread.Sleep(100)
+            Loop
+            For Each taste In tasten
+                Threading.Thread.Sleep(300)
+                p.StandardInput.Write(taste)
+                p.StandardInput.Flush()
+            Next
+            Assert.True(p.WaitForExit(60000), "Das Programm endet nicht.")
+            leser.Join()
+        End Using
+        Return Text.RegularExpressions.Regex.Replace(ausgabe.ToString(), "\x1b(\[[0-9;?]*[A-Za-z]|[=>])|\r", "")
+    End Function
+
+    ''' <summary>MONO_CFG_DIR and HOME of a fresh CAS policy whose User level holds the given groups.</summary>
+    Public Function CasUmgebung(Optional gruppen As String = "") As Dictionary(Of String, String)
+        Dim cas = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N"))
+        Process.Start("sh", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cas-umgebung.sh") & """ """ & cas & """").WaitForExit()
+        Dim benutzer = Path.Combine(cas, "home", ".config", "mono", "security.config")
+        File.WriteAllText(benutzer, File.ReadAllText(benutzer).Replace("</CodeGroup>", gruppen & "</CodeGroup>"))
+        Return New Dictionary(Of String, String) From {{"MONO_CFG_DIR", cas}, {"HOME", Path.Combine(cas, "home")}}
+    End Function
+
 End Module
