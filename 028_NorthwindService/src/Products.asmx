@@ -1,0 +1,1 @@
+<%@ WebService Language="vb" CodeBehind="Products.asmx.vb" Class="NorthwindService.Products" %>
