@@ -6,10 +6,10 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Module Hilfen
 
-    Public Function Starte(programm As String, eingabe As String, Optional ordner As String = Nothing) As String
+    Public Function Starte(programm As String, eingabe As String) As String
         Dim info As New ProcessStartInfo("mono", """" & programm & """") With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True,
-            .WorkingDirectory = If(ordner, Path.GetDirectoryName(programm))}
+            .WorkingDirectory = Path.GetDirectoryName(programm)}
         Using p = Process.Start(info)
             p.StandardInput.Write(eingabe)
             p.StandardInput.Close()
