@@ -18,22 +18,6 @@ Public Class Generic2003CASTests
         Return Nothing
     End Function
 
-    ''' <summary>Runs the action and confirms each message box it shows; returns their texts.</summary>
-    Private Shared Function MitMeldungen(aktion As Action) As List(Of String)
-        Dim texte As New List(Of String)
-        Using zeitgeber As New Timer() With {.Interval = 200}
-            AddHandler zeitgeber.Tick, Sub()
-                                           For Each meldung In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                               texte.Add(CStr(meldung.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(meldung)))
-                                               meldung.DialogResult = DialogResult.OK
-                                           Next
-                                       End Sub
-            zeitgeber.Start()
-            aktion()
-        End Using
-        Return texte
-    End Function
-
     <Fact>
     Public Sub InstallUndUninstall_LegenDieGruppeFuerDenInstallationsordnerAnUndEntfernenSie()
         Dim installer As New Generic2003CAS.Installer() With {.Context = New InstallContext(Nothing, {"AssInstallPfad=C:\VSTO\Loesung.dll"})}

@@ -86,4 +86,20 @@ Public Module Hilfen
         Return New Dictionary(Of String, String) From {{"MONO_CFG_DIR", cas}, {"HOME", Path.Combine(cas, "home")}}
     End Function
 
+    ''' <summary>Runs the action and confirms each message box it shows; returns their texts.</summary>
+    Public Function MitMeldungen(aktion As Action) As List(Of String)
+        Dim texte As New List(Of String)
+        Using zeitgeber As New Timer() With {.Interval = 200}
+            AddHandler zeitgeber.Tick, Sub()
+                                           For Each meldung In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                               texte.Add(CStr(meldung.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(meldung)))
+                                               meldung.DialogResult = DialogResult.OK
+                                           Next
+                                       End Sub
+            zeitgeber.Start()
+            aktion()
+        End Using
+        Return texte
+    End Function
+
 End Module

@@ -85,7 +85,7 @@ Public NotInheritable Class Tabelle1
     'There is actually a bug comparing the string target.address with string me.Range("Belastung").address
     ' see details: http://www.microsoft.com/communities/newsgroups/en-us/default.aspx?dg=microsoft.public.office.developer.vba&tid=73e69634-6c08-45c7-8608-b31c444373bf&cat=en_us_3ee7fc7f-0e3c-4995-baef-053bdd43a87f&lang=en&cr=US&sloc=
     ' therefore we enforce A1 notation
-    Private Sub ExportsDeSelected(ByVal target As Microsoft.Office.Interop.Excel.Range)
+    Private Sub ExportsDeSelected(ByVal target As Microsoft.Office.Interop.Excel.Range) Handles Belastung.Deselected, Effektivzins.Deselected, Restschuld.Deselected
         If _
             target.Address(System.Reflection.Missing.Value, System.Reflection.Missing.Value, Microsoft.Office.Interop.Excel.XlReferenceStyle.xlA1, _
             System.Reflection.Missing.Value, System.Reflection.Missing.Value) = _

@@ -1,0 +1,91 @@
+' Stand-in for Microsoft.Office.Interop.Excel: the tables (ListObjects) of a sheet, NPOI's XSSFTable.
+Imports NPOI.SS.Util
+Imports NPOI.XSSF.UserModel
+
+Public Class ListObjects
+    ReadOnly Blatt As Worksheet
+
+    Friend Sub New(blatt As Worksheet)
+        Me.Blatt = blatt
+    End Sub
+
+    Private ReadOnly Property Tabellen As List(Of XSSFTable)
+        Get
+            Return CType(Blatt.Blatt, XSSFSheet).GetTables()
+        End Get
+    End Property
+
+    Default Public ReadOnly Property Item(Index As Object) As ListObject
+        Get
+            Dim t = If(TypeOf Index Is String, Tabellen.First(Function(x) x.Name = CStr(Index) OrElse x.DisplayName = CStr(Index)), Tabellen(CInt(Index) - 1))
+            Return New ListObject(Blatt, t)
+        End Get
+    End Property
+
+    Public ReadOnly Property Count As Integer
+        Get
+            Return Tabellen.Count
+        End Get
+    End Property
+End Class
+
+Public Class ListObject
+    ReadOnly Blatt As Worksheet
+    ReadOnly Tabelle As XSSFTable
+
+    Friend Sub New(blatt As Worksheet, tabelle As XSSFTable)
+        Me.Blatt = blatt
+        Me.Tabelle = tabelle
+    End Sub
+
+    Public ReadOnly Property Name As String
+        Get
+            Return Tabelle.Name
+        End Get
+    End Property
+
+    Public ReadOnly Property Range As Range
+        Get
+            Return New Range(Blatt, Tabelle.StartRowIndex, Tabelle.StartColIndex, Tabelle.EndRowIndex, Tabelle.EndColIndex)
+        End Get
+    End Property
+
+    Public ReadOnly Property HeaderRowRange As Range
+        Get
+            Return New Range(Blatt, Tabelle.StartRowIndex, Tabelle.StartColIndex, Tabelle.StartRowIndex, Tabelle.EndColIndex)
+        End Get
+    End Property
+
+    Public Property ShowAutoFilter As Boolean
+        Get
+            Return Tabelle.GetCTTable().autoFilter IsNot Nothing
+        End Get
+        Set(value As Boolean)
+            Tabelle.GetCTTable().autoFilter = If(value, New NPOI.OpenXmlFormats.Spreadsheet.CT_AutoFilter() With {.ref = Range.Address(False, False)}, Nothing)
+        End Set
+    End Property
+
+    Public Property ShowTotals As Boolean
+        Get
+            Return Tabelle.IsHasTotalsRow
+        End Get
+        Set(value As Boolean)
+            Tabelle.IsHasTotalsRow = value
+        End Set
+    End Property
+
+    ''' <summary>Gives the table a new area; its columns follow the header cells.</summary>
+    Public Sub Resize(Range As Range)
+        Dim spalten = Range.Spalte2 - Range.Spalte1 + 1
+        While Tabelle.ColumnCount < spalten
+            Tabelle.CreateColumn("Spalte" & (Tabelle.ColumnCount + 1))
+        End While
+        While Tabelle.ColumnCount > spalten
+            Tabelle.RemoveColumn(Tabelle.GetColumns().Last())
+        End While
+        Tabelle.SetCellReferences(New AreaReference(New CellReference(Range.Zeile1, Range.Spalte1), New CellReference(Range.Zeile2, Range.Spalte2), NPOI.SS.SpreadsheetVersion.EXCEL2007))
+        Tabelle.UpdateHeaders()
+        If ShowAutoFilter Then Tabelle.GetCTTable().autoFilter.ref = Range.Address(False, False)
+        Blatt.Veraendert(Range)
+    End Sub
+End Class

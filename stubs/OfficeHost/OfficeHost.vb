@@ -1,0 +1,91 @@
+' Stand-in for the Office application that loads document customizations:
+'   mono OfficeHost.exe Excel <customization.dll> [<document.xlsx>]
+' opens the workbook (or a new one), creates the customization's host items, runs their entry
+' points, shows the window and on close runs their shutdown. Started under an Office program's
+' name (excel.exe, winword.exe <file>), it shows that file in the stand-in's window.
+Imports System.IO
+Imports System.IO.Packaging
+Imports System.Xml.Linq
+Imports Microsoft.Office.Core
+Imports Excel = Microsoft.Office.Interop.Excel
+
+Module OfficeHost
+
+    <STAThread>
+    Sub Main(args As String())
+        Application.EnableVisualStyles()
+        Dim programm = Path.GetFileNameWithoutExtension(Reflection.Assembly.GetEntryAssembly().Location).ToLowerInvariant()
+        Select Case If(programm = "officehost", args(0).ToLowerInvariant(), programm)
+            Case "excel"
+                Dim app As New Excel.Application()
+                Dim dokument = If(programm = "officehost", args.Skip(2), args).Select(AddressOf Datei).FirstOrDefault()
+                Dim mappe = If(dokument Is Nothing, app.Workbooks.Add(), app.Workbooks.Open(dokument))
+                ' As in Office, the document shows before its customization loads.
+                app.Visible = True
+                Dim elemente = If(programm = "officehost", Anpassung.Laden(mappe, args(1)), New List(Of Object))
+                Application.Run(app.Fenster)
+                Anpassung.Beenden(elemente)
+            Case "winword"
+                Application.Run(Wordfenster(Datei(args(0))))
+            Case Else
+                Console.Error.WriteLine("mono OfficeHost.exe Excel <customization.dll> [<document.xlsx>]")
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' The file an argument names. Mono hands a program started by name its arguments through a
+    ''' shell's rules, which drop the backslashes of "c:\dir\file" ("c:dirfile"): such a name is
+    ''' looked up below the drive's folder, the folder separators left out.
+    ''' </summary>
+    Private Function Datei(argument As String) As String
+        If File.Exists(argument) OrElse Not Text.RegularExpressions.Regex.IsMatch(argument, "^[A-Za-z]:[^\\/]") Then Return argument
+        Dim laufwerk = argument.Substring(0, 2)
+        Dim gefunden = Directory.EnumerateFiles(laufwerk, "*", SearchOption.AllDirectories).FirstOrDefault(Function(f) f.Replace("/", "") = argument)
+        Return If(gefunden, argument)
+    End Function
+
+    ''' <summary>The text of a Word package, a paragraph a line, in the plain host window.</summary>
+    Private Function Wordfenster(datei As String) As Hostfenster
+        Dim fenster As New Hostfenster("Word - " & Path.GetFileName(datei))
+        Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"
+        Using paket = Package.Open(datei, FileMode.Open, FileAccess.ReadWrite)
+            Dim beziehung = paket.GetRelationshipsByType("http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument").First()
+            Dim teil = paket.GetPart(PackUriHelper.ResolvePartUri(New Uri("/", UriKind.Relative), beziehung.TargetUri))
+            Dim absaetze = XDocument.Load(teil.GetStream(FileMode.Open, FileAccess.Read)).Descendants(w + "p").
+                Select(Function(p) String.Concat(p.Descendants(w + "t").Select(Function(t) t.Value)))
+            fenster.Dokument.Controls.Add(New TextBox() With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill,
+                                                               .ScrollBars = ScrollBars.Both, .Text = String.Join(vbCrLf, absaetze)})
+        End Using
+        Return fenster
+    End Function
+End Module
+
+''' <summary>Loads a document customization as Office does.</summary>
+Public Class Anpassung
+
+    ''' <summary>
+    ''' Creates each class of the assembly that carries StartupObjectAttribute, in index order, and
+    ''' runs the entry points on all of them: Initialize, InitializeDataBindings, FinishInitialization.
+    ''' </summary>
+    Public Shared Function Laden(mappe As Excel.Workbook, assemblyDatei As String) As List(Of Object)
+        Dim bauteil = Reflection.Assembly.LoadFrom(Path.GetFullPath(assemblyDatei))
+        Dim laufzeit As New Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit(mappe)
+        Dim elemente = bauteil.GetTypes().
+            Select(Function(t) New With {t, .a = t.GetCustomAttributes(GetType(Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute), False).
+                                                    Cast(Of Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute)().FirstOrDefault()}).
+            Where(Function(x) x.a IsNot Nothing).OrderBy(Function(x) x.a.Index).
+            Select(Function(x) Activator.CreateInstance(x.t, True)).ToList()
+        Dim einstiege = elemente.Cast(Of Microsoft.VisualStudio.Tools.Office.IOfficeEntryPoint)().ToList()
+        einstiege.ForEach(Sub(e) e.Initialize(laufzeit))
+        einstiege.ForEach(Sub(e) e.InitializeDataBindings())
+        einstiege.ForEach(Sub(e) e.FinishInitialization())
+        Return elemente
+    End Function
+
+    ''' <summary>Runs the shutdown of each host item, the last created first.</summary>
+    Public Shared Sub Beenden(elemente As List(Of Object))
+        For i = elemente.Count - 1 To 0 Step -1
+            CType(elemente(i), Microsoft.VisualStudio.Tools.Office.IOfficeEntryPoint).OnShutdown()
+        Next
+    End Sub
+End Class

@@ -1,0 +1,367 @@
+' Stand-in for the VSTO 3.0 host items and host controls (Microsoft.Office.Tools.Excel,
+' Microsoft.Office.Tools, Microsoft.Office.Tools.Ribbon): Workbook and Worksheet over the Excel
+' stand-in's objects, NamedRange, XmlMappedRange, ListObject, ActionsPane and the ribbon collection.
+Imports System.ComponentModel
+Imports Microsoft.VisualStudio.Tools.Applications.Runtime
+Imports Microsoft.VisualStudio.Tools.Office
+Imports ExcelInterop = Microsoft.Office.Interop.Excel
+
+Namespace Microsoft.Office.Tools.Excel
+
+    ''' <summary>What Workbook and Worksheet share: the entry points and the runtime's services.</summary>
+    Public MustInherit Class Hostelement
+        Inherits Component
+        Implements IOfficeEntryPoint, ISupportInitialize
+
+        ReadOnly PrimaryCookie As String
+        Friend ReadOnly Bezeichner As String
+        Private _HostContext As IServiceProvider
+
+        Public Event Startup As EventHandler
+        Public Event Shutdown As EventHandler
+
+        Protected Sub New(primaryCookie As String, identifier As String)
+            Me.PrimaryCookie = primaryCookie
+            Bezeichner = identifier
+        End Sub
+
+        Protected ReadOnly Property HostContext As IServiceProvider
+            Get
+                Return _HostContext
+            End Get
+        End Property
+
+        Protected ReadOnly Property ItemProvider As IHostItemProvider
+            Get
+                Return CType(_HostContext.GetService(GetType(IHostItemProvider)), IHostItemProvider)
+            End Get
+        End Property
+
+        Protected ReadOnly Property DataHost As ICachedDataProvider
+            Get
+                Return CType(_HostContext.GetService(GetType(ICachedDataProvider)), ICachedDataProvider)
+            End Get
+        End Property
+
+        Protected Function GetHostItem(Of T)(primaryType As Type, primaryCookie As String) As T
+            Return CType(ItemProvider.GetHostObject(primaryType, primaryCookie), T)
+        End Function
+
+        Friend MustOverride ReadOnly Property Typ As Type
+
+        Friend ReadOnly Property Ziel As Object
+            Get
+                Return ItemProvider.GetHostObject(Typ, PrimaryCookie)
+            End Get
+        End Property
+
+        Private Sub Einstieg(hostContext As IServiceProvider) Implements IOfficeEntryPoint.Initialize
+            _HostContext = hostContext
+            TryCast(DataHost, VstoLaufzeit)?.Anmelden(Me)
+            Initialize()
+        End Sub
+
+        Private Sub Bindungen() Implements IOfficeEntryPoint.InitializeDataBindings
+            InitializeDataBindings()
+        End Sub
+
+        Private Sub Abschluss() Implements IOfficeEntryPoint.FinishInitialization
+            FinishInitialization()
+        End Sub
+
+        Private Sub Ende() Implements IOfficeEntryPoint.OnShutdown
+            OnShutdown()
+        End Sub
+
+        Protected Overridable Sub Initialize()
+        End Sub
+
+        Protected Overridable Sub InitializeDataBindings()
+        End Sub
+
+        Protected Overridable Sub FinishInitialization()
+        End Sub
+
+        Protected Overridable Sub OnStartup()
+            RaiseEvent Startup(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overridable Sub OnShutdown()
+            RaiseEvent Shutdown(Me, EventArgs.Empty)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class Workbook
+        Inherits Hostelement
+
+        Public Sub New(primaryCookie As String, identifier As String)
+            MyBase.New(primaryCookie, identifier)
+        End Sub
+
+        Friend Overrides ReadOnly Property Typ As Type
+            Get
+                Return GetType(ExcelInterop.Workbook)
+            End Get
+        End Property
+
+        Private ReadOnly Property Mappe As ExcelInterop.Workbook
+            Get
+                Return CType(Ziel, ExcelInterop.Workbook)
+            End Get
+        End Property
+
+        Public ReadOnly Property Application As ExcelInterop.Application
+            Get
+                Return Mappe.Application
+            End Get
+        End Property
+
+        Public ReadOnly Property XmlMaps As ExcelInterop.XmlMaps
+            Get
+                Return Mappe.XmlMaps
+            End Get
+        End Property
+
+        Public ReadOnly Property Path As String
+            Get
+                Return Mappe.Path
+            End Get
+        End Property
+
+        Public ReadOnly Property Name As String
+            Get
+                Return Mappe.Name
+            End Get
+        End Property
+
+        Public ReadOnly Property Worksheets As ExcelInterop.Sheets
+            Get
+                Return Mappe.Worksheets
+            End Get
+        End Property
+
+        Public Sub Save()
+            Mappe.Save()
+        End Sub
+    End Class
+
+    Public Class Worksheet
+        Inherits Hostelement
+
+        Public Sub New(primaryCookie As String, identifier As String)
+            MyBase.New(primaryCookie, identifier)
+        End Sub
+
+        Friend Overrides ReadOnly Property Typ As Type
+            Get
+                Return GetType(ExcelInterop.Worksheet)
+            End Get
+        End Property
+
+        Private ReadOnly Property Blatt As ExcelInterop.Worksheet
+            Get
+                Return CType(Ziel, ExcelInterop.Worksheet)
+            End Get
+        End Property
+
+        Public ReadOnly Property Name As String
+            Get
+                Return Blatt.Name
+            End Get
+        End Property
+
+        Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As ExcelInterop.Range
+            Get
+                Return Blatt.Range(Cell1, Cell2)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>What the host controls share: the Excel object they stand on, found by cookie.</summary>
+    Public MustInherit Class Hoststeuerelement
+        Inherits Component
+        Implements ISupportInitialize
+
+        Protected ReadOnly ItemProvider As IHostItemProvider
+        Protected ReadOnly PrimaryCookie As String
+
+        Protected Sub New(itemProvider As IHostItemProvider, primaryCookie As String)
+            Me.ItemProvider = itemProvider
+            Me.PrimaryCookie = primaryCookie
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>A defined name of the workbook, with the events of selecting and changing its cells.</summary>
+    Public Class NamedRange
+        Inherits Hoststeuerelement
+
+        ReadOnly Bereich As ExcelInterop.Range
+        Dim Gewaehlt As Boolean
+
+        Public Event Change(Target As ExcelInterop.Range)
+        Public Event Selected(Target As ExcelInterop.Range)
+        Public Event Deselected(Target As ExcelInterop.Range)
+
+        Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, container As Object, identifier As String)
+            MyBase.New(itemProvider, primaryCookie)
+            Bereich = CType(itemProvider.GetHostObject(GetType(ExcelInterop.Range), primaryCookie), ExcelInterop.Range)
+            AddHandler Bereich.Worksheet.SelectionChange, AddressOf Auswahl
+            AddHandler Bereich.Worksheet.Change, AddressOf Aenderung
+        End Sub
+
+        Private Sub Auswahl(Target As ExcelInterop.Range)
+            Dim jetzt = Bereich.Schneidet(Target)
+            If jetzt Then
+                Gewaehlt = True
+                RaiseEvent Selected(Target)
+            ElseIf Gewaehlt Then
+                Gewaehlt = False
+                RaiseEvent Deselected(Target)
+            End If
+        End Sub
+
+        Private Sub Aenderung(Target As ExcelInterop.Range)
+            If Bereich.Schneidet(Target) Then RaiseEvent Change(Target)
+        End Sub
+
+        Public Property Value As Object
+            Get
+                Return Bereich.Value
+            End Get
+            Set(value As Object)
+                Bereich.Value = value
+            End Set
+        End Property
+
+        Public Property Value2 As Object
+            Get
+                Return Bereich.Value2
+            End Get
+            Set(value As Object)
+                Bereich.Value2 = value
+            End Set
+        End Property
+
+        Public ReadOnly Property Address(Optional RowAbsolute As Object = Nothing, Optional ColumnAbsolute As Object = Nothing,
+                                         Optional ReferenceStyle As ExcelInterop.XlReferenceStyle = ExcelInterop.XlReferenceStyle.xlA1,
+                                         Optional External As Object = Nothing, Optional RelativeTo As Object = Nothing) As String
+            Get
+                Return Bereich.Address(RowAbsolute, ColumnAbsolute, ReferenceStyle, External, RelativeTo)
+            End Get
+        End Property
+
+        Public Function [Select]() As Object
+            Return Bereich.Select()
+        End Function
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            RemoveHandler Bereich.Worksheet.SelectionChange, AddressOf Auswahl
+            RemoveHandler Bereich.Worksheet.Change, AddressOf Aenderung
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
+    ''' <summary>A cell mapped to an element of an XML map (cookie "map:xpath").</summary>
+    Public Class XmlMappedRange
+        Inherits Hoststeuerelement
+
+        Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, container As Object, identifier As String)
+            MyBase.New(itemProvider, primaryCookie)
+        End Sub
+    End Class
+
+    ''' <summary>A table of the sheet (cookie "sheet:table") that can show a DataTable.</summary>
+    Public Class ListObject
+        Inherits Hoststeuerelement
+
+        ReadOnly Liste As ExcelInterop.ListObject
+        Private _DataSource As Object
+
+        Public Property AutoSetDataBoundColumnHeaders As Boolean
+
+        Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, container As Object, identifier As String)
+            MyBase.New(itemProvider, primaryCookie)
+            Liste = CType(itemProvider.GetHostObject(GetType(ExcelInterop.ListObject), primaryCookie), ExcelInterop.ListObject)
+        End Sub
+
+        ''' <summary>A DataTable: its rows go into the table's cells below the header row, which takes
+        ''' the column names when AutoSetDataBoundColumnHeaders is set.</summary>
+        Public Property DataSource As Object
+            Get
+                Return _DataSource
+            End Get
+            Set(value As Object)
+                _DataSource = value
+                Dim tabelle = CType(value, DataTable)
+                Dim kopf = Liste.HeaderRowRange
+                Dim neu = kopf.Worksheet.Range(kopf.Cells(1, 1), kopf.Cells(tabelle.Rows.Count + 1, tabelle.Columns.Count))
+                For s = 0 To tabelle.Columns.Count - 1
+                    If AutoSetDataBoundColumnHeaders Then kopf.Cells(1, s + 1).Value = tabelle.Columns(s).ColumnName
+                    For z = 0 To tabelle.Rows.Count - 1
+                        kopf.Cells(z + 2, s + 1).Value = tabelle.Rows(z)(s)
+                    Next
+                Next
+                Liste.Resize(neu)
+            End Set
+        End Property
+
+        Public Property ShowAutoFilter As Boolean
+            Get
+                Return Liste.ShowAutoFilter
+            End Get
+            Set(value As Boolean)
+                Liste.ShowAutoFilter = value
+            End Set
+        End Property
+
+        Public Property ShowTotals As Boolean
+            Get
+                Return Liste.ShowTotals
+            End Get
+            Set(value As Boolean)
+                Liste.ShowTotals = value
+            End Set
+        End Property
+    End Class
+End Namespace
+
+Namespace Microsoft.Office.Tools
+
+    ''' <summary>The document's task pane: its controls show on the right of the host window.</summary>
+    Public Class ActionsPane
+        Inherits UserControl
+
+        Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, container As Object, identifier As String)
+            Dock = DockStyle.Fill
+            AutoScroll = True
+            CType(itemProvider.GetHostObject(GetType(Control), primaryCookie), Control).Controls.Add(Me)
+        End Sub
+
+        Public Sub BeginInit()
+        End Sub
+
+        Public Sub EndInit()
+        End Sub
+    End Class
+End Namespace
+
+Namespace Microsoft.Office.Tools.Ribbon
+
+    ''' <summary>The ribbons of a customization (Globals.Ribbons).</summary>
+    Public Class RibbonReadOnlyCollection
+        Public Sub New()
+        End Sub
+    End Class
+End Namespace

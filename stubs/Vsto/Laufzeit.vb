@@ -1,0 +1,163 @@
+' Stand-in for the VSTO 3.0 runtime (Microsoft.VisualStudio.Tools.Applications.Runtime and
+' Microsoft.VisualStudio.Tools.Office): the attributes and interfaces of a customization's entry
+' points, and the runtime that serves its host items: their Excel objects by cookie and the data
+' cache, which it keeps in the document.
+Imports System.IO
+Imports System.Reflection
+Imports System.Xml.Linq
+Imports System.Xml.Serialization
+Imports Excel = Microsoft.Office.Interop.Excel
+
+Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
+
+    ''' <summary>Marks a host item the runtime creates at start, in the order of Index.</summary>
+    <AttributeUsage(AttributeTargets.Class)>
+    Public NotInheritable Class StartupObjectAttribute
+        Inherits Attribute
+
+        Public ReadOnly Property Index As Integer
+
+        Public Sub New(index As Integer)
+            Me.Index = index
+        End Sub
+    End Class
+
+    ''' <summary>Marks a public member whose value the runtime keeps in the document.</summary>
+    <AttributeUsage(AttributeTargets.Field Or AttributeTargets.Property)>
+    Public NotInheritable Class CachedAttribute
+        Inherits Attribute
+    End Class
+
+    Public Interface IHostItemProvider
+        Function GetHostObject(primaryType As Type, primaryCookie As String) As Object
+    End Interface
+
+    Public Interface ICachedDataProvider
+        ReadOnly Property IsCacheInitialized As Boolean
+        Sub FillCachedData(hostItem As Object)
+        Sub StartCaching(hostItem As Object, memberName As String)
+        Sub StopCaching(hostItem As Object, memberName As String)
+        Function IsCached(hostItem As Object, memberName As String) As Boolean
+        Function NeedsFill(hostItem As Object, memberName As String) As Boolean
+    End Interface
+
+    ''' <summary>
+    ''' The runtime of one Excel workbook's customization. Its data cache is XML in the workbook
+    ''' (Workbook.DatenCache): per host item and member, the value serialized with XmlSerializer.
+    ''' </summary>
+    Public Class VstoLaufzeit
+        Implements IServiceProvider, IHostItemProvider, ICachedDataProvider
+
+        Public ReadOnly Property Mappe As Excel.Workbook
+        ReadOnly Dokument As New Dictionary(Of String, XElement)
+        ReadOnly Zwischengespeichert As New HashSet(Of String)
+        ReadOnly Elemente As New List(Of Object)
+
+        Public Sub New(mappe As Excel.Workbook)
+            Me.Mappe = mappe
+            If Not String.IsNullOrEmpty(mappe.DatenCache) Then
+                For Each eintrag In XElement.Parse(mappe.DatenCache).Elements("Eintrag")
+                    Dim schluessel = eintrag.@Host & "." & eintrag.@Member
+                    Dokument(schluessel) = eintrag
+                    Zwischengespeichert.Add(schluessel)
+                Next
+            End If
+            AddHandler mappe.BeforeSave, AddressOf Speichern
+        End Sub
+
+        Public Function GetService(serviceType As Type) As Object Implements IServiceProvider.GetService
+            If serviceType.IsInstanceOfType(Me) Then Return Me
+            If serviceType Is GetType(Excel.Application) Then Return Mappe.Application
+            Return Nothing
+        End Function
+
+        ''' <summary>The Excel object a host item or host control stands on.</summary>
+        Public Function GetHostObject(primaryType As Type, primaryCookie As String) As Object Implements IHostItemProvider.GetHostObject
+            If primaryType Is GetType(Excel.Application) Then Return Mappe.Application
+            If primaryType Is GetType(Excel.Workbook) Then Return Mappe
+            If primaryType Is GetType(Excel.Worksheet) Then Return Mappe.Worksheets(primaryCookie)
+            If primaryType Is GetType(Excel.Range) Then Return Mappe.Names(primaryCookie).RefersToRange
+            If primaryType Is GetType(Excel.ListObject) Then
+                Dim teile = primaryCookie.Split(":"c)
+                Return Mappe.Worksheets(teile(0)).ListObjects(teile(1))
+            End If
+            If primaryType Is GetType(Control) Then Return Mappe.Application.Fenster.Aufgabenbereich
+            Return Nothing
+        End Function
+
+        Friend Sub Anmelden(element As Object)
+            Elemente.Add(element)
+        End Sub
+
+        Private Shared Function Name(element As Object) As String
+            Return CType(element, Global.Microsoft.Office.Tools.Excel.Hostelement).Bezeichner
+        End Function
+
+        Private Shared Function Mitglied(element As Object, memberName As String) As MemberInfo
+            Return element.GetType().GetMember(memberName, BindingFlags.Public Or BindingFlags.Instance).First()
+        End Function
+
+        Public ReadOnly Property IsCacheInitialized As Boolean Implements ICachedDataProvider.IsCacheInitialized
+            Get
+                Return Dokument.Count > 0
+            End Get
+        End Property
+
+        Public Sub FillCachedData(hostItem As Object) Implements ICachedDataProvider.FillCachedData
+            For Each eintrag In Dokument.Values.Where(Function(e) e.@Host = Name(hostItem))
+                Dim m = Mitglied(hostItem, eintrag.@Member)
+                Dim typ = Type.GetType(eintrag.@Typ)
+                Dim wert = New XmlSerializer(typ).Deserialize(eintrag.Elements().First().CreateReader())
+                If TypeOf m Is FieldInfo Then CType(m, FieldInfo).SetValue(hostItem, wert) Else CType(m, PropertyInfo).SetValue(hostItem, wert)
+            Next
+        End Sub
+
+        Public Sub StartCaching(hostItem As Object, memberName As String) Implements ICachedDataProvider.StartCaching
+            Zwischengespeichert.Add(Name(hostItem) & "." & memberName)
+        End Sub
+
+        Public Sub StopCaching(hostItem As Object, memberName As String) Implements ICachedDataProvider.StopCaching
+            Zwischengespeichert.Remove(Name(hostItem) & "." & memberName)
+        End Sub
+
+        Public Function IsCached(hostItem As Object, memberName As String) As Boolean Implements ICachedDataProvider.IsCached
+            Return Zwischengespeichert.Contains(Name(hostItem) & "." & memberName)
+        End Function
+
+        Public Function NeedsFill(hostItem As Object, memberName As String) As Boolean Implements ICachedDataProvider.NeedsFill
+            Return Not Dokument.ContainsKey(Name(hostItem) & "." & memberName)
+        End Function
+
+        ''' <summary>Before the workbook is saved: the members marked Cached, and those cached with
+        ''' StartCaching, go into the document.</summary>
+        Private Sub Speichern(SaveAsUI As Boolean, ByRef Cancel As Boolean)
+            Dim cache As New XElement("Cache")
+            For Each element In Elemente
+                Dim markiert = element.GetType().GetMembers(BindingFlags.Public Or BindingFlags.Instance).
+                    Where(Function(m) m.IsDefined(GetType(CachedAttribute), True)).Select(Function(m) m.Name)
+                For Each memberName In markiert.Union(Zwischengespeichert.Where(Function(s) s.StartsWith(Name(element) & ".")).
+                                                      Select(Function(s) s.Substring(Name(element).Length + 1)))
+                    Dim m = Mitglied(element, memberName)
+                    Dim wert = If(TypeOf m Is FieldInfo, CType(m, FieldInfo).GetValue(element), CType(m, PropertyInfo).GetValue(element))
+                    If wert Is Nothing Then Continue For
+                    Dim text As New StringWriter()
+                    Call New XmlSerializer(wert.GetType()).Serialize(text, wert)
+                    cache.Add(New XElement("Eintrag", New XAttribute("Host", Name(element)), New XAttribute("Member", memberName),
+                                           New XAttribute("Typ", wert.GetType().AssemblyQualifiedName), XElement.Parse(text.ToString())))
+                Next
+            Next
+            Mappe.DatenCache = cache.ToString()
+        End Sub
+    End Class
+End Namespace
+
+Namespace Microsoft.VisualStudio.Tools.Office
+
+    ''' <summary>The entry points the runtime calls on each host item, in this order.</summary>
+    Public Interface IOfficeEntryPoint
+        Sub Initialize(hostContext As IServiceProvider)
+        Sub InitializeDataBindings()
+        Sub FinishInitialization()
+        Sub OnShutdown()
+    End Interface
+End Namespace

@@ -1,0 +1,45 @@
+Imports VSTOCachedDataBeispiel
+Imports Excel = Microsoft.Office.Interop.Excel
+
+''' <summary>008 in the Excel stand-in as OfficeHost loads it; the data cache lives in the document.</summary>
+Public Class VSTOCachedDataBeispielTests
+
+    Private Shared Function Laden(datei As String, ByRef meldungen As List(Of String)) As Excel.Workbook
+        For Each feld In GetType(Globals).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            feld.SetValue(Nothing, Nothing)
+        Next
+        Dim app As New Excel.Application()
+        Dim mappe = app.Workbooks.Open(datei)
+        app.Visible = True
+        meldungen = MitMeldungen(Sub() OfficeHost.Anpassung.Laden(mappe, GetType(Tabelle1).Assembly.Location))
+        Return mappe
+    End Function
+
+    <Fact>
+    Public Sub ErsterStart_BautDieDatenAufUndZeigtSieInListeUndZellen()
+        Dim meldungen As List(Of String) = Nothing
+        Dim datei = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N") & ".xlsx")
+        Directory.CreateDirectory(Path.GetDirectoryName(datei))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VSTOCachedDataBeispiel.xlsx"), datei)
+
+        Dim mappe = Laden(datei, meldungen)
+
+        Assert.Equal({"DsBuecher ist nicht im Cache."}, meldungen)
+        Dim blatt = mappe.Worksheets("Tabelle1")
+        Assert.Equal("$A$1:$C$3", blatt.ListObjects("List1").Range.Address())
+        Assert.Equal({"BuchNr", "Titel", "Autor"}, CType(blatt.Range("A1:C1").Value, Array).Cast(Of Object)())
+        Assert.Equal("XML gekonnt und clever", blatt.Range("B3").Value)
+        Assert.Equal({"BuchNr", "Titel", "Autor", 1000.0, "Alles über VSTO", "Mustermann", 1001.0, "XML gekonnt und clever", "Dr. Schmidt"},
+                     CType(blatt.Range("A10:C12").Value, Array).Cast(Of Object)())
+
+        ' Saved and opened again, the DataSet comes back from the document: no message.
+        mappe.Save()
+        mappe.Application.Quit()
+        Dim wieder = Laden(datei, meldungen)
+        Assert.Empty(meldungen)
+        Assert.Equal("Mustermann", Globals.Tabelle1.DsBuecher.Tables("Buecher").Rows(0)("Autor"))
+        Assert.Equal("Dr. Schmidt", wieder.Worksheets("Tabelle1").Range("C3").Value)
+        wieder.Application.Quit()
+    End Sub
+
+End Class
