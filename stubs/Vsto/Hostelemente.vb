@@ -339,14 +339,15 @@ End Namespace
 
 Namespace Microsoft.Office.Tools
 
-    ''' <summary>The document's task pane: its controls show on the right of the host window.</summary>
+    ''' <summary>The document's task pane: once it holds a control, it shows on the right of the host window.</summary>
     Public Class ActionsPane
         Inherits UserControl
 
         Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, container As Object, identifier As String)
             Dock = DockStyle.Fill
             AutoScroll = True
-            CType(itemProvider.GetHostObject(GetType(Control), primaryCookie), Control).Controls.Add(Me)
+            Dim bereich = CType(itemProvider.GetHostObject(GetType(Control), primaryCookie), Control)
+            AddHandler ControlAdded, Sub() If Parent Is Nothing Then bereich.Controls.Add(Me)
         End Sub
 
         Public Sub BeginInit()
