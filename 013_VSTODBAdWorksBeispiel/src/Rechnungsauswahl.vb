@@ -100,7 +100,7 @@ Public Class Rechnungsauswahl
         With NeueListenZeile.Range(1)
             .Value2 = Prod.ProductNumber
             .Offset(, 1).Value2 = Prod.Name
-            .Offset(, 2).Value2 = Prod.Color & ""
+            .Offset(, 2).Value2 = If(Prod.IsColorNull(), "", Prod.Color)
             .Offset(, 3).Value2 = Prod.ListPrice
         End With
     End Sub

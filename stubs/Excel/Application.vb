@@ -7,6 +7,7 @@ Public Class Application
 
     Public ReadOnly Property Workbooks As New Workbooks(Me)
     Public Property DisplayAlerts As Boolean = True
+    Public ReadOnly Property ErrorCheckingOptions As New ErrorCheckingOptions()
     Private _Fenster As Tabellenfenster
 
     ''' <summary>The selected range; Range.Select sets it.</summary>
@@ -50,6 +51,10 @@ Public Class Application
     Public Sub Quit()
         If _Fenster IsNot Nothing Then _Fenster.Close()
     End Sub
+End Class
+
+Public Class ErrorCheckingOptions
+    Public Property NumberAsText As Boolean = True
 End Class
 
 Public Enum XlReferenceStyle

@@ -74,6 +74,18 @@ Public Class ListObject
         End Set
     End Property
 
+    Public ReadOnly Property ListRows As ListRows
+        Get
+            Return New ListRows(Me)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Datenzeilen As Integer
+        Get
+            Return Tabelle.EndRowIndex - Tabelle.StartRowIndex
+        End Get
+    End Property
+
     ''' <summary>Gives the table a new area; its columns follow the header cells.</summary>
     Public Sub Resize(Range As Range)
         Dim spalten = Range.Spalte2 - Range.Spalte1 + 1
@@ -88,4 +100,55 @@ Public Class ListObject
         If ShowAutoFilter Then Tabelle.GetCTTable().autoFilter.ref = Range.Address(False, False)
         Blatt.Veraendert(Range)
     End Sub
+End Class
+
+Public Class ListRows
+    ReadOnly Liste As ListObject
+
+    Friend Sub New(liste As ListObject)
+        Me.Liste = liste
+    End Sub
+
+    Public ReadOnly Property Count As Integer
+        Get
+            Return Liste.Datenzeilen
+        End Get
+    End Property
+
+    Default Public ReadOnly Property Item(Index As Object) As ListRow
+        Get
+            Return New ListRow(Liste, CInt(Index))
+        End Get
+    End Property
+
+    ''' <summary>A new row at the end of the table; a new table's one empty row is taken first.</summary>
+    Public Function AddEx(Optional Position As Object = Nothing, Optional AlwaysInsert As Object = Nothing) As ListRow
+        Dim letzte = Item(Count)
+        If Count = 1 AndAlso letzte.Range.Cast(Of Range)().All(Function(z) z.Value2 Is Nothing) Then Return letzte
+        Dim bereich = Liste.Range
+        Liste.Resize(bereich.Worksheet.Range(bereich.Cells(1, 1), bereich.Cells(bereich.Zeile2 - bereich.Zeile1 + 2, bereich.Spalte2 - bereich.Spalte1 + 1)))
+        Return Item(Count)
+    End Function
+
+    Public Function Add(Optional Position As Object = Nothing, Optional AlwaysInsert As Object = Nothing) As ListRow
+        Return AddEx(Position, AlwaysInsert)
+    End Function
+End Class
+
+Public Class ListRow
+    ReadOnly Liste As ListObject
+
+    Public ReadOnly Property Index As Integer
+
+    Friend Sub New(liste As ListObject, index As Integer)
+        Me.Liste = liste
+        Me.Index = index
+    End Sub
+
+    Public ReadOnly Property Range As Range
+        Get
+            Dim tabelle = Liste.Range
+            Return New Range(tabelle.Worksheet, tabelle.Zeile1 + Index, tabelle.Spalte1, tabelle.Zeile1 + Index, tabelle.Spalte2)
+        End Get
+    End Property
 End Class

@@ -44,9 +44,19 @@ Public Class Range
 
     Public ReadOnly Property Offset(Optional RowOffset As Object = Nothing, Optional ColumnOffset As Object = Nothing) As Range
         Get
-            Dim z = If(RowOffset Is Nothing, 0, CInt(RowOffset))
-            Dim s = If(ColumnOffset Is Nothing, 0, CInt(ColumnOffset))
+            Dim z = If(RowOffset Is Nothing OrElse TypeOf RowOffset Is Global.System.Reflection.Missing, 0, CInt(RowOffset))
+            Dim s = If(ColumnOffset Is Nothing OrElse TypeOf ColumnOffset Is Global.System.Reflection.Missing, 0, CInt(ColumnOffset))
             Return New Range(Worksheet, Zeile1 + z, Spalte1 + s, Zeile2 + z, Spalte2 + s)
+        End Get
+    End Property
+
+    ''' <summary>A cell of the range, counted from 1: by row and column, or by one index along the rows.</summary>
+    Default Public ReadOnly Property Item(RowIndex As Object, Optional ColumnIndex As Object = Nothing) As Range
+        Get
+            If ColumnIndex IsNot Nothing AndAlso Not TypeOf ColumnIndex Is Global.System.Reflection.Missing Then Return Cells(RowIndex, ColumnIndex)
+            Dim breite = Spalte2 - Spalte1 + 1
+            Dim i = CInt(RowIndex) - 1
+            Return Cells(i \ breite + 1, i Mod breite + 1)
         End Get
     End Property
 

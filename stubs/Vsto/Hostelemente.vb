@@ -1,6 +1,7 @@
 ' Stand-in for the VSTO 3.0 host items and host controls (Microsoft.Office.Tools.Excel,
 ' Microsoft.Office.Tools, Microsoft.Office.Tools.Ribbon): Workbook and Worksheet over the Excel
-' stand-in's objects, NamedRange, XmlMappedRange, ListObject, ActionsPane and the ribbon collection.
+' stand-in's objects, NamedRange (bindable), XmlMappedRange, ListObject, the sheet's Button,
+' ActionsPane and the ribbon collection.
 Imports System.ComponentModel
 Imports Microsoft.VisualStudio.Tools.Applications.Runtime
 Imports Microsoft.VisualStudio.Tools.Office
@@ -170,10 +171,32 @@ Namespace Microsoft.Office.Tools.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Name As String
+        Public Property Name As String
             Get
                 Return Blatt.Name
             End Get
+            Set(value As String)
+                Blatt.Name = value
+            End Set
+        End Property
+
+        Public ReadOnly Property Application As ExcelInterop.Application
+            Get
+                Return Blatt.Application
+            End Get
+        End Property
+
+        Private _BindingContext As BindingContext
+
+        ''' <summary>The binding context the sheet's host controls share.</summary>
+        Public Property BindingContext As BindingContext
+            Get
+                If _BindingContext Is Nothing Then _BindingContext = New BindingContext()
+                Return _BindingContext
+            End Get
+            Set(value As BindingContext)
+                _BindingContext = value
+            End Set
         End Property
 
         Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As ExcelInterop.Range
@@ -206,9 +229,33 @@ Namespace Microsoft.Office.Tools.Excel
     ''' <summary>A defined name of the workbook, with the events of selecting and changing its cells.</summary>
     Public Class NamedRange
         Inherits Hoststeuerelement
+        Implements IBindableComponent
 
         ReadOnly Bereich As ExcelInterop.Range
         Dim Gewaehlt As Boolean
+
+        Private _BindingContext As BindingContext
+        Private _DataBindings As ControlBindingsCollection
+
+        ''' <summary>Raised when the cell's value changes, so that a Binding takes the new Value2.</summary>
+        Public Event Value2Changed As EventHandler
+
+        Public Property BindingContext As BindingContext Implements IBindableComponent.BindingContext
+            Get
+                If _BindingContext Is Nothing Then _BindingContext = New BindingContext()
+                Return _BindingContext
+            End Get
+            Set(value As BindingContext)
+                _BindingContext = value
+            End Set
+        End Property
+
+        Public ReadOnly Property DataBindings As ControlBindingsCollection Implements IBindableComponent.DataBindings
+            Get
+                If _DataBindings Is Nothing Then _DataBindings = New ControlBindingsCollection(Me)
+                Return _DataBindings
+            End Get
+        End Property
 
         Public Event Change(Target As ExcelInterop.Range)
         Public Event Selected(Target As ExcelInterop.Range)
@@ -232,9 +279,20 @@ Namespace Microsoft.Office.Tools.Excel
             End If
         End Sub
 
+        ''' <summary>A change of the cell, not made by a binding's own push, goes into the bound
+        ''' data at once, as a left cell counts as validated.</summary>
         Private Sub Aenderung(Target As ExcelInterop.Range)
-            If Bereich.Schneidet(Target) Then RaiseEvent Change(Target)
+            If Not Bereich.Schneidet(Target) Then Return
+            RaiseEvent Change(Target)
+            RaiseEvent Value2Changed(Me, EventArgs.Empty)
+            If Schreibend OrElse _DataBindings Is Nothing Then Return
+            For Each b As Binding In _DataBindings
+                b.WriteValue()
+                b.BindingManagerBase?.EndCurrentEdit()
+            Next
         End Sub
+
+        Dim Schreibend As Boolean
 
         Public Property Value As Object
             Get
@@ -250,7 +308,12 @@ Namespace Microsoft.Office.Tools.Excel
                 Return Bereich.Value2
             End Get
             Set(value As Object)
-                Bereich.Value2 = value
+                Schreibend = True
+                Try
+                    Bereich.Value2 = value
+                Finally
+                    Schreibend = False
+                End Try
             End Set
         End Property
 
@@ -317,6 +380,12 @@ Namespace Microsoft.Office.Tools.Excel
             End Set
         End Property
 
+        Public ReadOnly Property ListRows As ExcelInterop.ListRows
+            Get
+                Return Liste.ListRows
+            End Get
+        End Property
+
         Public Property ShowAutoFilter As Boolean
             Get
                 Return Liste.ShowAutoFilter
@@ -363,6 +432,19 @@ Namespace Microsoft.Office.Tools.Ribbon
     ''' <summary>The ribbons of a customization (Globals.Ribbons).</summary>
     Public Class RibbonReadOnlyCollection
         Public Sub New()
+        End Sub
+    End Class
+End Namespace
+
+Namespace Microsoft.Office.Tools.Excel.Controls
+
+    ''' <summary>A button on the sheet; the host window shows it in its tool strip.</summary>
+    Public Class Button
+        Inherits System.Windows.Forms.Button
+
+        Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, extenderCookie As String, container As Object, identifier As String)
+            AutoSize = True
+            CType(itemProvider.GetHostObject(GetType(ToolStrip), primaryCookie), ToolStrip).Items.Add(New ToolStripControlHost(Me))
         End Sub
     End Class
 End Namespace

@@ -82,6 +82,7 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
                 Return Mappe.Worksheets(teile(0)).ListObjects(teile(1))
             End If
             If primaryType Is GetType(Control) Then Return Mappe.Application.Fenster.Aufgabenbereich
+            If primaryType Is GetType(ToolStrip) Then Return Mappe.Application.Fenster.Befehle
             Return Nothing
         End Function
 
