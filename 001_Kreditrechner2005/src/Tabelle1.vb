@@ -66,7 +66,7 @@ Private ctl As Kreditrechner
         ctl.grpTilgungssatz.Visible = True
     End Sub
 
-    Private Sub ExportsSelected(ByVal target As Excel.Range)
+    Private Sub ExportsSelected(ByVal target As Excel.Range) Handles Belastung.Selected, Effektivzins.Selected, Restschuld.Selected
         ctl.grpExport.Visible = True
     End Sub
 
@@ -74,7 +74,7 @@ Private ctl As Kreditrechner
     ''' target is compared by its Address string, so a selection of more than one cell never
     ''' matches and the export group is hidden.
     ''' </summary>
-    Private Sub ExportsDeSelected(ByVal target As Excel.Range)
+    Private Sub ExportsDeSelected(ByVal target As Excel.Range) Handles Belastung.Deselected, Effektivzins.Deselected, Restschuld.Deselected
         'Menü vorhanden lassen, weil auch Kategoriewechsel in der Tabelle über Button ausgeführt werden
         If (target.Address = Me.Belastung.Address Or _
             target.Address = Me.Effektivzins.Address Or _

@@ -8,6 +8,7 @@ Public Class Application
     Public ReadOnly Property Workbooks As New Workbooks(Me)
     Public Property DisplayAlerts As Boolean = True
     Public ReadOnly Property ErrorCheckingOptions As New ErrorCheckingOptions()
+    Public ReadOnly Property CommandBars As New Microsoft.Office.Core.CommandBars()
     Private _Fenster As Tabellenfenster
 
     ''' <summary>The selected range; Range.Select sets it.</summary>

@@ -63,13 +63,13 @@ Public Class XmlMap
     End Function
 
     ''' <summary>Writes the mapped cells to the file once they are valid against the schema.</summary>
-    Public Function Export(Url As String, Optional Overwrite As Object = Nothing) As XlXmlExportResult
+    Public Function Export(Filename As String, Optional Overwrite As Object = Nothing) As XlXmlExportResult
         Dim xml = Erzeugen()
         If Not Gueltig(xml) Then Return XlXmlExportResult.xlXmlExportValidationFailed
-        If File.Exists(Url) AndAlso Not (Overwrite IsNot Nothing AndAlso CBool(Overwrite)) Then
-            Throw New IOException("The file exists: " & Url)
+        If File.Exists(Filename) AndAlso Not (Overwrite IsNot Nothing AndAlso CBool(Overwrite)) Then
+            Throw New IOException("The file exists: " & Filename)
         End If
-        File.WriteAllText(Url, xml)
+        File.WriteAllText(Filename, xml)
         Return XlXmlExportResult.xlXmlExportSuccess
     End Function
 

@@ -1,4 +1,4 @@
-' Stand-in for the Office application that loads document customizations:
+' Stand-in for the Office application that loads document customizations (VSTO 3.0 and 2005):
 '   mono OfficeHost.exe Excel <customization.dll> [<document.xlsx>]
 ' opens the workbook (or a new one), creates the customization's host items, runs their entry
 ' points, shows the window and on close runs their shutdown. Started under an Office program's
@@ -65,10 +65,17 @@ Public Class Anpassung
 
     ''' <summary>
     ''' Creates each class of the assembly that carries StartupObjectAttribute, in index order, and
-    ''' runs the entry points on all of them: Initialize, InitializeDataBindings, FinishInitialization.
+    ''' runs the entry points on all of them: Initialize, InitializeDataBindings, FinishInitialization
+    ''' (VSTO 3.0, IOfficeEntryPoint, or VSTO 2005, IStartup).
     ''' </summary>
     Public Shared Function Laden(mappe As Excel.Workbook, assemblyDatei As String) As List(Of Object)
         Dim bauteil = Reflection.Assembly.LoadFrom(Path.GetFullPath(assemblyDatei))
+        ' A VSTO 2005 customization (IStartup) is started by the 2005 runtime it references.
+        Dim startup2005 = bauteil.GetTypes().SelectMany(Function(t) t.GetInterfaces()).FirstOrDefault(Function(i) i.FullName = "Microsoft.VisualStudio.Tools.Applications.Runtime.IStartup")
+        If startup2005 IsNot Nothing Then
+            Return CType(startup2005.Assembly.GetType("Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit2005").
+                GetMethod("Laden").Invoke(Nothing, {mappe, bauteil}), List(Of Object))
+        End If
         Dim laufzeit As New Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit(mappe)
         Dim elemente = bauteil.GetTypes().
             Select(Function(t) New With {t, .a = t.GetCustomAttributes(GetType(Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute), False).
@@ -85,7 +92,8 @@ Public Class Anpassung
     ''' <summary>Runs the shutdown of each host item, the last created first.</summary>
     Public Shared Sub Beenden(elemente As List(Of Object))
         For i = elemente.Count - 1 To 0 Step -1
-            CType(elemente(i), Microsoft.VisualStudio.Tools.Office.IOfficeEntryPoint).OnShutdown()
+            Dim einstieg = TryCast(elemente(i), Microsoft.VisualStudio.Tools.Office.IOfficeEntryPoint)
+            If einstieg IsNot Nothing Then einstieg.OnShutdown() Else elemente(i).GetType().GetMethod("OnShutdown").Invoke(elemente(i), Nothing)
         Next
     End Sub
 End Class
