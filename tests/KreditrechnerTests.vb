@@ -34,75 +34,84 @@ Public Class KreditrechnerTests
         Dim mappe As Excel.Workbook = Nothing
         Laden(mappe)
 
-        Assert.Same(Globals.ThisWorkbook.ActionsPane, mappe.Application.Fenster.Aufgabenbereich.Controls(0))
-        Assert.Equal("$B$3", mappe.Application.Selection.Address())
-        Assert.True(Rechner.grpKreditsumme.Visible)
-        Assert.False(Rechner.grpLaufzeit.Visible)
-        Assert.Equal(7000.0, Globals.Tabelle1.Belastung.Value2)
-        mappe.Application.Quit()
+        Try
+            Assert.Same(Globals.ThisWorkbook.ActionsPane, mappe.Application.Fenster.Aufgabenbereich.Controls(0))
+            Assert.Equal("$B$3", mappe.Application.Selection.Address())
+            Assert.True(Rechner.grpKreditsumme.Visible)
+            Assert.False(Rechner.grpLaufzeit.Visible)
+            Assert.Equal(7000.0, Globals.Tabelle1.Belastung.Value2)
+        Finally
+            mappe.Application.Quit()
+        End Try
     End Sub
 
     <Fact>
     Public Sub Schritte_SchreibenDieZellenUndFolgenDerAuswahl()
         Dim mappe As Excel.Workbook = Nothing
         Dim elemente = Laden(mappe)
-        Dim ctl = Rechner
-        Dim tb = Globals.Tabelle1
+        Try
+            Dim ctl = Rechner
+            Dim tb = Globals.Tabelle1
 
-        ctl.txtKreditsumme.Text = "viel"
-        Assert.False(ctl.btnNext1.Enabled)
-        Assert.Equal("Nicht numerisch!", ctl.ErrorProvider1.GetError(ctl.txtKreditsumme))
-        ctl.txtKreditsumme.Text = "50000"
-        Assert.True(ctl.btnNext1.Enabled)
-        ctl.btnNext1.PerformClick()
-        Assert.Equal(50000.0, tb.Kreditsumme.Value2)
-        Assert.True(ctl.grpLaufzeit.Visible)
-        Assert.False(ctl.grpKreditsumme.Visible)
+            ctl.txtKreditsumme.Text = "viel"
+            Assert.False(ctl.btnNext1.Enabled)
+            Assert.Equal("Nicht numerisch!", ctl.ErrorProvider1.GetError(ctl.txtKreditsumme))
+            ctl.txtKreditsumme.Text = "50000"
+            Assert.True(ctl.btnNext1.Enabled)
+            ctl.btnNext1.PerformClick()
+            Assert.Equal(50000.0, tb.Kreditsumme.Value2)
+            Assert.True(ctl.grpLaufzeit.Visible)
+            Assert.False(ctl.grpKreditsumme.Visible)
 
-        ctl.opt15.PerformClick()
-        Assert.Equal(15.0, tb.Laufzeit.Value2)
-        ctl.btnNext2.PerformClick()
-        ctl.lstTilgung.SelectedItem = "3%"
-        Assert.Equal(0.03, tb.Tilgungssatz.Value2)
-        ctl.btnNext3.PerformClick()
-        Assert.True(ctl.grpExport.Visible)
-        Assert.Equal(4000.0, CDbl(tb.Belastung.Value2), 6)
+            ctl.opt15.PerformClick()
+            Assert.Equal(15.0, tb.Laufzeit.Value2)
+            ctl.btnNext2.PerformClick()
+            ctl.lstTilgung.SelectedItem = "3%"
+            Assert.Equal(0.03, tb.Tilgungssatz.Value2)
+            ctl.btnNext3.PerformClick()
+            Assert.True(ctl.grpExport.Visible)
+            Assert.Equal(4000.0, CDbl(tb.Belastung.Value2), 6)
 
-        ' Leaving a result cell for another keeps the export step, for an input cell hides it.
-        tb.Restschuld.Select()
-        Assert.True(ctl.grpExport.Visible)
-        ctl.btnBack4.PerformClick()
-        Assert.False(ctl.grpExport.Visible)
-        Assert.True(ctl.grpTilgungssatz.Visible)
-        ctl.btBack3.PerformClick()
-        ctl.btnBack2.PerformClick()
-        Assert.Equal("$B$3", mappe.Application.Selection.Address())
+            ' Leaving a result cell for another keeps the export step, for an input cell hides it.
+            tb.Restschuld.Select()
+            Assert.True(ctl.grpExport.Visible)
+            ctl.btnBack4.PerformClick()
+            Assert.False(ctl.grpExport.Visible)
+            Assert.True(ctl.grpTilgungssatz.Visible)
+            ctl.btBack3.PerformClick()
+            ctl.btnBack2.PerformClick()
+            Assert.Equal("$B$3", mappe.Application.Selection.Address())
 
-        OfficeHost.Anpassung.Beenden(elemente)
-        tb.Laufzeit.Select()
-        Assert.True(ctl.grpKreditsumme.Visible)
-        mappe.Application.Quit()
+            OfficeHost.Anpassung.Beenden(elemente)
+            tb.Laufzeit.Select()
+            Assert.True(ctl.grpKreditsumme.Visible)
+        Finally
+            mappe.Application.Quit()
+        End Try
     End Sub
 
     <Fact>
     Public Sub Export_SchreibtDieGueltigenDatenNebenDieMappe()
         Dim mappe As Excel.Workbook = Nothing
         Laden(mappe)
-        Dim datei = Path.Combine(mappe.Path, "data.xml")
-        Globals.Tabelle1.Belastung.Select()
+        Try
+            Dim datei = Path.Combine(mappe.Path, "data.xml")
+            Globals.Tabelle1.Belastung.Select()
 
-        Globals.Tabelle1.Laufzeit.Value2 = "zehn"
-        Assert.Equal({"Validierung fehlgeschlagen."}, MitMeldungen(Sub() Rechner.btnExport.PerformClick()))
-        Assert.False(File.Exists(datei))
+            Globals.Tabelle1.Laufzeit.Value2 = "zehn"
+            Assert.Equal({"Validierung fehlgeschlagen."}, MitMeldungen(Sub() Rechner.btnExport.PerformClick()))
+            Assert.False(File.Exists(datei))
 
-        Globals.Tabelle1.Laufzeit.Value2 = "12"
-        Assert.Equal({"Daten exportiert."}, MitMeldungen(Sub() Rechner.btnExport.PerformClick()))
-        Dim ns As XNamespace = "www.kreditbuch.example/Entwicklerhandbuch/KreditRechner"
-        Dim daten = XDocument.Load(datei).Root
-        Assert.Equal("Kreditdaten", daten.Name.LocalName)
-        Assert.Equal("12", daten.Element(ns + "Laufzeit").Value)
-        Assert.Equal("100000", daten.Element(ns + "Kreditsumme").Value)
-        mappe.Application.Quit()
+            Globals.Tabelle1.Laufzeit.Value2 = "12"
+            Assert.Equal({"Daten exportiert."}, MitMeldungen(Sub() Rechner.btnExport.PerformClick()))
+            Dim ns As XNamespace = "www.kreditbuch.example/Entwicklerhandbuch/KreditRechner"
+            Dim daten = XDocument.Load(datei).Root
+            Assert.Equal("Kreditdaten", daten.Name.LocalName)
+            Assert.Equal("12", daten.Element(ns + "Laufzeit").Value)
+            Assert.Equal("100000", daten.Element(ns + "Kreditsumme").Value)
+        Finally
+            mappe.Application.Quit()
+        End Try
     End Sub
 
 End Class

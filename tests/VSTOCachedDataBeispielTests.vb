@@ -23,23 +23,28 @@ Public Class VSTOCachedDataBeispielTests
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VSTOCachedDataBeispiel.xlsx"), datei)
 
         Dim mappe = Laden(datei, meldungen)
+        Dim wieder As Excel.Workbook = Nothing
+        Try
 
-        Assert.Equal({"DsBuecher ist nicht im Cache."}, meldungen)
-        Dim blatt = mappe.Worksheets("Tabelle1")
-        Assert.Equal("$A$1:$C$3", blatt.ListObjects("List1").Range.Address())
-        Assert.Equal({"BuchNr", "Titel", "Autor"}, CType(blatt.Range("A1:C1").Value, Array).Cast(Of Object)())
-        Assert.Equal("XML gekonnt und clever", blatt.Range("B3").Value)
-        Assert.Equal({"BuchNr", "Titel", "Autor", 1000.0, "Alles über VSTO", "Mustermann", 1001.0, "XML gekonnt und clever", "Dr. Schmidt"},
-                     CType(blatt.Range("A10:C12").Value, Array).Cast(Of Object)())
+            Assert.Equal({"DsBuecher ist nicht im Cache."}, meldungen)
+            Dim blatt = mappe.Worksheets("Tabelle1")
+            Assert.Equal("$A$1:$C$3", blatt.ListObjects("List1").Range.Address())
+            Assert.Equal({"BuchNr", "Titel", "Autor"}, CType(blatt.Range("A1:C1").Value, Array).Cast(Of Object)())
+            Assert.Equal("XML gekonnt und clever", blatt.Range("B3").Value)
+            Assert.Equal({"BuchNr", "Titel", "Autor", 1000.0, "Alles über VSTO", "Mustermann", 1001.0, "XML gekonnt und clever", "Dr. Schmidt"},
+                         CType(blatt.Range("A10:C12").Value, Array).Cast(Of Object)())
 
-        ' Saved and opened again, the DataSet comes back from the document: no message.
-        mappe.Save()
-        mappe.Application.Quit()
-        Dim wieder = Laden(datei, meldungen)
-        Assert.Empty(meldungen)
-        Assert.Equal("Mustermann", Globals.Tabelle1.DsBuecher.Tables("Buecher").Rows(0)("Autor"))
-        Assert.Equal("Dr. Schmidt", wieder.Worksheets("Tabelle1").Range("C3").Value)
-        wieder.Application.Quit()
+            ' Saved and opened again, the DataSet comes back from the document: no message.
+            mappe.Save()
+            mappe.Application.Quit()
+            wieder = Laden(datei, meldungen)
+            Assert.Empty(meldungen)
+            Assert.Equal("Mustermann", Globals.Tabelle1.DsBuecher.Tables("Buecher").Rows(0)("Autor"))
+            Assert.Equal("Dr. Schmidt", wieder.Worksheets("Tabelle1").Range("C3").Value)
+        Finally
+            mappe.Application.Quit()
+            wieder?.Application.Quit()
+        End Try
     End Sub
 
 End Class

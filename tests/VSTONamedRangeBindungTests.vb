@@ -19,18 +19,21 @@ Public Class VSTONamedRangeBindungTests
     Public Sub Start_UndBlaettern_ZeigenDieMitarbeiterInDenGebundenenZellen()
         Dim elemente As List(Of Object) = Nothing
         Dim blatt = Laden(elemente).Worksheets("Tabelle1")
-        Dim tb = Globals.Tabelle1
+        Try
+            Dim tb = Globals.Tabelle1
 
-        Assert.Equal("Nancy", blatt.Range("Vorname").Value)
-        Assert.Equal("Davolio", blatt.Range("Nachname").Value)
-        Assert.Equal(New Date(1948, 12, 8), blatt.Range("GebDatum").Value)
-        Assert.Equal("Seattle", blatt.Range("Stadt").Value)
-        tb.bnNext.PerformClick()
-        Assert.Equal("Fuller", blatt.Range("Nachname").Value)
-        tb.bnNext.PerformClick()
-        tb.bnMovePrev.PerformClick()
-        Assert.Equal("Andrew", blatt.Range("Vorname").Value)
-        blatt.Application.Quit()
+            Assert.Equal("Nancy", blatt.Range("Vorname").Value)
+            Assert.Equal("Davolio", blatt.Range("Nachname").Value)
+            Assert.Equal(New Date(1948, 12, 8), blatt.Range("GebDatum").Value)
+            Assert.Equal("Seattle", blatt.Range("Stadt").Value)
+            tb.bnNext.PerformClick()
+            Assert.Equal("Fuller", blatt.Range("Nachname").Value)
+            tb.bnNext.PerformClick()
+            tb.bnMovePrev.PerformClick()
+            Assert.Equal("Andrew", blatt.Range("Vorname").Value)
+        Finally
+            blatt.Application.Quit()
+        End Try
     End Sub
 
     <Fact>
@@ -57,14 +60,17 @@ Public Class VSTONamedRangeBindungTests
     Public Sub Sheet1_ImportOrders_SchreibtDieMitarbeiterInDieSpaltenAUndB()
         Dim elemente As List(Of Object) = Nothing
         Dim blatt = Laden(elemente).Worksheets("Sheet1")
-        Dim sheet = elemente.OfType(Of Sheet1)().Single()
+        Try
+            Dim sheet = elemente.OfType(Of Sheet1)().Single()
 
-        Assert.False(blatt.Application.ErrorCheckingOptions.NumberAsText)
-        sheet.ImportOrders()
-        Assert.Equal("Max", blatt.Range("A1").Value)
-        Assert.Equal("Fuller", blatt.Range("A2").Value)
-        Assert.Equal("Andrew", blatt.Range("B2").Value)
-        blatt.Application.Quit()
+            Assert.False(blatt.Application.ErrorCheckingOptions.NumberAsText)
+            sheet.ImportOrders()
+            Assert.Equal("Max", blatt.Range("A1").Value)
+            Assert.Equal("Fuller", blatt.Range("A2").Value)
+            Assert.Equal("Andrew", blatt.Range("B2").Value)
+        Finally
+            blatt.Application.Quit()
+        End Try
     End Sub
 
 End Class

@@ -50,7 +50,7 @@ Public Class Application
     End Property
 
     Public Sub Quit()
-        If _Fenster IsNot Nothing Then _Fenster.Close()
+        If _Fenster IsNot Nothing AndAlso Not _Fenster.IsDisposed Then _Fenster.Close()
     End Sub
 End Class
 
