@@ -1,8 +1,9 @@
 ' Stand-in for the Office application that loads document customizations (VSTO 3.0 and 2005):
 '   mono OfficeHost.exe Excel <customization.dll> [<document.xlsx>]
-' opens the workbook (or a new one), creates the customization's host items, runs their entry
-' points, shows the window and on close runs their shutdown. Started under an Office program's
-' name (excel.exe, winword.exe <file>), it shows that file in the stand-in's window.
+' opens the workbook (or a new one), creates the customization's host items (an add-in's ThisAddIn),
+' runs their entry points, shows an add-in's ribbons, shows the window and on close runs their
+' shutdown. Started under an Office program's name (excel.exe, winword.exe <file>), it shows that
+' file in the stand-in's window.
 Imports System.IO
 Imports System.IO.Packaging
 Imports System.Xml.Linq
@@ -86,12 +87,25 @@ Public Class Anpassung
         einstiege.ForEach(Sub(e) e.Initialize(laufzeit))
         einstiege.ForEach(Sub(e) e.InitializeDataBindings())
         einstiege.ForEach(Sub(e) e.FinishInitialization())
+        ' An add-in shows its designer ribbons and the ribbon XML its CreateRibbonExtensibilityObject gives.
+        Dim zusatz = elemente.OfType(Of Microsoft.Office.Tools.AddIn)().FirstOrDefault()
+        If zusatz IsNot Nothing Then
+            For Each typ In bauteil.GetTypes().Where(Function(t) t.IsSubclassOf(GetType(Microsoft.Office.Tools.Ribbon.OfficeRibbon)) AndAlso Not t.IsAbstract)
+                Dim ribbon = CType(Activator.CreateInstance(typ), Microsoft.Office.Tools.Ribbon.OfficeRibbon)
+                Microsoft.Office.Tools.Ribbon.OfficeRibbon.Geladen.Add(ribbon)
+                Menueband.Zeigen(mappe.Application.Fenster.Befehle, ribbon)
+            Next
+            Dim erweiterung = zusatz.Menueband()
+            If erweiterung IsNot Nothing Then elemente.Add(New Menueband(mappe.Application.Fenster.Befehle, erweiterung, "Microsoft.Excel.Workbook"))
+        End If
         Return elemente
     End Function
 
     ''' <summary>Runs the shutdown of each host item, the last created first.</summary>
     Public Shared Sub Beenden(elemente As List(Of Object))
+        Microsoft.Office.Tools.Ribbon.OfficeRibbon.Geladen.Clear()
         For i = elemente.Count - 1 To 0 Step -1
+            If TypeOf elemente(i) Is Menueband Then Continue For
             Dim einstieg = TryCast(elemente(i), Microsoft.VisualStudio.Tools.Office.IOfficeEntryPoint)
             If einstieg IsNot Nothing Then einstieg.OnShutdown() Else elemente(i).GetType().GetMethod("OnShutdown").Invoke(elemente(i), Nothing)
         Next

@@ -1,6 +1,6 @@
-' Stand-in for the VSTO 3.0 host items (Microsoft.Office.Tools.Excel, Microsoft.Office.Tools.Ribbon):
-' Workbook and Worksheet over the Excel stand-in's objects, with their entry points, and the ribbon
-' collection.
+' Stand-in for the VSTO 3.0 host items (Microsoft.Office.Tools.Excel, Microsoft.Office.Tools):
+' Workbook and Worksheet over the Excel stand-in's objects, and the application add-in, with their
+' entry points.
 Imports System.ComponentModel
 Imports Microsoft.VisualStudio.Tools.Applications.Runtime
 Imports Microsoft.VisualStudio.Tools.Office
@@ -212,14 +212,5 @@ Namespace Microsoft.Office.Tools.Excel
                 Return Blatt.Range(Cell1, Cell2)
             End Get
         End Property
-    End Class
-End Namespace
-
-Namespace Microsoft.Office.Tools.Ribbon
-
-    ''' <summary>The ribbons of a customization (Globals.Ribbons).</summary>
-    Public Class RibbonReadOnlyCollection
-        Public Sub New()
-        End Sub
     End Class
 End Namespace
