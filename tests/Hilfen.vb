@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>
 ''' What the tests share: starting a part's program under Mono, a working folder in which the fixed
@@ -84,6 +85,31 @@ Public Module Hilfen
         Dim benutzer = Path.Combine(cas, "home", ".config", "mono", "security.config")
         File.WriteAllText(benutzer, File.ReadAllText(benutzer).Replace("</CodeGroup>", gruppen & "</CodeGroup>"))
         Return New Dictionary(Of String, String) From {{"MONO_CFG_DIR", cas}, {"HOME", Path.Combine(cas, "home")}}
+    End Function
+
+    ''' <summary>A copy of the built document in a fresh folder, which a test may change and save.</summary>
+    Public Function Kopie(name As String) As String
+        Dim ordner = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(ordner)
+        Dim datei = Path.Combine(ordner, name)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name), datei)
+        Return datei
+    End Function
+
+    ''' <summary>
+    ''' Opens the workbook (Nothing: a new one) in the Excel stand-in's window and loads the
+    ''' customization of the given Globals into it as OfficeHost does; elemente gets the host items.
+    ''' Globals take each host item once a process, so their fields are cleared first.
+    ''' </summary>
+    Public Function InExcel(globals As Type, datei As String, Optional ByRef elemente As List(Of Object) = Nothing) As Excel.Workbook
+        For Each feld In globals.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            feld.SetValue(Nothing, Nothing)
+        Next
+        Dim app As New Excel.Application()
+        Dim mappe = If(datei Is Nothing, app.Workbooks.Add(), app.Workbooks.Open(datei))
+        app.Visible = True
+        elemente = OfficeHost.Anpassung.Laden(mappe, globals.Assembly.Location)
+        Return mappe
     End Function
 
     ''' <summary>Runs the action and confirms each message box it shows; returns their texts.</summary>

@@ -9,18 +9,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class Kreditrechner2005Tests
 
     Private Shared Function Laden() As Excel.Workbook
-        For Each feld In GetType(Globals).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            feld.SetValue(Nothing, Nothing)
-        Next
-        Dim ordner = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(ordner)
-        Dim datei = Path.Combine(ordner, "Kreditrechner2005.xlsx")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Kreditrechner2005.xlsx"), datei)
-        Dim app As New Excel.Application()
-        Dim mappe = app.Workbooks.Open(datei)
-        app.Visible = True
-        OfficeHost.Anpassung.Laden(mappe, GetType(Tabelle1).Assembly.Location)
-        Return mappe
+        Return InExcel(GetType(Globals), Kopie("Kreditrechner2005.xlsx"))
     End Function
 
     <Fact>

@@ -10,17 +10,9 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class KreditrechnerTests
 
     Private Shared Function Laden(ByRef mappe As Excel.Workbook) As List(Of Object)
-        For Each feld In GetType(Globals).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            feld.SetValue(Nothing, Nothing)
-        Next
-        Dim ordner = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(ordner)
-        Dim datei = Path.Combine(ordner, "Kreditrechner.xlsx")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Kreditrechner.xlsx"), datei)
-        Dim app As New Excel.Application()
-        mappe = app.Workbooks.Open(datei)
-        app.Visible = True
-        Return OfficeHost.Anpassung.Laden(mappe, GetType(Tabelle1).Assembly.Location)
+        Dim elemente As List(Of Object) = Nothing
+        mappe = InExcel(GetType(Globals), Kopie("Kreditrechner.xlsx"), elemente)
+        Return elemente
     End Function
 
     Private Shared ReadOnly Property Rechner As usrKreditrechner

@@ -5,22 +5,15 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class VSTOCachedDataBeispielTests
 
     Private Shared Function Laden(datei As String, ByRef meldungen As List(Of String)) As Excel.Workbook
-        For Each feld In GetType(Globals).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            feld.SetValue(Nothing, Nothing)
-        Next
-        Dim app As New Excel.Application()
-        Dim mappe = app.Workbooks.Open(datei)
-        app.Visible = True
-        meldungen = MitMeldungen(Sub() OfficeHost.Anpassung.Laden(mappe, GetType(Tabelle1).Assembly.Location))
+        Dim mappe As Excel.Workbook = Nothing
+        meldungen = MitMeldungen(Sub() mappe = InExcel(GetType(Globals), datei))
         Return mappe
     End Function
 
     <Fact>
     Public Sub ErsterStart_BautDieDatenAufUndZeigtSieInListeUndZellen()
         Dim meldungen As List(Of String) = Nothing
-        Dim datei = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N") & ".xlsx")
-        Directory.CreateDirectory(Path.GetDirectoryName(datei))
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VSTOCachedDataBeispiel.xlsx"), datei)
+        Dim datei = Kopie("VSTOCachedDataBeispiel.xlsx")
 
         Dim mappe = Laden(datei, meldungen)
         Dim wieder As Excel.Workbook = Nothing

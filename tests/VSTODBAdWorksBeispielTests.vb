@@ -9,14 +9,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class VSTODBAdWorksBeispielTests
 
     Private Shared Function Laden() As Excel.Workbook
-        For Each feld In GetType(Globals).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            feld.SetValue(Nothing, Nothing)
-        Next
-        Dim app As New Excel.Application()
-        Dim mappe = app.Workbooks.Open(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VSTODBAdWorksBeispiel.xlsx"))
-        app.Visible = True
-        OfficeHost.Anpassung.Laden(mappe, GetType(Tabelle1).Assembly.Location)
-        Return mappe
+        Return InExcel(GetType(Globals), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VSTODBAdWorksBeispiel.xlsx"))
     End Function
 
     Private Shared ReadOnly Property Auswahl As Rechnungsauswahl

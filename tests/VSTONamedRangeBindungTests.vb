@@ -5,14 +5,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class VSTONamedRangeBindungTests
 
     Private Shared Function Laden(ByRef elemente As List(Of Object)) As Excel.Workbook
-        For Each feld In GetType(Globals).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            feld.SetValue(Nothing, Nothing)
-        Next
-        Dim app As New Excel.Application()
-        Dim mappe = app.Workbooks.Open(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VSTONamedRangeBindung.xlsx"))
-        app.Visible = True
-        elemente = OfficeHost.Anpassung.Laden(mappe, GetType(Tabelle1).Assembly.Location)
-        Return mappe
+        Return InExcel(GetType(Globals), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VSTONamedRangeBindung.xlsx"), elemente)
     End Function
 
     <Fact>

@@ -9,14 +9,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Public Class ribbonZugriffTests
 
     Private Shared Function Laden() As Excel.Workbook
-        For Each feld In GetType(Globals).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            feld.SetValue(Nothing, Nothing)
-        Next
-        Dim app As New Excel.Application()
-        Dim mappe = app.Workbooks.Add()
-        app.Visible = True
-        OfficeHost.Anpassung.Laden(mappe, GetType(RibbonVD).Assembly.Location)
-        Return mappe
+        Return InExcel(GetType(Globals), Nothing)
     End Function
 
     Private Shared Function Knopf(Of T As ToolStripItem)(mappe As Excel.Workbook, name As String) As T

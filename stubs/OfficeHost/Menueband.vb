@@ -10,7 +10,6 @@ Public Class Menueband
     Implements IRibbonUI
 
     Shared ReadOnly Ui As XNamespace = "http://schemas.microsoft.com/office/2006/01/customui"
-    ReadOnly Leiste As ToolStrip
     ReadOnly Erweiterung As Object
     ReadOnly Elemente As New Dictionary(Of String, KeyValuePair(Of XElement, ToolStripItem))
     ReadOnly Ungueltig As New HashSet(Of String)
@@ -58,8 +57,11 @@ Public Class Menueband
     End Function
 
     ''' <summary>Shows the controls of the markup GetCustomUI returns and calls its onLoad.</summary>
-    Public Sub New(leiste As ToolStrip, erweiterung As IRibbonExtensibility, ribbonId As String)
-        Me.Leiste = leiste
+    Public Shared Sub Zeigen(leiste As ToolStrip, erweiterung As IRibbonExtensibility, ribbonId As String)
+        Dim band As New Menueband(leiste, erweiterung, ribbonId)
+    End Sub
+
+    Private Sub New(leiste As ToolStrip, erweiterung As IRibbonExtensibility, ribbonId As String)
         Me.Erweiterung = erweiterung
         Dim markup = XDocument.Parse(erweiterung.GetCustomUI(ribbonId)).Root
         For Each gruppe In markup.Descendants(Ui + "group")

@@ -96,7 +96,7 @@ Public Class Anpassung
                 Menueband.Zeigen(mappe.Application.Fenster.Befehle, ribbon)
             Next
             Dim erweiterung = zusatz.Menueband()
-            If erweiterung IsNot Nothing Then elemente.Add(New Menueband(mappe.Application.Fenster.Befehle, erweiterung, "Microsoft.Excel.Workbook"))
+            If erweiterung IsNot Nothing Then Menueband.Zeigen(mappe.Application.Fenster.Befehle, erweiterung, "Microsoft.Excel.Workbook")
         End If
         Return elemente
     End Function
@@ -105,7 +105,6 @@ Public Class Anpassung
     Public Shared Sub Beenden(elemente As List(Of Object))
         Microsoft.Office.Tools.Ribbon.OfficeRibbon.Geladen.Clear()
         For i = elemente.Count - 1 To 0 Step -1
-            If TypeOf elemente(i) Is Menueband Then Continue For
             Dim einstieg = TryCast(elemente(i), Microsoft.VisualStudio.Tools.Office.IOfficeEntryPoint)
             If einstieg IsNot Nothing Then einstieg.OnShutdown() Else elemente(i).GetType().GetMethod("OnShutdown").Invoke(elemente(i), Nothing)
         Next
