@@ -99,17 +99,70 @@ Public Module Hilfen
     ''' <summary>
     ''' Opens the workbook (Nothing: a new one) in the Excel stand-in's window and loads the
     ''' customization of the given Globals into it as OfficeHost does; elemente gets the host items.
-    ''' Globals take each host item once a process, so their fields are cleared first.
+    ''' Globals take each host item once a process, so their fields are cleared first; vorher prepares
+    ''' the workbook before the customization loads.
     ''' </summary>
-    Public Function InExcel(globals As Type, datei As String, Optional ByRef elemente As List(Of Object) = Nothing) As Excel.Workbook
+    Public Function InExcel(globals As Type, datei As String, Optional ByRef elemente As List(Of Object) = Nothing, Optional vorher As Action(Of Excel.Workbook) = Nothing) As Excel.Workbook
         For Each feld In globals.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
             feld.SetValue(Nothing, Nothing)
         Next
         Dim app As New Excel.Application()
         Dim mappe = If(datei Is Nothing, app.Workbooks.Add(), app.Workbooks.Open(datei))
+        vorher?.Invoke(mappe)
         app.Visible = True
         elemente = OfficeHost.Anpassung.Laden(mappe, globals.Assembly.Location)
         Return mappe
+    End Function
+
+    ''' <summary>
+    ''' Runs the action and answers the windows it opens in turn, a step each: the step gets the window
+    ''' (a form, a message box or a file dialog's form) and closes it.
+    ''' </summary>
+    Public Sub MitDialogen(aktion As Action, ParamArray schritte As Action(Of Form)())
+        Dim vorher = Application.OpenForms.Cast(Of Form)().ToList()
+        Dim gesehen As New HashSet(Of Form)
+        Dim naechster = 0
+        Dim fehler As Exception = Nothing
+        Using zeitgeber As New Timer() With {.Interval = 200}
+            AddHandler zeitgeber.Tick, Sub()
+                                           For Each fenster In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not f.IsDisposed AndAlso f.Visible AndAlso Not vorher.Contains(f)).ToList()
+                                               If naechster >= schritte.Length OrElse Not gesehen.Add(fenster) Then Continue For
+                                               Dim schritt = schritte(naechster)
+                                               naechster += 1
+                                               ' A failing step closes its window, so the action ends and the test reports it.
+                                               fenster.BeginInvoke(Sub()
+                                                                       Try
+                                                                           schritt(fenster)
+                                                                       Catch ex As Exception
+                                                                           fehler = If(fehler, ex)
+                                                                           fenster.Close()
+                                                                       End Try
+                                                                   End Sub)
+                                           Next
+                                       End Sub
+            zeitgeber.Start()
+            aktion()
+        End Using
+        If fehler IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fehler).Throw()
+        Assert.Equal(schritte.Length, naechster)
+    End Sub
+
+    ''' <summary>A step of MitDialogen: keeps a message box's text and confirms it.</summary>
+    Public Function MeldungLesen(texte As List(Of String)) As Action(Of Form)
+        Return Sub(f)
+                   texte.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                   f.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
+    ''' <summary>A step of MitDialogen: chooses the file in Mono's open or save dialog.</summary>
+    Public Function Datei(pfad As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialog = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                   Dim feld = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                   CType(feld("fileNameComboBox"), ComboBox).Text = pfad
+                   CType(feld("openSaveButton"), Button).PerformClick()
+               End Sub
     End Function
 
     ''' <summary>Runs the action and confirms each message box it shows; returns their texts.</summary>

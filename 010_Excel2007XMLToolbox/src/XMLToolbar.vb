@@ -260,7 +260,7 @@ Public Class XMLToolbar
     ''' this nested export does not raise BeforeXmlExport again. The map's own validation setting is
     ''' restored right after, and only a validation failure cancels the export that Excel started.
     ''' </summary>
-    Private Sub wb_BeforeXmlExport(ByVal Map As XmlMap, ByVal Url As String, ByRef Cancel As Boolean)
+    Private Sub wb_BeforeXmlExport(ByVal Map As XmlMap, ByVal Url As String, ByRef Cancel As Boolean) Handles wbActive.BeforeXmlExport
         Dim returnCode As XlXmlExportResult
         If blnCheckDataForExport = True Then
             Dim xmlError As String = ""
@@ -295,7 +295,7 @@ Public Class XMLToolbar
     ''' validation error or warning sets blnInvalidImportData through the settings handler, and that
     ''' becomes Cancel. A load or read exception leaves Cancel untouched.
     ''' </summary>
-    Private Sub wbActive_BeforeXmlImport(ByVal Map As XmlMap, ByVal Url As String, ByVal IsRefresh As Boolean, ByRef Cancel As Boolean)
+    Private Sub wbActive_BeforeXmlImport(ByVal Map As XmlMap, ByVal Url As String, ByVal IsRefresh As Boolean, ByRef Cancel As Boolean) Handles wbActive.BeforeXmlImport
         If blnCheckDataForImport = True Then
             Try
                 Dim xmlDoc As New XmlDocument

@@ -1,8 +1,11 @@
-' Stand-in for Microsoft.Office.Interop.Excel: the tables (ListObjects) of a sheet, NPOI's XSSFTable.
+' Stand-in for Microsoft.Office.Interop.Excel: the tables (ListObjects) of a sheet, NPOI's XSSFTable,
+' with their columns and the XML map they are mapped to.
 Imports NPOI.SS.Util
 Imports NPOI.XSSF.UserModel
 
 Public Class ListObjects
+    Implements IEnumerable
+
     ReadOnly Blatt As Worksheet
 
     Friend Sub New(blatt As Worksheet)
@@ -27,6 +30,25 @@ Public Class ListObjects
             Return Tabellen.Count
         End Get
     End Property
+
+    ''' <summary>A new table over the range, its header row holding the column names.</summary>
+    Friend Function Anlegen(bereich As Range, namen As IList(Of String)) As ListObject
+        For s = 0 To namen.Count - 1
+            bereich.Cells(1, s + 1).Value = namen(s)
+        Next
+        Dim tabelle = CType(Blatt.Blatt, XSSFSheet).CreateTable()
+        tabelle.Name = "Tabelle" & Blatt.Parent.Worksheets.Cast(Of Worksheet)().Sum(Function(b) b.ListObjects.Count)
+        tabelle.DisplayName = tabelle.Name
+        tabelle.GetCTTable().tableColumns = New NPOI.OpenXmlFormats.Spreadsheet.CT_TableColumns() With {.count = CUInt(namen.Count),
+            .tableColumn = namen.Select(Function(n, i) New NPOI.OpenXmlFormats.Spreadsheet.CT_TableColumn() With {.id = CUInt(i + 1), .name = n}).ToList()}
+        Dim neu As New ListObject(Blatt, tabelle)
+        neu.Resize(bereich)
+        Return neu
+    End Function
+
+    Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+        Return Tabellen.Select(Function(t) New ListObject(Blatt, t)).ToList().GetEnumerator()
+    End Function
 End Class
 
 Public Class ListObject
@@ -44,9 +66,29 @@ Public Class ListObject
         End Get
     End Property
 
+    Public ReadOnly Property DisplayName As String
+        Get
+            Return Tabelle.DisplayName
+        End Get
+    End Property
+
     Public ReadOnly Property Range As Range
         Get
             Return New Range(Blatt, Tabelle.StartRowIndex, Tabelle.StartColIndex, Tabelle.EndRowIndex, Tabelle.EndColIndex)
+        End Get
+    End Property
+
+    ''' <summary>The XML map the table's columns are mapped to; Nothing for a table without one.</summary>
+    Public ReadOnly Property XmlMap As XmlMap
+        Get
+            Return Blatt.Parent.XmlMaps.Liste.FirstOrDefault(Function(k) k.Zuordnungen.Any(Function(z) z.Tabelle Is Tabelle))
+        End Get
+    End Property
+
+    Public ReadOnly Property ListColumns As IEnumerable
+        Get
+            Return Enumerable.Range(Tabelle.StartColIndex, Tabelle.EndColIndex - Tabelle.StartColIndex + 1).
+                Select(Function(s) New ListColumn(New Range(Blatt, Tabelle.StartRowIndex, s, Tabelle.EndRowIndex, s))).ToList()
         End Get
     End Property
 
@@ -149,6 +191,21 @@ Public Class ListRow
         Get
             Dim tabelle = Liste.Range
             Return New Range(tabelle.Worksheet, tabelle.Zeile1 + Index, tabelle.Spalte1, tabelle.Zeile1 + Index, tabelle.Spalte2)
+        End Get
+    End Property
+End Class
+
+Public Class ListColumn
+    ''' <summary>The column's cells, its header first.</summary>
+    Public ReadOnly Property Range As Range
+
+    Friend Sub New(range As Range)
+        Me.Range = range
+    End Sub
+
+    Public ReadOnly Property XPath As XPath
+        Get
+            Return Range.XPath
         End Get
     End Property
 End Class

@@ -91,9 +91,14 @@ Public Class Range
         Return CBool(wert)
     End Function
 
-    ''' <summary>The value: a single cell's, or a two-dimensional array (from 1) for several cells.</summary>
+    ''' <summary>
+    ''' The value: a single cell's, or a two-dimensional array (from 1) for several cells; with
+    ''' xlRangeValueXMLSpreadsheet the cells as XML Spreadsheet 2003.
+    ''' </summary>
     Public Property Value(Optional RangeValueDataType As Object = Nothing) As Object
         Get
+            If RangeValueDataType IsNot Nothing AndAlso Not TypeOf RangeValueDataType Is Global.System.Reflection.Missing AndAlso
+                CInt(RangeValueDataType) = XlRangeValueDataType.xlRangeValueXMLSpreadsheet Then Return Tabelle2003.Schreiben({Me})
             Return Lesen(True)
         End Get
         Set(wert As Object)
@@ -131,6 +136,13 @@ Public Class Range
                 Schreiben(wert)
             End If
         End Set
+    End Property
+
+    ''' <summary>The XML mapping of the range's first cell.</summary>
+    Public ReadOnly Property XPath As XPath
+        Get
+            Return New XPath(New Range(Worksheet, Zeile1, Spalte1, Zeile1, Spalte1))
+        End Get
     End Property
 
     ''' <summary>The text the cell shows.</summary>

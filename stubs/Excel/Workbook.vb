@@ -1,5 +1,10 @@
-' Stand-in for Microsoft.Office.Interop.Excel: workbooks, their sheets and names, held by NPOI.
+' Stand-in for Microsoft.Office.Interop.Excel: workbooks, their sheets and names, held by NPOI, with
+' their custom document properties and custom XML parts; OpenXML opens XML files in Excel's modes.
 Imports System.IO
+Imports System.Runtime.InteropServices
+Imports System.Text.RegularExpressions
+Imports System.Xml.Linq
+Imports Microsoft.Office.Core
 Imports NPOI.SS.UserModel
 Imports NPOI.SS.Util
 Imports NPOI.XSSF.UserModel
@@ -30,9 +35,82 @@ Public Class Workbooks
         Return Aufnehmen(New Workbook(App, New XSSFWorkbook(New MemoryStream(File.ReadAllBytes(voll))), voll))
     End Function
 
+    ''' <summary>
+    ''' Opens an XML file: an XML Spreadsheet 2003 file as a workbook; other XML as a table mapped to
+    ''' its inferred schema (xlXmlLoadImportToList), as flat rows under their paths (xlXmlLoadOpenXml),
+    ''' or as the map alone (xlXmlLoadMapXml); xlXmlLoadPromptUser asks which. Style sheets are not
+    ''' applied: asked for, the open fails.
+    ''' </summary>
+    Public Function OpenXML(Filename As String, Optional Stylesheets As Object = Nothing, Optional LoadOption As Object = Nothing) As Workbook
+        Dim dokument = XDocument.Load(Filename)
+        If Tabelle2003.IstTabelle(dokument) Then Return Aufnehmen(Tabelle2003.Lesen(App, dokument))
+        If Stylesheets IsNot Nothing AndAlso Not TypeOf Stylesheets Is Global.System.Reflection.Missing Then
+            Throw New COMException("Style sheets are not applied: " & Filename)
+        End If
+        Dim modus = If(LoadOption Is Nothing OrElse TypeOf LoadOption Is Global.System.Reflection.Missing, XlXmlLoadOption.xlXmlLoadPromptUser, CType(LoadOption, XlXmlLoadOption))
+        If modus = XlXmlLoadOption.xlXmlLoadPromptUser Then
+            Using frage As New XmlOeffnenDialog()
+                If frage.ShowDialog() <> DialogResult.OK Then Return Nothing
+                modus = frage.Modus
+            End Using
+        End If
+        Dim mappe = Add()
+        If modus = XlXmlLoadOption.xlXmlLoadOpenXml Then
+            Dim blatt = mappe.Worksheets(1)
+            Dim zeilenPfad = Wiederholt(dokument.Root)
+            Dim zeilen = dokument.Root.DescendantsAndSelf().Where(Function(e) Pfad(e) = zeilenPfad).ToList()
+            Dim spalten = zeilen.SelectMany(AddressOf Blaetter).Select(Function(b) b.Key).Distinct().ToList()
+            For s = 0 To spalten.Count - 1
+                blatt.Cells(1, s + 1).Value = zeilenPfad & "/" & spalten(s)
+            Next
+            For z = 0 To zeilen.Count - 1
+                For Each blattwert In Blaetter(zeilen(z))
+                    blatt.Cells(z + 2, spalten.IndexOf(blattwert.Key) + 1).Value = blattwert.Value
+                Next
+            Next
+            Return mappe
+        End If
+        Dim karte = mappe.XmlMaps.Add(File.ReadAllText(Filename))
+        If modus = XlXmlLoadOption.xlXmlLoadImportToList Then
+            Dim blatt = mappe.Worksheets(1)
+            Dim zeilenPfad = Wiederholt(dokument.Root)
+            Dim zeile = dokument.Root.DescendantsAndSelf().First(Function(e) Pfad(e) = zeilenPfad)
+            Dim spalten = Blaetter(zeile).Select(Function(b) b.Key).ToList()
+            Dim schritt = Function(e As XElement) If(e.Name.NamespaceName = "", "", karte.RootElementNamespace.Prefix & ":") & e.Name.LocalName
+            Dim xpath = "/" & String.Join("/", zeile.AncestorsAndSelf().Reverse().Select(schritt))
+            blatt.ListObjects.Anlegen(blatt.Range(blatt.Cells(1, 1), blatt.Cells(2, spalten.Count)), spalten.Select(Function(s) s.Split("/"c).Last().TrimStart("@"c)).ToList())
+            For s = 0 To spalten.Count - 1
+                Dim relativ = String.Join("/", spalten(s).Split("/"c).Select(Function(t) If(t.StartsWith("@") OrElse karte.RootElementNamespace.Prefix = "", t, karte.RootElementNamespace.Prefix & ":" & t)))
+                blatt.Cells(1, s + 1).XPath.SetValue(karte, xpath & "/" & relativ)
+            Next
+            karte.Import(Filename)
+        End If
+        Return mappe
+    End Function
+
+    Private Shared Function Pfad(e As XElement) As String
+        Return "/" & String.Join("/", e.AncestorsAndSelf().Reverse().Select(Function(a) a.Name.LocalName))
+    End Function
+
+    ''' <summary>The path of the first element that repeats under its parent; the root's if none does.</summary>
+    Private Shared Function Wiederholt(wurzel As XElement) As String
+        Dim erstes = wurzel.Descendants().FirstOrDefault(Function(e) e.Parent.Elements(e.Name).Count() > 1)
+        Return Pfad(If(erstes, wurzel))
+    End Function
+
+    ''' <summary>The values below an element (attributes and elements without elements), by their relative paths.</summary>
+    Private Shared Function Blaetter(element As XElement) As IEnumerable(Of KeyValuePair(Of String, String))
+        Dim relativ = Function(e As XElement) String.Join("/", e.AncestorsAndSelf().TakeWhile(Function(a) a IsNot element.Parent).Reverse().Skip(1).Select(Function(a) a.Name.LocalName))
+        Dim verbinden = Function(a As String, b As String) If(a = "", b, a & "/" & b)
+        Return element.DescendantsAndSelf().SelectMany(Function(e) e.Attributes().Where(Function(a) Not a.IsNamespaceDeclaration).
+                   Select(Function(a) New KeyValuePair(Of String, String)(verbinden(relativ(e), "@" & a.Name.LocalName), a.Value)).
+                   Concat(If(e.HasElements OrElse e Is element AndAlso e.HasAttributes AndAlso e.Value = "", {}, {New KeyValuePair(Of String, String)(relativ(e), e.Value)})))
+    End Function
+
     Private Function Aufnehmen(mappe As Workbook) As Workbook
         Liste.Add(mappe)
         Aktiv = mappe
+        If App.Visible Then App.Fenster.Anzeigen()
         Return mappe
     End Function
 
@@ -68,8 +146,16 @@ Public Class Workbook
     Private ReadOnly Blaetter As New Dictionary(Of ISheet, Worksheet)
     Friend AktivesBlatt As Worksheet
 
+    Private Format As XlFileFormat = XlFileFormat.xlOpenXMLWorkbook
+
     ''' <summary>Raised before the workbook is saved; Cancel stops the save.</summary>
     Public Event BeforeSave(SaveAsUI As Boolean, ByRef Cancel As Boolean)
+    ''' <summary>Raised before XML data of a map is exported or imported (when events are enabled); Cancel stops it.</summary>
+    Public Event BeforeXmlExport(Map As XmlMap, Url As String, ByRef Cancel As Boolean)
+    Public Event BeforeXmlImport(Map As XmlMap, Url As String, IsRefresh As Boolean, ByRef Cancel As Boolean)
+
+    Public ReadOnly Property CustomXMLParts As New CustomXMLParts()
+    Private ReadOnly Eigenschaften As New DocumentProperties()
 
     ''' <summary>The stand-in's own store for the VSTO data cache, saved as a part of the package.</summary>
     Public Property DatenCache As String
@@ -86,8 +172,35 @@ Public Class Workbook
                 DatenCache = leser.ReadToEnd()
             End Using
         End If
+        For Each teil In mappe.Package.GetParts().Where(Function(t) Regex.IsMatch(t.PartName.Name, "^/customXml/item\d+\.xml$", RegexOptions.IgnoreCase)).OrderBy(Function(t) t.PartName.Name)
+            Using leser As New StreamReader(teil.GetInputStream())
+                CustomXMLParts.Add(leser.ReadToEnd())
+            End Using
+        Next
+        For Each eigenschaft In mappe.GetProperties().CustomProperties.GetUnderlyingProperties().GetPropertyList()
+            Eigenschaften.Add(eigenschaft.name, False, If(TypeOf eigenschaft.Item Is String, MsoDocProperties.msoPropertyTypeString, MsoDocProperties.msoPropertyTypeNumber), eigenschaft.Item)
+        Next
         AktivesBlatt = Blatt(mappe.GetSheetAt(mappe.ActiveSheetIndex))
         Neuberechnen()
+    End Sub
+
+    ''' <summary>The custom document properties (Office's DocumentProperties).</summary>
+    Public ReadOnly Property CustomDocumentProperties As Object
+        Get
+            Return Eigenschaften
+        End Get
+    End Property
+
+    Friend Sub VorExport(karte As XmlMap, url As String)
+        Dim abbrechen = False
+        If Application.EnableEvents Then RaiseEvent BeforeXmlExport(karte, url, abbrechen)
+        If abbrechen Then Throw New COMException("The XML export was cancelled.")
+    End Sub
+
+    Friend Sub VorImport(karte As XmlMap, url As String, erneut As Boolean)
+        Dim abbrechen = False
+        If Application.EnableEvents Then RaiseEvent BeforeXmlImport(karte, url, erneut, abbrechen)
+        If abbrechen Then Throw New COMException("The XML import was cancelled.")
     End Sub
 
     Friend Function Blatt(sheet As ISheet) As Worksheet
@@ -143,13 +256,35 @@ Public Class Workbook
 
     Public Sub Save()
         If Datei Is Nothing Then Throw New InvalidOperationException("The workbook has no file name yet: use SaveAs.")
-        SaveAs(Datei)
+        SaveAs(Datei, Format)
     End Sub
 
-    Public Sub SaveAs(Filename As Object)
+    ''' <summary>Saves as a workbook, or as XML Spreadsheet 2003 (xlXMLSpreadsheet: the cells only).</summary>
+    Public Sub SaveAs(Filename As Object, Optional FileFormat As Object = Nothing)
         Dim abbrechen = False
         RaiseEvent BeforeSave(False, abbrechen)
         If abbrechen Then Return
+        Datei = Global.System.IO.Path.GetFullPath(CStr(Filename))
+        If FileFormat IsNot Nothing AndAlso Not TypeOf FileFormat Is Global.System.Reflection.Missing Then Format = CType(FileFormat, XlFileFormat)
+        If Format = XlFileFormat.xlXMLSpreadsheet Then
+            File.WriteAllText(Datei, Tabelle2003.Schreiben(Worksheets.Cast(Of Worksheet)().Select(Function(b) b.Genutzt)))
+            Return
+        End If
+        For Each teil In Mappe.Package.GetParts().Where(Function(t) Regex.IsMatch(t.PartName.Name, "^/customXml/item\d+\.xml$", RegexOptions.IgnoreCase)).ToList()
+            Mappe.Package.RemovePart(teil.PartName)
+        Next
+        Dim nummer = 0
+        For Each teil As CustomXMLPart In CustomXMLParts
+            nummer += 1
+            Using schreiber As New StreamWriter(Mappe.Package.CreatePart(PackagingUriHelper.CreatePartName("/customXml/item" & nummer & ".xml"), "application/xml").GetOutputStream())
+                schreiber.Write(teil.XML)
+            End Using
+        Next
+        Dim liste = Mappe.GetProperties().CustomProperties.GetUnderlyingProperties().GetPropertyList()
+        liste.Clear()
+        For Each eigenschaft As DocumentProperty In Eigenschaften
+            Mappe.GetProperties().CustomProperties.AddProperty(eigenschaft.Name, Convert.ToString(eigenschaft.Value, Globalization.CultureInfo.InvariantCulture))
+        Next
         If Mappe.Package.ContainPart(CacheTeil) Then Mappe.Package.RemovePart(CacheTeil)
         If Not String.IsNullOrEmpty(DatenCache) Then
             Dim teil = Mappe.Package.CreatePart(CacheTeil, "application/xml")
@@ -157,10 +292,14 @@ Public Class Workbook
                 schreiber.Write(DatenCache)
             End Using
         End If
-        Datei = Global.System.IO.Path.GetFullPath(CStr(Filename))
         Dim puffer As New MemoryStream()
         Mappe.Write(puffer, True)
         File.WriteAllBytes(Datei, puffer.ToArray())
+    End Sub
+
+    ''' <summary>Writes the data of the map to an XML file.</summary>
+    Public Sub SaveAsXMLData(Filename As String, Map As XmlMap)
+        Map.Export(Filename, True)
     End Sub
 
     Public Sub Close(Optional SaveChanges As Object = Nothing)
