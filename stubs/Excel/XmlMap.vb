@@ -364,12 +364,6 @@ Public Class XmlSchemas
             Return New XmlSchema(Text)
         End Get
     End Property
-
-    Public ReadOnly Property Count As Integer
-        Get
-            Return 1
-        End Get
-    End Property
 End Class
 
 Public Class XmlSchema
@@ -386,12 +380,6 @@ Public Class XmlDataBinding
     Friend Sub New(karte As XmlMap)
         Me.Karte = karte
     End Sub
-
-    Public ReadOnly Property SourceUrl As String
-        Get
-            Return Karte.Quelle
-        End Get
-    End Property
 
     ''' <summary>Imports the last imported file again.</summary>
     Public Function Refresh() As XlXmlImportResult
@@ -411,8 +399,6 @@ Public Class WorkbookConnection
 End Class
 
 Public Class Ranges
-    Implements IEnumerable
-
     ReadOnly Bereiche As List(Of Range)
 
     Friend Sub New(bereiche As List(Of Range))
@@ -430,10 +416,6 @@ Public Class Ranges
             Return Bereiche.Count
         End Get
     End Property
-
-    Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-        Return Bereiche.GetEnumerator()
-    End Function
 End Class
 
 ''' <summary>The XPath of a cell: the map and path it is mapped to, if any.</summary>

@@ -34,12 +34,6 @@ Public Class DocumentProperties
         End Get
     End Property
 
-    Public ReadOnly Property Count As Integer
-        Get
-            Return Liste.Count
-        End Get
-    End Property
-
     Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
         Return Liste.ToList().GetEnumerator()
     End Function
