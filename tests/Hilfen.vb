@@ -1,5 +1,6 @@
 Imports System.Windows.Forms
 Imports Excel = Microsoft.Office.Interop.Excel
+Imports Word = Microsoft.Office.Interop.Word
 
 ''' <summary>
 ''' What the tests share: starting a part's program under Mono, a working folder in which the fixed
@@ -103,15 +104,32 @@ Public Module Hilfen
     ''' the workbook before the customization loads.
     ''' </summary>
     Public Function InExcel(globals As Type, datei As String, Optional ByRef elemente As List(Of Object) = Nothing, Optional vorher As Action(Of Excel.Workbook) = Nothing) As Excel.Workbook
-        For Each feld In globals.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            feld.SetValue(Nothing, Nothing)
-        Next
+        Zuruecksetzen(globals)
         Dim app As New Excel.Application()
         Dim mappe = If(datei Is Nothing, app.Workbooks.Add(), app.Workbooks.Open(datei))
         vorher?.Invoke(mappe)
         app.Visible = True
         elemente = OfficeHost.Anpassung.Laden(mappe, globals.Assembly.Location)
         Return mappe
+    End Function
+
+    Private Sub Zuruecksetzen(globals As Type)
+        For Each feld In globals.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            feld.SetValue(Nothing, Nothing)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens the document (Nothing: a new one) in the Word stand-in's window and loads the add-in of
+    ''' the given Globals into it as OfficeHost does; elemente gets the host items.
+    ''' </summary>
+    Public Function InWord(globals As Type, datei As String, Optional ByRef elemente As List(Of Object) = Nothing) As Word.Application
+        Zuruecksetzen(globals)
+        Dim app As New Word.Application()
+        If datei Is Nothing Then app.Documents.Add() Else app.Documents.Open(datei)
+        app.Visible = True
+        elemente = OfficeHost.Anpassung.Laden(app, globals.Assembly.Location)
+        Return app
     End Function
 
     ''' <summary>
@@ -162,6 +180,16 @@ Public Module Hilfen
                    Dim feld = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
                    CType(feld("fileNameComboBox"), ComboBox).Text = pfad
                    CType(feld("openSaveButton"), Button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>A step of MitDialogen: chooses the folder in Mono's folder dialog.</summary>
+    Public Function Ordner(pfad As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialog = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                   Dim feld = Function(name As String) GetType(FolderBrowserDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   feld("selectedPath").SetValue(dialog, pfad)
+                   CType(feld("okButton").GetValue(dialog), Button).PerformClick()
                End Sub
     End Function
 

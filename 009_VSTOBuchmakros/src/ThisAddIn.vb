@@ -150,6 +150,21 @@ Partial Public NotInheritable Class ThisAddIn
     End Sub
 
     ''' <summary>
+    ''' The "Buchmakros" button on the menu bar; held here so that its Click stays joined.
+    ''' </summary>
+    Private BuchmakroButton As Microsoft.Office.Core.CommandBarButton
+
+    Private Sub ThisAddIn_Startup(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Startup
+        Dim BuchmakroBar As Microsoft.Office.Core.CommandBar = Me.Application.CommandBars.Item("Menu Bar")
+
+        BuchmakroButton = BuchmakroBar.Controls.Add(Microsoft.Office.Core.MsoControlType.msoControlButton, , , , True)
+        BuchmakroButton.Caption = "Buchmakros"
+        ' Shutdown finds the button by this tag to remove it.
+        BuchmakroButton.Tag = "Buchmakros"
+        AddHandler BuchmakroButton.Click, AddressOf ShowBuchMakroForm
+    End Sub
+
+    ''' <summary>
     ''' The parameter list matches a CommandBarButton Click handler, and CancelDefault is left
     ''' unchanged.
     ''' </summary>

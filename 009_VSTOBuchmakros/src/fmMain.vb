@@ -70,6 +70,36 @@ Public Class fmMain
     End Try
   End Sub
 
+  ''' <summary>
+  ''' Writes the paths of the selected document's linked pictures, one a line, to the list file that
+  ''' bnBilderKopieren_Click reads; a path below the source folder is written relative to it.
+  ''' </summary>
+  Private Sub bnBildPfadeInTextdatei_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnBildPfadeInTextdatei.Click
+    Dim Pfad As String
+    Dim i As Integer
+
+    If liAktiveDokumente.SelectedIndex < 0 Then
+      MessageBox.Show("Kein Dokument in der Liste selektiert!")
+      Exit Sub
+    End If
+    BildDateiPfad = "C:\Bildliste_" & IO.Path.GetFileName(liAktiveDokumente.Text) & ".txt"
+
+    Using Sw As New IO.StreamWriter(BildDateiPfad)
+      For Each Bild As Microsoft.Office.Interop.Word.InlineShape In mWdApp.Documents(liAktiveDokumente.SelectedIndex + 1).InlineShapes
+        If Bild.LinkFormat IsNot Nothing Then
+          Pfad = Bild.LinkFormat.SourceFullName
+          If Pfad.StartsWith(tbQuellverzeichnis.Text.TrimEnd("\"c) & "\", StringComparison.OrdinalIgnoreCase) Then
+            Pfad = Pfad.Substring(tbQuellverzeichnis.Text.TrimEnd("\"c).Length + 1)
+          End If
+          Sw.WriteLine(Pfad)
+          i += 1
+        End If
+      Next
+    End Using
+    liStatus.Items.Clear()
+    liStatus.Items.Add(CStr(i) & " Bildpfade wurden in " & BildDateiPfad & " geschrieben.")
+  End Sub
+
   Private Sub bnQuellverzeichnisAuswahl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnQuellverzeichnisAuswahl.Click
     Using dlgFolder As New FolderBrowserDialog
       With dlgFolder

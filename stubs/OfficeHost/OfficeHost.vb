@@ -1,6 +1,7 @@
 ' Stand-in for the Office application that loads document customizations (VSTO 3.0 and 2005):
 '   mono OfficeHost.exe Excel <customization.dll> [<document.xlsx>]
-' opens the workbook (or a new one), creates the customization's host items (an add-in's ThisAddIn),
+'   mono OfficeHost.exe Word <add-in.dll> [<document.docx or .xml>]
+' opens the document (or a new one), creates the customization's host items (an add-in's ThisAddIn),
 ' runs their entry points, shows an add-in's ribbons, shows the window and on close runs their
 ' shutdown. Started under an Office program's name (excel.exe, winword.exe <file>), it shows that
 ' file in the stand-in's window.
@@ -9,6 +10,7 @@ Imports System.IO.Packaging
 Imports System.Xml.Linq
 Imports Microsoft.Office.Core
 Imports Excel = Microsoft.Office.Interop.Excel
+Imports Word = Microsoft.Office.Interop.Word
 
 Module OfficeHost
 
@@ -26,10 +28,18 @@ Module OfficeHost
                 Dim elemente = If(programm = "officehost", Anpassung.Laden(mappe, args(1)), New List(Of Object))
                 Application.Run(app.Fenster)
                 Anpassung.Beenden(elemente)
+            Case "word"
+                Dim app As New Word.Application()
+                If args.Length > 2 Then app.Documents.Open(args(2)) Else app.Documents.Add()
+                app.Visible = True
+                Dim elemente = Anpassung.Laden(app, args(1))
+                Application.Run(app.Fenster)
+                app.Beenden()
+                Anpassung.Beenden(elemente)
             Case "winword"
                 Application.Run(Wordfenster(Datei(args(0))))
             Case Else
-                Console.Error.WriteLine("mono OfficeHost.exe Excel <customization.dll> [<document.xlsx>]")
+                Console.Error.WriteLine("mono OfficeHost.exe Excel|Word <customization.dll> [<document>]")
         End Select
     End Sub
 
@@ -77,7 +87,16 @@ Public Class Anpassung
             Return CType(startup2005.Assembly.GetType("Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit2005").
                 GetMethod("Laden").Invoke(Nothing, {mappe, bauteil}), List(Of Object))
         End If
-        Dim laufzeit As New Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit(mappe)
+        Return Starten(bauteil, New Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit(mappe), mappe.Application.Fenster.Befehle, "Microsoft.Excel.Workbook")
+    End Function
+
+    ''' <summary>Loads a Word add-in as Word does.</summary>
+    Public Shared Function Laden(app As Word.Application, assemblyDatei As String) As List(Of Object)
+        Dim bauteil = Reflection.Assembly.LoadFrom(Path.GetFullPath(assemblyDatei))
+        Return Starten(bauteil, New Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit(app), app.Fenster.Befehle, "Microsoft.Word.Document")
+    End Function
+
+    Private Shared Function Starten(bauteil As Reflection.Assembly, laufzeit As Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit, befehle As ToolStrip, ribbonId As String) As List(Of Object)
         Dim elemente = bauteil.GetTypes().
             Select(Function(t) New With {t, .a = t.GetCustomAttributes(GetType(Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute), False).
                                                     Cast(Of Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute)().FirstOrDefault()}).
@@ -93,10 +112,10 @@ Public Class Anpassung
             For Each typ In bauteil.GetTypes().Where(Function(t) t.IsSubclassOf(GetType(Microsoft.Office.Tools.Ribbon.OfficeRibbon)) AndAlso Not t.IsAbstract)
                 Dim ribbon = CType(Activator.CreateInstance(typ), Microsoft.Office.Tools.Ribbon.OfficeRibbon)
                 Microsoft.Office.Tools.Ribbon.OfficeRibbon.Geladen.Add(ribbon)
-                Menueband.Zeigen(mappe.Application.Fenster.Befehle, ribbon)
+                Menueband.Zeigen(befehle, ribbon)
             Next
             Dim erweiterung = zusatz.Menueband()
-            If erweiterung IsNot Nothing Then Menueband.Zeigen(mappe.Application.Fenster.Befehle, erweiterung, "Microsoft.Excel.Workbook")
+            If erweiterung IsNot Nothing Then Menueband.Zeigen(befehle, erweiterung, ribbonId)
         End If
         Return elemente
     End Function

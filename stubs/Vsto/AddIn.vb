@@ -32,6 +32,13 @@ Namespace Microsoft.Office.Tools
     ''' <summary>The add-in's task panes; created with the add-in, none added here.</summary>
     Public Class CustomTaskPaneCollection
         Inherits Component
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, container As Object, identifier As String)
         End Sub

@@ -1,7 +1,7 @@
 ' Stand-in for the VSTO 3.0 runtime (Microsoft.VisualStudio.Tools.Applications.Runtime and
 ' Microsoft.VisualStudio.Tools.Office): the entry points of a customization, and the runtime that
 ' serves its host items: their Excel objects by cookie and the data cache, which it keeps in the
-' document.
+' document; for a Word add-in, the Word application.
 Imports System.IO
 Imports System.Reflection
 Imports System.Xml.Linq
@@ -18,6 +18,7 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
         Implements IServiceProvider, IHostItemProvider, ICachedDataProvider
 
         Public ReadOnly Property Mappe As Excel.Workbook
+        ReadOnly Word As Global.Microsoft.Office.Interop.Word.Application
         ReadOnly Dokument As New Dictionary(Of String, XElement)
         ReadOnly Zwischengespeichert As New HashSet(Of String)
         ReadOnly Elemente As New List(Of Object)
@@ -34,6 +35,11 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
             AddHandler mappe.BeforeSave, AddressOf Speichern
         End Sub
 
+        ''' <summary>The runtime of a Word add-in: it serves the application alone.</summary>
+        Public Sub New(word As Global.Microsoft.Office.Interop.Word.Application)
+            Me.Word = word
+        End Sub
+
         Public Function GetService(serviceType As Type) As Object Implements IServiceProvider.GetService
             If serviceType.IsInstanceOfType(Me) Then Return Me
             If serviceType Is GetType(Excel.Application) Then Return Mappe.Application
@@ -41,6 +47,7 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
         End Function
 
         Public Function GetHostObject(primaryType As Type, primaryCookie As String) As Object Implements IHostItemProvider.GetHostObject
+            If Word IsNot Nothing Then Return If(primaryType.IsInstanceOfType(Word), Word, Nothing)
             Return Hostobjekte.Suchen(Mappe, primaryType, primaryCookie)
         End Function
 
