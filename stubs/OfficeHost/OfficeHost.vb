@@ -6,8 +6,6 @@
 ' shutdown. Started under an Office program's name (excel.exe, winword.exe <file>), it shows that
 ' file in the stand-in's window.
 Imports System.IO
-Imports System.IO.Packaging
-Imports System.Xml.Linq
 Imports Microsoft.Office.Core
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports Word = Microsoft.Office.Interop.Word
@@ -28,16 +26,15 @@ Module OfficeHost
                 Dim elemente = If(programm = "officehost", Anpassung.Laden(mappe, args(1)), New List(Of Object))
                 Application.Run(app.Fenster)
                 Anpassung.Beenden(elemente)
-            Case "word"
+            Case "word", "winword"
                 Dim app As New Word.Application()
-                If args.Length > 2 Then app.Documents.Open(args(2)) Else app.Documents.Add()
+                Dim dokument = If(programm = "officehost", args.Skip(2), args).Select(AddressOf Datei).FirstOrDefault()
+                If dokument Is Nothing Then app.Documents.Add() Else app.Documents.Open(dokument)
                 app.Visible = True
-                Dim elemente = Anpassung.Laden(app, args(1))
+                Dim elemente = If(programm = "officehost", Anpassung.Laden(app, args(1)), New List(Of Object))
                 Application.Run(app.Fenster)
                 app.Beenden()
                 Anpassung.Beenden(elemente)
-            Case "winword"
-                Application.Run(Wordfenster(Datei(args(0))))
             Case Else
                 Console.Error.WriteLine("mono OfficeHost.exe Excel|Word <customization.dll> [<document>]")
         End Select
@@ -53,21 +50,6 @@ Module OfficeHost
         Dim laufwerk = argument.Substring(0, 2)
         Dim gefunden = Directory.EnumerateFiles(laufwerk, "*", SearchOption.AllDirectories).FirstOrDefault(Function(f) f.Replace("/", "") = argument)
         Return If(gefunden, argument)
-    End Function
-
-    ''' <summary>The text of a Word package, a paragraph a line, in the plain host window.</summary>
-    Private Function Wordfenster(datei As String) As Hostfenster
-        Dim fenster As New Hostfenster("Word - " & Path.GetFileName(datei))
-        Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"
-        Using paket = Package.Open(datei, FileMode.Open, FileAccess.ReadWrite)
-            Dim beziehung = paket.GetRelationshipsByType("http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument").First()
-            Dim teil = paket.GetPart(PackUriHelper.ResolvePartUri(New Uri("/", UriKind.Relative), beziehung.TargetUri))
-            Dim absaetze = XDocument.Load(teil.GetStream(FileMode.Open, FileAccess.Read)).Descendants(w + "p").
-                Select(Function(p) String.Concat(p.Descendants(w + "t").Select(Function(t) t.Value)))
-            fenster.Dokument.Controls.Add(New TextBox() With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill,
-                                                               .ScrollBars = ScrollBars.Both, .Text = String.Join(vbCrLf, absaetze)})
-        End Using
-        Return fenster
     End Function
 End Module
 

@@ -132,6 +132,7 @@ Public Class Document
             RaiseEvent XMLAfterInsert(k, False)
         Next
         Pruefen()
+        If Application.Visible Then Application.Fenster.Zeigen()
     End Sub
 
     ''' <summary>The element and its descendants in the order of the text.</summary>
