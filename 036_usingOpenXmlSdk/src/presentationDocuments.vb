@@ -1,5 +1,5 @@
-Imports Microsoft.Office.DocumentFormat.OpenXml
-Imports Microsoft.Office.DocumentFormat.OpenXml.Packaging
+Imports DocumentFormat.OpenXml
+Imports DocumentFormat.OpenXml.Packaging
 Imports System.IO
 Imports System.Text
 Public Class presentationDocuments

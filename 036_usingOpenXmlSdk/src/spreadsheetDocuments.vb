@@ -1,10 +1,10 @@
 Imports System.Text
 Imports System.Xml
 Imports System.Xml.Linq
-Imports Microsoft.Office.DocumentFormat.OpenXml
-Imports Dso = Microsoft.Office.DocumentFormat.OpenXml
+Imports DocumentFormat.OpenXml
+Imports Dso = DocumentFormat.OpenXml
 Imports System.IO
-Imports Op = Microsoft.Office.DocumentFormat.OpenXml.Packaging
+Imports Op = DocumentFormat.OpenXml.Packaging
 
 Public Class spreadsheetDocuments
     Private Sub btnCreateSimpleWb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateSimpleWb.Click

@@ -2,8 +2,8 @@ Imports System.IO
 Imports System.Text
 Imports System.Xml
 
-Imports Microsoft.Office.DocumentFormat.OpenXml
-Imports Microsoft.Office.DocumentFormat.OpenXml.Packaging
+Imports DocumentFormat.OpenXml
+Imports DocumentFormat.OpenXml.Packaging
 
 Imports <xmlns:cp="http://schemas.openxmlformats.org/package/2006/metadata/core-properties">
 Imports <xmlns:ep="urn:ep:dev2007:workshops:openXml">
@@ -333,7 +333,7 @@ Public Class wordprocessingDocuments
     Dim customXmlDocument As XDocument = XDocument.Load("docs\aWorkshop.xml")
 
     ' Add a CustomXmlPart to the Package.
-    Dim customXmlPart As CustomXmlPart = mainPart.AddNewPart(Of CustomXmlPart)()
+    Dim customXmlPart As CustomXmlPart = mainPart.AddNewPart(Of CustomXmlPart)("application/xml", Nothing)
 
     ' and add the xml content from disk
     Using xmlStream As New FileStream("docs\aWorkshop.xml", FileMode.Open)

@@ -43,12 +43,11 @@ Module OfficeHost
     ''' <summary>
     ''' The file an argument names. Mono hands a program started by name its arguments through a
     ''' shell's rules, which drop the backslashes of "c:\dir\file" ("c:dirfile"): such a name is
-    ''' looked up below the drive's folder, the folder separators left out.
+    ''' looked up below the working folder, the folder separators left out.
     ''' </summary>
     Private Function Datei(argument As String) As String
-        If File.Exists(argument) OrElse Not Text.RegularExpressions.Regex.IsMatch(argument, "^[A-Za-z]:[^\\/]") Then Return argument
-        Dim laufwerk = argument.Substring(0, 2)
-        Dim gefunden = Directory.EnumerateFiles(laufwerk, "*", SearchOption.AllDirectories).FirstOrDefault(Function(f) f.Replace("/", "") = argument)
+        If File.Exists(argument) Then Return argument
+        Dim gefunden = Directory.EnumerateFiles(".", "*", SearchOption.AllDirectories).FirstOrDefault(Function(f) f.Substring(2).Replace("/", "").Replace("\", "") = argument)
         Return If(gefunden, argument)
     End Function
 End Module
