@@ -50,7 +50,7 @@ Partial Class Form1
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.bnDiagrammPlatzieren)
-        Me.GroupBox1.Controls.Add(Me.bnBereichInListe)
+        Me.GroupBox3.Controls.Add(Me.bnBereichInListe)
         Me.GroupBox1.Controls.Add(Me.bnLiniendiagrammMitBitmap)
         Me.GroupBox1.Controls.Add(Me.bnLiniendiagrammMarkierungen)
         Me.GroupBox1.Controls.Add(Me.bnLinienDiagramm)
@@ -76,7 +76,7 @@ Partial Class Form1
         'bnBereichInListe
         '
         Me.bnBereichInListe.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.bnBereichInListe.Location = New System.Drawing.Point(473, 241)
+        Me.bnBereichInListe.Location = New System.Drawing.Point(351, 95)
         Me.bnBereichInListe.Name = "bnBereichInListe"
         Me.bnBereichInListe.Size = New System.Drawing.Size(217, 30)
         Me.bnBereichInListe.TabIndex = 16

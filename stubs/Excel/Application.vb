@@ -98,6 +98,30 @@ Public Class Application
         End Get
     End Property
 
+    Public ReadOnly Property Worksheets As Sheets
+        Get
+            Return ActiveWorkbook.Worksheets
+        End Get
+    End Property
+
+    Public ReadOnly Property Charts As Charts
+        Get
+            Return ActiveWorkbook.Charts
+        End Get
+    End Property
+
+    ''' <summary>The ranges as one: its cells are those of each, counted in each (Excel keeps overlapping areas).</summary>
+    Public Function Union(Arg1 As Range, Arg2 As Range) As Range
+        Return New Range(Arg1.Worksheet, Arg1.Zeile1, Arg1.Spalte1, Arg1.Zeile2, Arg1.Spalte2) With {.Teile = {Arg1, Arg2}}
+    End Function
+
+    ''' <summary>The handle of the window.</summary>
+    Public ReadOnly Property Hwnd As Integer
+        Get
+            Return Fenster.Handle.ToInt32()
+        End Get
+    End Property
+
     ''' <summary>The stand-in's window (not shown until Visible is set).</summary>
     Public ReadOnly Property Fenster As Tabellenfenster
         Get
@@ -112,8 +136,18 @@ Public Class Application
         End Get
         Set(value As Boolean)
             Fenster.Visible = value
+            If value AndAlso Threading.Thread.CurrentThread.ManagedThreadId = 1 AndAlso Not Global.System.Windows.Forms.Application.MessageLoop AndAlso Not Bleibt Then
+                ' Excel outlives the program that made it visible without a window loop of its own (a
+                ' console program): when the program ends with the window open, the window stays.
+                Bleibt = True
+                AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                    If Not _Fenster.IsDisposed AndAlso _Fenster.Visible Then Global.System.Windows.Forms.Application.Run(_Fenster)
+                                                                End Sub
+            End If
         End Set
     End Property
+
+    Dim Bleibt As Boolean
 
     Public Sub Quit()
         If _Fenster IsNot Nothing AndAlso Not _Fenster.IsDisposed Then _Fenster.Close()

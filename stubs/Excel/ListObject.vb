@@ -31,6 +31,14 @@ Public Class ListObjects
         End Get
     End Property
 
+    ''' <summary>A table over the range (xlSrcRange), its first row the headers; an empty header cell gets a name.</summary>
+    Public Function Add(Optional SourceType As Object = Nothing, Optional Source As Object = Nothing, Optional LinkSource As Object = Nothing,
+                        Optional XlListObjectHasHeaders As Object = Nothing, Optional Destination As Object = Nothing) As ListObject
+        Dim bereich = CType(Source, Range)
+        Return Anlegen(bereich, Enumerable.Range(1, bereich.Spalte2 - bereich.Spalte1 + 1).
+                       Select(Function(s) If(Convert.ToString(bereich.Cells(1, s).Value2), "") ).Select(Function(n, i) If(n = "", "Spalte" & (i + 1), n)).ToList())
+    End Function
+
     ''' <summary>A new table over the range, its header row holding the column names.</summary>
     Friend Function Anlegen(bereich As Range, namen As IList(Of String)) As ListObject
         For s = 0 To namen.Count - 1
@@ -85,10 +93,18 @@ Public Class ListObject
         End Get
     End Property
 
-    Public ReadOnly Property ListColumns As IEnumerable
+    Public ReadOnly Property ListColumns As ListColumns
         Get
-            Return Enumerable.Range(Tabelle.StartColIndex, Tabelle.EndColIndex - Tabelle.StartColIndex + 1).
-                Select(Function(s) New ListColumn(New Range(Blatt, Tabelle.StartRowIndex, s, Tabelle.EndRowIndex, s))).ToList()
+            Return New ListColumns(Enumerable.Range(Tabelle.StartColIndex, Tabelle.EndColIndex - Tabelle.StartColIndex + 1).
+                Select(Function(s) New ListColumn(Me, Tabelle.GetCTTable().tableColumns.tableColumn(s - Tabelle.StartColIndex), New Range(Blatt, Tabelle.StartRowIndex, s, Tabelle.EndRowIndex, s))).ToList())
+        End Get
+    End Property
+
+    ''' <summary>The row below the table that shows the totals; Nothing without one.</summary>
+    Public ReadOnly Property TotalsRowRange As Range
+        Get
+            If Not ShowTotals Then Return Nothing
+            Return New Range(Blatt, Tabelle.EndRowIndex + 1, Tabelle.StartColIndex, Tabelle.EndRowIndex + 1, Tabelle.EndColIndex)
         End Get
     End Property
 
@@ -195,13 +211,77 @@ Public Class ListRow
     End Property
 End Class
 
+Public Class ListColumns
+    Implements IEnumerable
+
+    ReadOnly Liste As List(Of ListColumn)
+
+    Friend Sub New(spalten As List(Of ListColumn))
+        Liste = spalten
+    End Sub
+
+    ''' <summary>A column by number (from 1) or header.</summary>
+    Default Public ReadOnly Property Item(Index As Object) As ListColumn
+        Get
+            If TypeOf Index Is String Then Return Liste.First(Function(s) s.Name = CStr(Index))
+            Return Liste(CInt(Index) - 1)
+        End Get
+    End Property
+
+    Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+        Return Liste.GetEnumerator()
+    End Function
+End Class
+
 Public Class ListColumn
+    ReadOnly Liste As ListObject
+    ReadOnly Spalte As NPOI.OpenXmlFormats.Spreadsheet.CT_TableColumn
     ''' <summary>The column's cells, its header first.</summary>
     Public ReadOnly Property Range As Range
 
-    Friend Sub New(range As Range)
+    Friend Sub New(liste As ListObject, spalte As NPOI.OpenXmlFormats.Spreadsheet.CT_TableColumn, range As Range)
+        Me.Liste = liste
+        Me.Spalte = spalte
         Me.Range = range
     End Sub
+
+    Public ReadOnly Property Name As String
+        Get
+            Return Spalte.name
+        End Get
+    End Property
+
+    ''' <summary>The column's cell in the totals row.</summary>
+    Public ReadOnly Property Total As Range
+        Get
+            Return Liste.TotalsRowRange.Cells(1, Range.Spalte1 - Liste.Range.Spalte1 + 1)
+        End Get
+    End Property
+
+    ''' <summary>What the totals row shows for the column: SUBTOTAL over its data.</summary>
+    Public Property TotalsCalculation As XlTotalsCalculation
+        Get
+            Select Case Spalte.totalsRowFunction
+                Case NPOI.OpenXmlFormats.Spreadsheet.ST_TotalsRowFunction.sum : Return XlTotalsCalculation.xlTotalsCalculationSum
+                Case NPOI.OpenXmlFormats.Spreadsheet.ST_TotalsRowFunction.average : Return XlTotalsCalculation.xlTotalsCalculationAverage
+                Case Else : Return XlTotalsCalculation.xlTotalsCalculationNone
+            End Select
+        End Get
+        Set(value As XlTotalsCalculation)
+            Dim daten = New Range(Range.Worksheet, Range.Zeile1 + 1, Range.Spalte1, Range.Zeile2, Range.Spalte1).Address(False, False)
+            Select Case value
+                Case XlTotalsCalculation.xlTotalsCalculationSum
+                    Spalte.totalsRowFunction = NPOI.OpenXmlFormats.Spreadsheet.ST_TotalsRowFunction.sum
+                    Total.Formula = "=SUBTOTAL(9," & daten & ")"
+                Case XlTotalsCalculation.xlTotalsCalculationAverage
+                    Spalte.totalsRowFunction = NPOI.OpenXmlFormats.Spreadsheet.ST_TotalsRowFunction.average
+                    Total.Formula = "=SUBTOTAL(1," & daten & ")"
+                Case Else
+                    Spalte.totalsRowFunction = NPOI.OpenXmlFormats.Spreadsheet.ST_TotalsRowFunction.none
+                    Total.Formula = ""
+            End Select
+        End Set
+    End Property
 
     Public ReadOnly Property XPath As XPath
         Get
@@ -209,3 +289,19 @@ Public Class ListColumn
         End Get
     End Property
 End Class
+
+Public Enum XlTotalsCalculation
+    xlTotalsCalculationNone = 0
+    xlTotalsCalculationSum = 1
+    xlTotalsCalculationAverage = 2
+End Enum
+
+Public Enum XlListObjectSourceType
+    xlSrcRange = 1
+End Enum
+
+Public Enum XlYesNoGuess
+    xlGuess = 0
+    xlYes = 1
+    xlNo = 2
+End Enum

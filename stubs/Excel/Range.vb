@@ -9,6 +9,9 @@ Public Class Range
 
     Public ReadOnly Property Worksheet As Worksheet
     Friend ReadOnly Zeile1, Spalte1, Zeile2, Spalte2 As Integer
+    ''' <summary>The areas of a union (Application.Union); Nothing for one rectangle.</summary>
+    Friend Teile As Range()
+    Dim Gesucht As Object
 
     Friend Sub New(blatt As Worksheet, zeile1 As Integer, spalte1 As Integer, zeile2 As Integer, spalte2 As Integer)
         Worksheet = blatt
@@ -36,8 +39,10 @@ Public Class Range
         End Get
     End Property
 
+    ''' <summary>The number of cells; a union counts each area's, as Excel does.</summary>
     Public ReadOnly Property Count As Integer
         Get
+            If Teile IsNot Nothing Then Return Teile.Sum(Function(t) t.Count)
             Return (Zeile2 - Zeile1 + 1) * (Spalte2 - Spalte1 + 1)
         End Get
     End Property
@@ -60,10 +65,11 @@ Public Class Range
         End Get
     End Property
 
-    ''' <summary>The cell in the given row and column of the range, counted from 1.</summary>
-    Public ReadOnly Property Cells(RowIndex As Object, Optional ColumnIndex As Object = Nothing) As Range
+    ''' <summary>The cell in the given row and column of the range, counted from 1; without either, the range.</summary>
+    Public ReadOnly Property Cells(Optional RowIndex As Object = Nothing, Optional ColumnIndex As Object = Nothing) As Range
         Get
-            Dim z = Zeile1 + CInt(RowIndex) - 1
+            If RowIndex Is Nothing AndAlso ColumnIndex Is Nothing Then Return Me
+            Dim z = Zeile1 + If(RowIndex Is Nothing, 1, CInt(RowIndex)) - 1
             Dim s = Spalte1 + If(ColumnIndex Is Nothing, 1, CInt(ColumnIndex)) - 1
             Return New Range(Worksheet, z, s, z, s)
         End Get
@@ -151,6 +157,77 @@ Public Class Range
             Return New DataFormatter(CultureInfo.CurrentCulture).FormatCellValue(Zelle(Zeile1, Spalte1, False), Worksheet.Parent.Rechner)
         End Get
     End Property
+
+    ''' <summary>The position of the range's top left corner on the sheet, in points.</summary>
+    Public ReadOnly Property Left As Double
+        Get
+            Return Enumerable.Range(0, Spalte1).Sum(Function(sp) Worksheet.Blatt.GetColumnWidthInPixels(sp)) * 0.75
+        End Get
+    End Property
+
+    Public ReadOnly Property Top As Double
+        Get
+            Return Enumerable.Range(0, Zeile1).Sum(Function(z) If(Worksheet.Blatt.GetRow(z)?.HeightInPoints, Worksheet.Blatt.DefaultRowHeightInPoints))
+        End Get
+    End Property
+
+    Public ReadOnly Property Interior As Interior
+        Get
+            Return New Interior(Me)
+        End Get
+    End Property
+
+    Public ReadOnly Property Font As Font
+        Get
+            Return New Font(Me)
+        End Get
+    End Property
+
+    Public Property NumberFormat As Object
+        Get
+            Return Stil().GetDataFormatString()
+        End Get
+        Set(value As Object)
+            Gestalten(Sub(st) st.DataFormat = Worksheet.Parent.Mappe.CreateDataFormat().GetFormat(CStr(value)))
+        End Set
+    End Property
+
+    ''' <summary>The style of the first cell.</summary>
+    Friend Function Stil() As ICellStyle
+        Return Zelle(Zeile1, Spalte1, True).CellStyle
+    End Function
+
+    ''' <summary>Gives each cell a copy of its style, changed.</summary>
+    Friend Sub Gestalten(aendern As Action(Of ICellStyle))
+        For Each einzeln As Range In Me
+            Dim c = Zelle(einzeln.Zeile1, einzeln.Spalte1, True)
+            Dim neu = Worksheet.Parent.Mappe.CreateCellStyle()
+            neu.CloneStyleFrom(c.CellStyle)
+            aendern(neu)
+            c.CellStyle = neu
+        Next
+        Worksheet.Veraendert(Me)
+    End Sub
+
+    ''' <summary>The first cell after After (or after the first cell), going on from the start, whose value is What.</summary>
+    Public Function Find(What As Object, Optional After As Object = Nothing, Optional LookIn As Object = Nothing, Optional LookAt As Object = Nothing,
+                         Optional SearchOrder As Object = Nothing, Optional SearchDirection As Object = Nothing, Optional MatchCase As Object = Nothing,
+                         Optional MatchByte As Object = Nothing, Optional SearchFormat As Object = Nothing) As Range
+        Gesucht = What
+        Dim zellen = Cast(Of Range)().ToList()
+        Dim nach = TryCast(After, Range)
+        Dim start = If(nach Is Nothing, 0, zellen.FindIndex(Function(z) z.Zeile1 = nach.Zeile1 AndAlso z.Spalte1 = nach.Spalte1))
+        For i = 1 To zellen.Count
+            Dim z = zellen((start + i) Mod zellen.Count)
+            Dim w = z.Value2
+            If w IsNot Nothing AndAlso If(TypeOf w Is Double AndAlso IsNumeric(What), CDbl(w) = CDbl(What), String.Equals(CStr(w), CStr(What), StringComparison.OrdinalIgnoreCase)) Then Return z
+        Next
+        Return Nothing
+    End Function
+
+    Public Function FindNext(Optional After As Object = Nothing) As Range
+        Return Find(Gesucht, After)
+    End Function
 
     Public Function [Select]() As Object
         If Worksheet.Parent.AktivesBlatt IsNot Worksheet Then Worksheet.Activate()
@@ -240,6 +317,8 @@ Public Class Range
         c.SetBlank()
         If w Is Nothing OrElse TypeOf w Is DBNull Then
             c.SetBlank()
+        ElseIf TypeOf w Is String AndAlso CStr(w).StartsWith("=") Then
+            c.SetCellFormula(CStr(w).Substring(1))
         ElseIf TypeOf w Is String Then
             c.SetCellValue(CStr(w))
         ElseIf TypeOf w Is Boolean Then
@@ -281,3 +360,71 @@ Public Class Range
         Return zellen.GetEnumerator()
     End Function
 End Class
+
+''' <summary>A fill colour from the palette (ColorIndex); a range's is kept in its cells' style.</summary>
+Public Class Interior
+    ReadOnly Zellen As Range
+    Dim Wert As Object = XlColorIndex.xlColorIndexNone
+
+    Friend Sub New(Optional zellen As Range = Nothing)
+        Me.Zellen = zellen
+    End Sub
+
+    Public Property ColorIndex As Object
+        Get
+            If Zellen Is Nothing Then Return Wert
+            Dim stil = Zellen.Stil()
+            Return If(stil.FillPattern = FillPattern.SolidForeground, stil.FillForegroundColor - 7, CInt(XlColorIndex.xlColorIndexNone))
+        End Get
+        Set(value As Object)
+            If Zellen Is Nothing Then
+                Wert = value
+            Else
+                ' The palette's colour n is NPOI's indexed colour n + 7.
+                Zellen.Gestalten(Sub(st)
+                                     st.FillForegroundColor = CShort(CInt(value) + 7)
+                                     st.FillPattern = FillPattern.SolidForeground
+                                 End Sub)
+            End If
+        End Set
+    End Property
+End Class
+
+''' <summary>A font; a range's boldness is kept in its cells' style.</summary>
+Public Class Font
+    ReadOnly Zellen As Range
+    Dim Fett As Boolean
+    Public Property Size As Object = 11
+    Public Property ColorIndex As Object = XlColorIndex.xlColorIndexAutomatic
+    Public Property Underline As Object = False
+
+    Friend Sub New(Optional zellen As Range = Nothing)
+        Me.Zellen = zellen
+    End Sub
+
+    Public Property Bold As Object
+        Get
+            If Zellen Is Nothing Then Return Fett
+            Return Zellen.Stil().GetFont(Zellen.Worksheet.Parent.Mappe).IsBold
+        End Get
+        Set(value As Object)
+            If Zellen Is Nothing Then
+                Fett = CBool(value)
+            Else
+                Dim schrift = Zellen.Worksheet.Parent.Mappe.CreateFont()
+                schrift.IsBold = CBool(value)
+                Zellen.Gestalten(Sub(st) st.SetFont(schrift))
+            End If
+        End Set
+    End Property
+End Class
+
+Public Enum XlFindLookIn
+    xlFormulas = -4123
+    xlValues = -4163
+End Enum
+
+Public Enum XlSearchDirection
+    xlNext = 1
+    xlPrevious = 2
+End Enum

@@ -8,7 +8,7 @@ Imports NPOI.SS.Util
 Public Class Tabellenfenster
     Inherits Hostfenster
 
-    ReadOnly App As Application
+    Friend ReadOnly App As Application
     ReadOnly Gitter As New DataGridView() With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
                                                  .SelectionMode = DataGridViewSelectionMode.CellSelect, .MultiSelect = False}
     Dim Blatt As Worksheet

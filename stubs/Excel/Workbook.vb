@@ -71,22 +71,60 @@ Public Class Workbooks
             Return mappe
         End If
         Dim karte = mappe.XmlMaps.Add(File.ReadAllText(Filename))
-        If modus = XlXmlLoadOption.xlXmlLoadImportToList Then
-            Dim blatt = mappe.Worksheets(1)
-            Dim zeilenPfad = Wiederholt(dokument.Root)
-            Dim zeile = dokument.Root.DescendantsAndSelf().First(Function(e) Pfad(e) = zeilenPfad)
-            Dim spalten = Blaetter(zeile).Select(Function(b) b.Key).ToList()
-            Dim schritt = Function(e As XElement) If(e.Name.NamespaceName = "", "", karte.RootElementNamespace.Prefix & ":") & e.Name.LocalName
-            Dim xpath = "/" & String.Join("/", zeile.AncestorsAndSelf().Reverse().Select(schritt))
-            blatt.ListObjects.Anlegen(blatt.Range(blatt.Cells(1, 1), blatt.Cells(2, spalten.Count)), spalten.Select(Function(s) s.Split("/"c).Last().TrimStart("@"c)).ToList())
-            For s = 0 To spalten.Count - 1
-                Dim relativ = String.Join("/", spalten(s).Split("/"c).Select(Function(t) If(t.StartsWith("@") OrElse karte.RootElementNamespace.Prefix = "", t, karte.RootElementNamespace.Prefix & ":" & t)))
-                blatt.Cells(1, s + 1).XPath.SetValue(karte, xpath & "/" & relativ)
-            Next
-            karte.Import(Filename)
-        End If
+        If modus = XlXmlLoadOption.xlXmlLoadImportToList Then AlsListe(karte, dokument, mappe.Worksheets(1).Range("A1"), Filename)
         Return mappe
     End Function
+
+    ''' <summary>Imports the XML file as a table from the cell on, its columns mapped to the map.</summary>
+    Friend Shared Sub AlsListe(karte As XmlMap, dokument As XDocument, ziel As Range, Filename As String)
+        Dim zeilenPfad = Wiederholt(dokument.Root)
+        Dim zeile = dokument.Root.DescendantsAndSelf().First(Function(e) Pfad(e) = zeilenPfad)
+        Dim spalten = Blaetter(zeile).Select(Function(b) b.Key).ToList()
+        Dim schritt = Function(e As XElement) If(e.Name.NamespaceName = "", "", karte.RootElementNamespace.Prefix & ":") & e.Name.LocalName
+        Dim xpath = "/" & String.Join("/", zeile.AncestorsAndSelf().Reverse().Select(schritt))
+        ziel.Worksheet.ListObjects.Anlegen(ziel.Worksheet.Range(ziel, ziel.Cells(2, spalten.Count)), spalten.Select(Function(s) s.Split("/"c).Last().TrimStart("@"c)).ToList())
+        For s = 0 To spalten.Count - 1
+            Dim relativ = String.Join("/", spalten(s).Split("/"c).Select(Function(t) If(t.StartsWith("@") OrElse karte.RootElementNamespace.Prefix = "", t, karte.RootElementNamespace.Prefix & ":" & t)))
+            ziel.Cells(1, s + 1).XPath.SetValue(karte, xpath & "/" & relativ)
+        Next
+        karte.Import(Filename)
+    End Sub
+
+    ''' <summary>
+    ''' Opens a text file as a new workbook, a row a line, split at the delimiters chosen (quotes
+    ''' enclose a field). The columns FieldInfo gives as xlTextFormat stay text; the others are taken
+    ''' as typed input.
+    ''' </summary>
+    Public Sub OpenText(Filename As String, Optional Origin As Object = Nothing, Optional StartRow As Object = Nothing, Optional DataType As Object = Nothing,
+                        Optional TextQualifier As Object = Nothing, Optional ConsecutiveDelimiter As Object = Nothing, Optional Tab As Object = Nothing,
+                        Optional Semicolon As Object = Nothing, Optional Comma As Object = Nothing, Optional Space As Object = Nothing,
+                        Optional Other As Object = Nothing, Optional OtherChar As Object = Nothing, Optional FieldInfo As Object = Nothing)
+        Dim ja = Function(o As Object) o IsNot Nothing AndAlso Not TypeOf o Is Global.System.Reflection.Missing AndAlso CBool(o)
+        Dim trenner = {If(ja(Tab), vbTab, Nothing), If(ja(Semicolon), ";", Nothing), If(ja(Comma), ",", Nothing), If(ja(Space), " ", Nothing),
+                       If(ja(Other), CStr(OtherChar), Nothing)}.Where(Function(t) t IsNot Nothing).ToArray()
+        Dim alsText As New HashSet(Of Integer)
+        Dim info = TryCast(FieldInfo, Array)
+        If info IsNot Nothing Then
+            For i = info.GetLowerBound(0) To info.GetUpperBound(0)
+                If CInt(info.GetValue(i, info.GetLowerBound(1) + 1)) = XlColumnDataType.xlTextFormat Then alsText.Add(CInt(info.GetValue(i, info.GetLowerBound(1))))
+            Next
+        End If
+        Dim npoi As New XSSFWorkbook()
+        npoi.CreateSheet(Path.GetFileNameWithoutExtension(Filename))
+        Dim blatt = Aufnehmen(New Workbook(App, npoi, Path.GetFullPath(Filename))).Worksheets(1)
+        Using leser As New Microsoft.VisualBasic.FileIO.TextFieldParser(Filename) With {.Delimiters = trenner, .HasFieldsEnclosedInQuotes = True}
+            Dim z = 0
+            While Not leser.EndOfData
+                z += 1
+                Dim felder = leser.ReadFields()
+                For s = 1 To felder.Length
+                    Dim zelle = blatt.Cells(z, s)
+                    If alsText.Contains(s) Then zelle.Zelle(zelle.Zeile1, zelle.Spalte1, True).SetCellValue(felder(s - 1)) Else zelle.Value = felder(s - 1)
+                Next
+            End While
+        End Using
+        blatt.Veraendert(blatt.Cells)
+    End Sub
 
     Private Shared Function Pfad(e As XElement) As String
         Return "/" & String.Join("/", e.AncestorsAndSelf().Reverse().Select(Function(a) a.Name.LocalName))
@@ -252,6 +290,15 @@ Public Class Workbook
 
     Public ReadOnly Property Names As New Names(Me)
 
+    Public ReadOnly Property Charts As New Charts(Me)
+
+    ''' <summary>Imports the XML file as a table at Destination (or the active sheet's A1), mapped to a map inferred from it.</summary>
+    Public Function XmlImport(Url As String, ImportMap As XmlMap, Optional Overwrite As Object = Nothing, Optional Destination As Object = Nothing) As XlXmlImportResult
+        Dim karte = If(ImportMap, XmlMaps.Add(File.ReadAllText(Url)))
+        Workbooks.AlsListe(karte, XDocument.Load(Url), If(TryCast(Destination, Range), ActiveSheet.Range("A1")), Url)
+        Return XlXmlImportResult.xlXmlImportSuccess
+    End Function
+
     Public ReadOnly Property XmlMaps As New XmlMaps(Me)
 
     Public Sub Save()
@@ -338,10 +385,22 @@ End Class
 
 Public Class Names
     ReadOnly Mappe As Workbook
+    ReadOnly Blatt As Worksheet
 
-    Friend Sub New(mappe As Workbook)
+    ''' <summary>The workbook's names; blatt: those a sheet adds refer to its cells.</summary>
+    Friend Sub New(mappe As Workbook, Optional blatt As Worksheet = Nothing)
         Me.Mappe = mappe
+        Me.Blatt = blatt
     End Sub
+
+    ''' <summary>A name for the cells RefersTo gives ("=$A$1"), on the sheet, or the active one.</summary>
+    Public Function Add(Optional Name As Object = Nothing, Optional RefersTo As Object = Nothing) As Name
+        Dim eintrag = Mappe.Mappe.CreateName()
+        eintrag.NameName = CStr(Name)
+        Dim bezug = CStr(RefersTo).TrimStart("="c)
+        eintrag.RefersToFormula = If(bezug.Contains("!"), bezug, "'" & If(Blatt, Mappe.ActiveSheet).Name & "'!" & bezug)
+        Return New Name(Mappe, eintrag)
+    End Function
 
     Default Public ReadOnly Property Item(Index As Object) As Name
         Get
@@ -387,3 +446,8 @@ Public Class Name
         End Get
     End Property
 End Class
+
+Public Enum XlColumnDataType
+    xlGeneralFormat = 1
+    xlTextFormat = 2
+End Enum

@@ -38,7 +38,7 @@ Public Class Worksheet
     Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
         Get
             Dim erster = Bereich(Cell1)
-            If Cell2 Is Nothing Then Return erster
+            If Cell2 Is Nothing OrElse TypeOf Cell2 Is Global.System.Reflection.Missing Then Return erster
             Dim zweiter = Bereich(Cell2)
             Return New Range(Me, Math.Min(erster.Zeile1, zweiter.Zeile1), Math.Min(erster.Spalte1, zweiter.Spalte1),
                              Math.Max(erster.Zeile2, zweiter.Zeile2), Math.Max(erster.Spalte2, zweiter.Spalte2))
@@ -60,6 +60,29 @@ Public Class Worksheet
     End Property
 
     Public ReadOnly Property ListObjects As New ListObjects(Me)
+
+    ''' <summary>The names it adds refer to this sheet.</summary>
+    Public ReadOnly Property Names As Names
+        Get
+            Return New Names(Parent, Me)
+        End Get
+    End Property
+
+    Friend ReadOnly Diagramme As New List(Of ChartObject)
+    Friend ReadOnly Formen As New List(Of Zeichnung)
+
+    ''' <summary>The sheet's charts, or the one with the index (from 1).</summary>
+    Public Function ChartObjects(Optional Index As Object = Nothing) As Object
+        If Index Is Nothing Then Return New ChartObjects(Me)
+        Return Diagramme(CInt(Index) - 1)
+    End Function
+
+    Public ReadOnly Property Shapes As New Shapes(Me)
+
+    Public Function Pictures(Optional Index As Object = Nothing) As Object
+        If Index Is Nothing Then Return New Pictures(Me)
+        Return Formen.OfType(Of Picture)().ElementAt(CInt(Index) - 1)
+    End Function
 
     ''' <summary>The cells from A1 to the last row and column that hold anything.</summary>
     Friend ReadOnly Property Genutzt As Range
