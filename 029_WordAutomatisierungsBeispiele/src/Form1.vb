@@ -48,15 +48,19 @@ Public Class Form1
     Public Sub ShowMeldung(ByVal Meldung As String)
         Dim n As New NativeWindow
         Dim w As Integer
-        ' FindWindow returns 0 when no window of that class exists.
-        w = FindWindow("OpusApp", Nothing)
+        ' FindWindow returns 0 when no window of that class exists, as where user32 is not to be
+        ' had (Mono on Linux: the entry point is not found).
+        Try
+            w = FindWindow("OpusApp", Nothing)
+        Catch ex As TypeLoadException
+        End Try
         n.AssignHandle(New IntPtr(w))
         MessageBox.Show(Meldung, My.Application.Info.Title)
         n.ReleaseHandle()
     End Sub
 
     Private Sub bnTextmarkeAnlegen_Click(ByVal sender As System.Object, _
-                          ByVal e As System.EventArgs)
+                          ByVal e As System.EventArgs) Handles bnTextmarkeAnlegen.Click
         SetupWord()
         WdApp.ActiveDocument.Bookmarks.Add("Hausmarke", WdApp.Selection.Range)
         ShowMeldung("Anzahl Textmarken: " & WdDoc.Bookmarks.Count)
@@ -81,7 +85,7 @@ Public Class Form1
         WdApp.Selection.Fields.Add(WdApp.Selection.Range, , "=Betrag/119*19")
     End Sub
 
-    Private Sub bnFontDialogAnzeigen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub bnFontDialogAnzeigen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnFontDialogAnzeigen.Click
         With WdApp.Dialogs(Word.WdWordDialog.wdDialogFormatFont)
             .Bold = 1
             .Italic = 1
@@ -157,8 +161,10 @@ Public Class Form1
     Private Sub bnVerknuepfteGrafikenAuflisten_Click(ByVal sender As System.Object, _
                                   ByVal e As System.EventArgs) Handles bnVerknuepfteGrafikenAuflisten.Click
         SetupWord()
+        ' The pictures are taken before the text that holds them is replaced.
+        Dim Bilder = WdDoc.InlineShapes.Cast(Of Word.InlineShape)().ToList()
         WdDoc.Content.Text = "List der verknüpften Bilder"
-        For Each s As Word.InlineShape In WdDoc.InlineShapes
+        For Each s As Word.InlineShape In Bilder
             If s.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture Then
                 With WdDoc.Content
                     .Text &= s.LinkFormat.SourceFullName
@@ -415,7 +421,7 @@ Public Class Form1
         With doc.MailMerge
             ' The select statement is the 13th parameter of OpenDataSource, which is why twelve
             ' commas precede it.
-            .OpenDataSource(sQuellePfad, , , , , , , , , , , , "Select * From TeilnehmerListe.txt")
+            .OpenDataSource(sQuellePfad, , , , , , , , , , , , "Select * From Teilnehmerliste.txt")
             With doc.MailMerge
                 .MainDocumentType = Word.WdMailMergeMainDocType.wdFormLetters
                 ' The merged certificates go into a new document, so the template itself stays
@@ -428,6 +434,28 @@ Public Class Form1
         doc.Close()
         ShowMeldung("Seriendruck abgeschlossen!")
         WdApp.DisplayAlerts = Word.WdAlertLevel.wdAlertsAll
+    End Sub
+
+    ''' <summary> alle Zeilen des aktiven Dokuments hervorheben </summary>
+    Private Sub bnAlleZeilenHervorheben_Click(ByVal sender As System.Object, _
+                        ByVal e As System.EventArgs)
+        SetupWord()
+        ' Every line lies in the document's content, so highlighting the content marks them all.
+        WdDoc.Content.HighlightColorIndex = Word.WdColorIndex.wdYellow
+    End Sub
+
+    ''' <summary> Fußnoten des aktiven Dokuments in ein neues Dokument kopieren </summary>
+    Private Sub bnFussnotenKopieren_Click(ByVal sender As System.Object, _
+                        ByVal e As System.EventArgs)
+        SetupWord()
+        Dim doc As Word.Document
+        doc = WdApp.Documents.Add()
+        doc.Content.Text = "Fußnoten in " & WdDoc.FullName
+        For Each fn As Word.Footnote In WdDoc.Footnotes
+            doc.Content.InsertParagraphAfter()
+            doc.Content.InsertAfter(fn.Index & ": " & fn.Range.Text)
+        Next
+        ShowMeldung("Anzahl kopierter Fußnoten: " & WdDoc.Footnotes.Count)
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As System.Object, _

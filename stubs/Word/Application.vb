@@ -9,6 +9,9 @@ Public Class Application
     Public ReadOnly Property Documents As Documents
     Public ReadOnly Property CommandBars As New Microsoft.Office.Core.CommandBars()
     Public ReadOnly Property Selection As Selection
+    Public ReadOnly Property KeyBindings As New KeyBindings()
+    Public Property ScreenUpdating As Boolean = True
+    Public Property DisplayAlerts As WdAlertLevel = WdAlertLevel.wdAlertsAll
     Private _Fenster As Textfenster
 
     Public Event DocumentChange()
@@ -50,7 +53,12 @@ Public Class Application
         End Get
         Set(value As Boolean)
             Fenster.Visible = value
-            If value Then Fenster.Zeigen()
+            If value Then
+                Fenster.Zeigen()
+                ' Word comes to the front, so what is typed goes to its text.
+                Fenster.Activate()
+                Fenster.Textfeld.Focus()
+            End If
         End Set
     End Property
 
@@ -66,8 +74,7 @@ Public Class Application
 
     ''' <summary>Another document is active: the selection goes to its start, the window shows it.</summary>
     Friend Sub Gewechselt()
-        Selection.Start = 0
-        Selection.Ende = 0
+        If Documents.Aktiv IsNot Nothing Then Selection.Setzen(Documents.Aktiv, 0, 0)
         RaiseEvent DocumentChange()
         If Visible Then Fenster.Zeigen()
     End Sub
@@ -76,8 +83,7 @@ Public Class Application
     Friend Sub Auswaehlen(bereich As Range)
         If bereich.Dokument IsNot Documents.Aktiv Then bereich.Dokument.Activate()
         Dim alt = Selection.Range.XMLParentNode
-        Selection.Start = bereich.Start
-        Selection.Ende = bereich.End
+        Selection.Setzen(bereich.Dokument, bereich.Start, bereich.End)
         Dim neu = Selection.Range.XMLParentNode
         If alt IsNot neu Then RaiseEvent XMLSelectionChange(Selection, alt, neu, 0)
         If Visible Then Fenster.Markieren()
@@ -120,6 +126,20 @@ Public Class Documents
         Return doc
     End Function
 
+    Friend Sub Schliessen(doc As Document)
+        Liste.Remove(doc)
+        If Aktiv Is doc Then
+            Aktiv = Liste.LastOrDefault()
+            If Aktiv IsNot Nothing Then Aktiv.Activate()
+        End If
+    End Sub
+
+    Public ReadOnly Property Count As Integer
+        Get
+            Return Liste.Count
+        End Get
+    End Property
+
     Default Public ReadOnly Property Item(Index As Object) As Document
         Get
             Return Liste(CInt(Index) - 1)
@@ -131,18 +151,123 @@ Public Class Documents
     End Function
 End Class
 
-''' <summary>The selection of the active document, from Start to Ende.</summary>
+''' <summary>The selection in the active document: a range that moves with the text.</summary>
 Public Class Selection
     ReadOnly App As Application
-    Friend Start, Ende As Integer
+    Dim Bereich As Range
 
     Friend Sub New(app As Application)
         Me.App = app
     End Sub
 
+    Friend Sub Setzen(doc As Document, von As Integer, bis As Integer)
+        Bereich = New Range(doc, von, bis)
+        Bereich.Stelle.Marke = True
+        If App.Visible Then App.Fenster.Markieren()
+    End Sub
+
+    Private ReadOnly Property Hier As Range
+        Get
+            If Bereich Is Nothing OrElse Bereich.Dokument IsNot App.ActiveDocument Then Setzen(App.ActiveDocument, 0, 0)
+            Return Bereich
+        End Get
+    End Property
+
+    Friend ReadOnly Property Start As Integer
+        Get
+            Return If(Bereich Is Nothing, 0, Bereich.Start)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Ende As Integer
+        Get
+            Return If(Bereich Is Nothing, 0, Bereich.End)
+        End Get
+    End Property
+
+    Public ReadOnly Property [End] As Integer
+        Get
+            Return Hier.End
+        End Get
+    End Property
+
     Public ReadOnly Property Range As Range
         Get
-            Return New Range(App.ActiveDocument, Start, Ende)
+            Return New Range(Hier.Dokument, Hier.Start, Hier.End)
+        End Get
+    End Property
+
+    Private Sub Markieren(von As Integer, bis As Integer)
+        Setzen(Hier.Dokument, von, bis)
+    End Sub
+
+    ''' <summary>Types the text in place of the selection; the selection is behind it.</summary>
+    Public Sub TypeText(Text As String)
+        Hier.Text = Text
+        Markieren(Hier.End, Hier.End)
+    End Sub
+
+    Public Sub TypeParagraph()
+        TypeText(vbCr)
+    End Sub
+
+    Public Sub InsertParagraph()
+        TypeText(vbCr)
+    End Sub
+
+    ''' <summary>Puts the text behind the selection, which then takes it in.</summary>
+    Public Sub InsertAfter(Text As String)
+        Hier.InsertAfter(Text)
+        Markieren(Hier.Start, Hier.End)
+    End Sub
+
+    Public Sub InsertParagraphAfter()
+        InsertAfter(vbCr)
+    End Sub
+
+    Public Sub Collapse(Optional Direction As Object = Nothing)
+        Hier.Collapse(Direction)
+        Markieren(Hier.Start, Hier.End)
+    End Sub
+
+    ''' <summary>Moves the end by characters, or to behind the paragraph mark.</summary>
+    Public Function MoveEnd(Optional Unit As Object = Nothing, Optional Count As Object = Nothing) As Integer
+        Dim bis = If(Unit IsNot Nothing AndAlso CInt(Unit) = WdUnits.wdParagraph,
+                     Hier.Dokument.Absaetze().First(Function(p) p.Item2 > Hier.End OrElse p.Item2 = Hier.Dokument.Text.Length).Item2,
+                     Hier.End + If(Count Is Nothing, 1, CInt(Count)))
+        Markieren(Hier.Start, Math.Min(bis, Hier.Dokument.Text.Length))
+        Return Hier.End
+    End Function
+
+    ''' <summary>The insertion point, Count characters left of the selection's start; a selection collapses to its start for the first.</summary>
+    Public Function MoveLeft(Optional Unit As Object = Nothing, Optional Count As Object = Nothing, Optional Extend As Object = Nothing) As Integer
+        Dim ziel = Math.Max(0, Hier.Start - If(Count Is Nothing, 1, CInt(Count)) + If(Hier.Start < Hier.End, 1, 0))
+        Markieren(ziel, ziel)
+        Return ziel
+    End Function
+
+    ''' <summary>Widens the selection to the sentence or paragraph it starts in.</summary>
+    Public Function Expand(Optional Unit As Object = Nothing) As Integer
+        Dim von = Hier.Start
+        If Unit IsNot Nothing AndAlso CInt(Unit) = WdUnits.wdSentence Then
+            Dim satz = Hier.Dokument.Sentences.Cast(Of Range)().First(Function(r) r.End > von OrElse r.End = Hier.Dokument.Text.Length)
+            Markieren(satz.Start, satz.End)
+        Else
+            Dim absatz = Hier.Dokument.Absatzbereich(Hier)
+            Markieren(absatz.Start, absatz.End)
+        End If
+        Return Hier.End - Hier.Start
+    End Function
+
+    Public ReadOnly Property Fields As Fields
+        Get
+            Return New Fields(Range)
+        End Get
+    End Property
+
+    Public ReadOnly Property InlineShapes As InlineShapes
+        Get
+            Return New InlineShapes() With {.Bereich = Function() Range}
         End Get
     End Property
 End Class
@@ -150,14 +275,22 @@ End Class
 ''' <summary>A built-in dialog; here the XML options: whether the document is validated against its schemas.</summary>
 Public Class Dialog
     ReadOnly App As Application
+    ReadOnly Art As WdWordDialog
+    ' The font dialog's settings, given before it shows.
+    Public Property Bold As Object = 0
+    Public Property Italic As Object = 0
+    Public Property Color As Object = WdColorIndex.wdAuto
+    Public Property Points As Object = 11
+    Public Property Font As Object = "Calibri"
 
     Friend Sub New(app As Application, art As WdWordDialog)
-        If art <> WdWordDialog.wdDialogXMLOptions Then Throw New NotSupportedException("Dialog " & art.ToString())
         Me.App = app
+        Me.Art = art
     End Sub
 
     ''' <summary>Shows the dialog; -1 when it is confirmed, 0 when it is cancelled.</summary>
     Public Function Show(Optional TimeOut As Object = Nothing) As Integer
+        If Art = WdWordDialog.wdDialogFormatFont Then Return Schrift()
         Dim schemas = App.ActiveDocument.XMLSchemaReferences
         Using form As New Form() With {.Text = "XML-Optionen", .Size = New Drawing.Size(420, 160), .FormBorderStyle = FormBorderStyle.FixedDialog}
             Dim pruefen As New CheckBox() With {.Text = "Dokument anhand angefügter Schemas überprüfen", .Checked = schemas.AutomaticValidation, .Location = New Drawing.Point(12, 12), .AutoSize = True}
@@ -171,6 +304,29 @@ Public Class Dialog
             Return -1
         End Using
     End Function
+
+    ''' <summary>The font dialog, preset with the settings given; confirmed, they go to the selection.</summary>
+    Private Function Schrift() As Integer
+        Using form As New Form() With {.Text = "Schriftart", .Size = New Drawing.Size(360, 200), .FormBorderStyle = FormBorderStyle.FixedDialog}
+            Dim name As New TextBox() With {.Text = CStr(Font), .Location = New Drawing.Point(12, 12), .Width = 200}
+            Dim groesse As New NumericUpDown() With {.Value = CDec(Points), .Location = New Drawing.Point(220, 12), .Width = 60}
+            Dim fett As New CheckBox() With {.Text = "Fett", .Checked = CInt(Bold) <> 0, .Location = New Drawing.Point(12, 44)}
+            Dim kursiv As New CheckBox() With {.Text = "Kursiv", .Checked = CInt(Italic) <> 0, .Location = New Drawing.Point(120, 44)}
+            Dim ok As New Button() With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Drawing.Point(160, 120)}
+            Dim abbrechen As New Button() With {.Text = "Abbrechen", .DialogResult = DialogResult.Cancel, .Location = New Drawing.Point(250, 120)}
+            form.Controls.AddRange({name, groesse, fett, kursiv, ok, abbrechen})
+            form.AcceptButton = ok
+            form.CancelButton = abbrechen
+            If form.ShowDialog() <> DialogResult.OK Then Return 0
+            Dim auswahl = App.Selection.Range.Font
+            auswahl.Name = name.Text
+            auswahl.Size = CSng(groesse.Value)
+            auswahl.Bold = If(fett.Checked, -1, 0)
+            auswahl.Italic = If(kursiv.Checked, -1, 0)
+            auswahl.ColorIndex = CType(Color, WdColorIndex)
+            Return -1
+        End Using
+    End Function
 End Class
 
 Public Enum WdSaveFormat
@@ -179,6 +335,7 @@ Public Enum WdSaveFormat
 End Enum
 
 Public Enum WdWordDialog
+    wdDialogFormatFont = 174
     wdDialogXMLOptions = 1425
 End Enum
 

@@ -6,7 +6,7 @@ Imports System.Xml.Linq
 Imports System.Xml.Schema
 Imports DocumentFormat.OpenXml.Packaging
 
-Public Class Document
+Partial Public Class Document
 
     Public ReadOnly Property Application As Application
     Public ReadOnly Property Name As String
@@ -15,6 +15,10 @@ Public Class Document
     Public ReadOnly Property XMLSchemaReferences As XMLSchemaReferences
     Public ReadOnly Property InlineShapes As New InlineShapes()
     Public ReadOnly Property ActiveWindow As Window
+    Public ReadOnly Property Tables As Tables
+    Public ReadOnly Property Styles As New Styles()
+    Public ReadOnly Property MailMerge As MailMerge
+    Public ReadOnly Property Footnotes As Footnotes
     Friend Text As String = vbCr
     ''' <summary>The XML elements, each after its parent, in the order of the text.</summary>
     Friend ReadOnly Knoten As New List(Of XMLNode)
@@ -28,6 +32,11 @@ Public Class Document
         Path = ordner
         XMLSchemaReferences = New XMLSchemaReferences(Me)
         ActiveWindow = New Window(Me)
+        Tables = New Tables(Me)
+        MailMerge = New MailMerge(Me)
+        Footnotes = New Footnotes(Me)
+        Abschnitt = New Section(Me)
+        InlineShapes.Bereich = Function() New Range(Me, 0, 0)
     End Sub
 
     Public Sub Activate()
@@ -71,10 +80,12 @@ Public Class Document
             Using paket = WordprocessingDocument.Open(datei, False)
                 Dim teil = paket.MainDocumentPart
                 leser.Lesen(XElement.Parse(teil.Document.Body.OuterXml), Nothing, False)
-                For Each verweis In leser.Bilder
-                    Dim ziel = teil.ExternalRelationships.First(Function(r) r.Id = verweis).Uri.OriginalString
-                    ziel = If(ziel.StartsWith("file:///"), Uri.UnescapeDataString(ziel.Substring(8)).Replace("/", "\"), IO.Path.Combine(Path, ziel))
-                    InlineShapes.Liste.Add(New InlineShape() With {.LinkFormat = New LinkFormat() With {.SourceFullName = ziel}})
+                For Each bild In leser.Bilder
+                    Dim ziel = teil.ExternalRelationships.FirstOrDefault(Function(r) r.Id = bild.Item1)?.Uri.OriginalString
+                    If ziel IsNot Nothing Then ziel = If(ziel.StartsWith("file:///"), Uri.UnescapeDataString(ziel.Substring(8)).Replace("/", "\"), IO.Path.Combine(Path, ziel))
+                    InlineShapes.Liste.Add(New InlineShape() With {.Stelle = Verfolgen(bild.Item2, bild.Item2 + 1, True),
+                                           .Type = If(ziel Is Nothing, WdInlineShapeType.wdInlineShapePicture, WdInlineShapeType.wdInlineShapeLinkedPicture),
+                                           .LinkFormat = If(ziel Is Nothing, Nothing, New LinkFormat() With {.SourceFullName = ziel})})
                 Next
                 For Each xmlTeil In teil.CustomXmlParts
                     Using strom = xmlTeil.GetStream()
@@ -93,29 +104,63 @@ Public Class Document
         End If
         Text = If(leser.Text.ToString().EndsWith(vbCr), leser.Text.ToString(), leser.Text.ToString() & vbCr)
         Knoten.AddRange(leser.Knoten)
+        For Each feld In leser.Felder
+            Felder.Add(New Field(feld.Item1, Me, Verfolgen(feld.Item2, feld.Item3, True)))
+        Next
         Pruefen()
     End Sub
 
     ''' <summary>
-    ''' Puts neu in place of the text from a to b, as typing does: elements the change covers beyond
-    ''' their own text go (XMLBeforeDelete first), the others move with the text around them.
+    ''' Puts neu in place of the text from a to b, as typing does, and returns where it went (at the
+    ''' end of the text, before its last paragraph mark): elements, pictures, fields and bookmarks the
+    ''' change covers beyond their own text go (an element with XMLBeforeDelete first), the rest
+    ''' moves with the text around it.
     ''' </summary>
-    Friend Sub Ersetzen(a As Integer, b As Integer, neu As String)
-        For Each weg In Knoten.Where(Function(k) a <= k.Start AndAlso k.Ende <= b AndAlso (a < k.Start OrElse k.Ende < b)).ToList()
+    Friend Function Ersetzen(a As Integer, b As Integer, neu As String, Optional getippt As Boolean = False) As Integer
+        If a = b AndAlso a = Text.Length AndAlso Text.EndsWith(vbCr) Then
+            a -= 1
+            b -= 1
+        End If
+        Dim ueber = Function(von As Integer, bis As Integer) a <= von AndAlso bis <= b AndAlso (a < von OrElse bis < b)
+        For Each weg In Knoten.Where(Function(k) ueber(k.Start, k.Ende)).ToList()
             RaiseEvent XMLBeforeDelete(New Range(Me, a, b), weg, False)
             Knoten.Remove(weg)
         Next
         Dim ende = a + neu.Length
         Text = Text.Substring(0, a) & neu & Text.Substring(b)
+        Dim schieben = Sub(ByRef von As Integer, ByRef bis As Integer)
+                           If von > a Then von = If(von >= b, von + ende - b, ende)
+                           If bis >= a Then bis = If(bis >= b, bis + ende - b, ende)
+                       End Sub
         For Each k In Knoten
-            If k.Start > a Then k.Start = If(k.Start >= b, k.Start + ende - b, ende)
-            If k.Ende >= a Then k.Ende = If(k.Ende >= b, k.Ende + ende - b, ende)
+            schieben(k.Start, k.Ende)
             If k.Selbstloeschend AndAlso k.Start <= ende AndAlso a <= k.Ende Then k.SetValidationError(WdXMLValidationStatus.wdXMLValidationStatusOK, "", False)
         Next
-        Application.Selection.Start = Math.Min(Application.Selection.Start, Text.Length)
-        Application.Selection.Ende = Math.Min(Application.Selection.Ende, Text.Length)
+        Dim s As Spanne = Nothing
+        Spannen.RemoveAll(Function(w) Not w.TryGetTarget(s))
+        For Each verweis In Spannen
+            verweis.TryGetTarget(s)
+            If s.Loeschbar AndAlso ueber(s.Start, s.Ende) Then s.Geloescht = True
+            If s.Marke AndAlso s.Start = a AndAlso s.Ende = a AndAlso a = b Then
+                s.Start = ende
+                s.Ende = ende
+            Else
+                schieben(s.Start, s.Ende)
+            End If
+        Next
         Pruefen()
-    End Sub
+        If Not getippt AndAlso Application.Visible AndAlso Application.Documents.Aktiv Is Me Then Application.Fenster.Zeigen()
+        Return a
+    End Function
+
+    Friend ReadOnly Spannen As New List(Of WeakReference(Of Spanne))
+
+    ''' <summary>A stretch of the text that moves with it from now on.</summary>
+    Friend Function Verfolgen(von As Integer, bis As Integer, Optional loeschbar As Boolean = False) As Spanne
+        Dim neu As New Spanne() With {.Start = von, .Ende = bis, .Loeschbar = loeschbar}
+        Spannen.Add(New WeakReference(Of Spanne)(neu))
+        Return neu
+    End Function
 
     ''' <summary>Range.InsertXML: the XML's text and elements in place of the range, within the element around it.</summary>
     Friend Sub Einfuegen(bereich As Range, xml As String)
@@ -123,7 +168,7 @@ Public Class Document
         Dim leser As New Leser(Me, bereich.Start)
         Dim wurzel = XDocument.Parse(xml).Root
         leser.Lesen(Leser.Koerper(wurzel), eltern, wurzel.Descendants().All(Function(e) e.Name.LocalName <> "p"))
-        Ersetzen(bereich.Start, bereich.End, leser.Text.ToString())
+        Ersetzen(bereich.Start, bereich.End, leser.Text.ToString(), True)
         Knoten.AddRange(leser.Knoten)
         Dim sortiert = Knoten.Where(Function(k) k.Eltern Is Nothing).OrderBy(Function(k) k.Start).SelectMany(AddressOf Folge).ToList()
         Knoten.Clear()
@@ -201,16 +246,64 @@ Public Class Document
     End Function
 End Class
 
-''' <summary>Characters Start to End of a document.</summary>
+''' <summary>
+''' Characters Start to End of a document. A range moves with the text around it, as Word's do;
+''' setting its text makes it the new text.
+''' </summary>
 Public Class Range
     Friend ReadOnly Dokument As Document
-    Public ReadOnly Property Start As Integer
-    Public ReadOnly Property [End] As Integer
+    Friend ReadOnly Stelle As Spanne
+    Dim _Find As Find
 
     Friend Sub New(dokument As Document, start As Integer, ende As Integer)
         Me.Dokument = dokument
-        Me.Start = start
-        [End] = ende
+        Stelle = dokument.Verfolgen(start, ende)
+    End Sub
+
+    Public Property Start As Integer
+        Get
+            Return Stelle.Start
+        End Get
+        Set(value As Integer)
+            Stelle.Start = Math.Max(0, Math.Min(value, Dokument.Text.Length))
+            Stelle.Ende = Math.Max(Stelle.Ende, Stelle.Start)
+        End Set
+    End Property
+
+    Public Property [End] As Integer
+        Get
+            Return Stelle.Ende
+        End Get
+        Set(value As Integer)
+            Stelle.Ende = Math.Max(Stelle.Start, Math.Min(value, Dokument.Text.Length))
+        End Set
+    End Property
+
+    ''' <summary>The text; set, it takes the range's place (the story's last paragraph mark stays) and the range is it.</summary>
+    Public Property Text As String
+        Get
+            Return Dokument.Text.Substring(Start, [End] - Start)
+        End Get
+        Set(value As String)
+            Dim bis = If([End] = Dokument.Text.Length AndAlso [End] > Start, [End] - 1, [End])
+            Dim von = Dokument.Ersetzen(Start, bis, value)
+            Stelle.Start = von
+            Stelle.Ende = von + value.Length
+        End Set
+    End Property
+
+    Public Sub Collapse(Optional Direction As Object = Nothing)
+        If Direction IsNot Nothing AndAlso CInt(Direction) = WdCollapseDirection.wdCollapseEnd Then Start = [End] Else [End] = Start
+    End Sub
+
+    Public Sub InsertAfter(Text As String)
+        Dim von = Dokument.Ersetzen([End], [End], Text)
+        Stelle.Start = Math.Min(Stelle.Start, von)
+        Stelle.Ende = von + Text.Length
+    End Sub
+
+    Public Sub InsertParagraphAfter()
+        InsertAfter(vbCr)
     End Sub
 
     Public Sub [Select]()
@@ -241,6 +334,61 @@ Public Class Range
     Public Sub InsertXML(XML As String, Optional Transform As Object = Nothing)
         Dokument.Einfuegen(Me, XML)
     End Sub
+
+    Public ReadOnly Property Fields As Fields
+        Get
+            Return New Fields(Me)
+        End Get
+    End Property
+
+    ''' <summary>The range's search; it keeps its settings, and a find makes the range the text found.</summary>
+    Public ReadOnly Property Find As Find
+        Get
+            If _Find Is Nothing Then _Find = New Find(Me)
+            Return _Find
+        End Get
+    End Property
+
+    Public ReadOnly Property Font As Font
+        Get
+            Return New Font(Me)
+        End Get
+    End Property
+
+    Public ReadOnly Property ParagraphFormat As ParagraphFormat
+        Get
+            Return New ParagraphFormat(Me)
+        End Get
+    End Property
+
+    Public Property HighlightColorIndex As WdColorIndex
+        Get
+            Return CType(Dokument.Format(Start, "Hervorhebung", WdColorIndex.wdNoHighlight), WdColorIndex)
+        End Get
+        Set(value As WdColorIndex)
+            Dokument.Formatieren(Me, "Hervorhebung", value)
+        End Set
+    End Property
+
+    ''' <summary>The paragraph with the index (from 1) among those the range touches.</summary>
+    Public ReadOnly Property Paragraphs(Index As Integer) As Paragraph
+        Get
+            Dim absatz = Dokument.Absaetze().Where(Function(p) p.Item2 > Start OrElse p.Item1 = Start).ElementAt(Index - 1)
+            Return New Paragraph(New Range(Dokument, absatz.Item1, absatz.Item2))
+        End Get
+    End Property
+
+    Public ReadOnly Property Characters(Index As Integer) As Range
+        Get
+            Return New Range(Dokument, Start + Index - 1, Start + Index)
+        End Get
+    End Property
+
+    Public ReadOnly Property Hyperlinks As Hyperlinks
+        Get
+            Return New Hyperlinks(Me)
+        End Get
+    End Property
 End Class
 
 Public Class Window
@@ -271,18 +419,10 @@ Public Class View
     End Property
 End Class
 
-Public Class InlineShapes
-    Implements IEnumerable
-
-    Friend ReadOnly Liste As New List(Of InlineShape)
-
-    Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-        Return Liste.GetEnumerator()
-    End Function
-End Class
-
-''' <summary>A picture in the text; a linked one has a LinkFormat with the file it shows.</summary>
+''' <summary>A picture in the text (a character of its own); a linked one has a LinkFormat with the file it shows.</summary>
 Public Class InlineShape
+    Friend Stelle As Spanne
+    Public Property Type As WdInlineShapeType
     Public Property LinkFormat As LinkFormat
 End Class
 

@@ -4,7 +4,7 @@
 Public Class Textfenster
     Inherits Microsoft.Office.Core.Hostfenster
 
-    ReadOnly App As Application
+    Friend ReadOnly App As Application
     Friend ReadOnly Textfeld As New TextBox() With {.Multiline = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Both, .HideSelection = False}
     Dim Zeigt As Boolean
 
@@ -16,6 +16,30 @@ Public Class Textfenster
         AddHandler Textfeld.TextChanged, AddressOf Getippt
         AddHandler Textfeld.MouseUp, AddressOf Markiert
         AddHandler Textfeld.KeyUp, AddressOf Markiert
+        ' Keys sent to Word (SendKeys) reach the window, those typed its text: both pass here first.
+        KeyPreview = True
+        AddHandler KeyDown, AddressOf Taste
+    End Sub
+
+    ''' <summary>Enter behind "=rand()" or "=rand(p,s)" fills the paragraph with p paragraphs of s sentences of sample text, as Word does.</summary>
+    Private Sub Taste(sender As Object, e As KeyEventArgs)
+        If e.KeyCode <> Keys.Enter OrElse Doc Is Nothing OrElse Textfeld.ReadOnly Then Return
+        Dim stelle = Me.Stelle(Textfeld.SelectionStart)
+        Dim absatz = Doc.Absaetze().First(Function(p) p.Item2 > stelle OrElse p.Item2 = Doc.Text.Length)
+        Dim ende = If(Doc.Text(absatz.Item2 - 1) = ControlChars.Cr, absatz.Item2 - 1, absatz.Item2)
+        Dim aufruf = Global.System.Text.RegularExpressions.Regex.Match(Doc.Text.Substring(absatz.Item1, ende - absatz.Item1), "^=rand\((\d*)\s*,?\s*(\d*)\)$", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        If Not aufruf.Success Then Return
+        e.SuppressKeyPress = True
+        Dim absaetze = If(aufruf.Groups(1).Value = "", 3, CInt(aufruf.Groups(1).Value))
+        Dim saetze = If(aufruf.Groups(2).Value = "", 3, CInt(aufruf.Groups(2).Value))
+        Dim muster = {"Mit Formatvorlagen erhalten Überschriften und Absätze ein einheitliches Aussehen.",
+                      "Tabellen, Grafiken und Felder lassen sich an jeder Stelle des Dokuments einfügen.",
+                      "Kopf- und Fußzeilen wiederholen sich auf jeder Seite des Abschnitts.",
+                      "Die Rechtschreibprüfung markiert unbekannte Wörter während der Eingabe.",
+                      "Ein Seriendruck verbindet ein Hauptdokument mit einer Datenquelle."}
+        Dim beispiel = String.Join(vbCr, Enumerable.Range(0, absaetze).Select(Function(a) String.Join(" ", Enumerable.Range(0, saetze).Select(Function(s) muster((a * saetze + s) Mod muster.Length)))))
+        Doc.Ersetzen(absatz.Item1, ende, beispiel)
+        Doc.Application.Selection.Setzen(Doc, absatz.Item1 + beispiel.Length, absatz.Item1 + beispiel.Length)
     End Sub
 
     Private ReadOnly Property Doc As Document
@@ -24,12 +48,20 @@ Public Class Textfenster
         End Get
     End Property
 
+    Const Zellende = "¦"
+    Const Bild = "□"
+
+    ''' <summary>The text as the window shows it: paragraph marks as line breaks, cell ends and pictures as a sign each.</summary>
+    Private Shared Function Sichtbar(text As String) As String
+        Return text.Replace(vbCr, vbCrLf).Replace(ChrW(7), Zellende).Replace(ChrW(1), Bild)
+    End Function
+
     ''' <summary>Shows the active document.</summary>
     Friend Sub Zeigen()
         Zeigt = True
         Text = "Word - " & If(Doc?.Name, "")
         Textfeld.ReadOnly = Doc Is Nothing OrElse Doc.ActiveWindow.View.ShowXMLMarkup <> 0
-        Textfeld.Text = If(Doc Is Nothing, "", Doc.Anzeige().Replace(vbCr, vbCrLf))
+        Textfeld.Text = If(Doc Is Nothing, "", Sichtbar(Doc.Anzeige()))
         Zeigt = False
         Markieren()
     End Sub
@@ -55,7 +87,7 @@ Public Class Textfenster
     Private Sub Getippt(sender As Object, e As EventArgs)
         If Zeigt OrElse Doc Is Nothing Then Return
         Dim alt = Doc.Text
-        Dim neu = Textfeld.Text.Replace(vbCrLf, vbCr)
+        Dim neu = Textfeld.Text.Replace(vbCrLf, vbCr).Replace(Zellende, ChrW(7)).Replace(Bild, ChrW(1))
         Dim vorn = 0
         While vorn < alt.Length AndAlso vorn < neu.Length AndAlso alt(vorn) = neu(vorn)
             vorn += 1
@@ -64,7 +96,7 @@ Public Class Textfenster
         While hinten < alt.Length - vorn AndAlso hinten < neu.Length - vorn AndAlso alt(alt.Length - 1 - hinten) = neu(neu.Length - 1 - hinten)
             hinten += 1
         End While
-        Doc.Ersetzen(vorn, alt.Length - hinten, neu.Substring(vorn, neu.Length - hinten - vorn))
+        Doc.Ersetzen(vorn, alt.Length - hinten, neu.Substring(vorn, neu.Length - hinten - vorn), True)
     End Sub
 
     Private Sub Markiert(sender As Object, e As EventArgs)

@@ -169,8 +169,10 @@ Friend Class Leser
     ReadOnly Versatz As Integer
     Friend ReadOnly Text As New Text.StringBuilder()
     Friend ReadOnly Knoten As New List(Of XMLNode)
-    ''' <summary>The relationship ids of the linked pictures.</summary>
-    Friend ReadOnly Bilder As New List(Of String)
+    ''' <summary>The pictures: their relationship ids and positions (a character each).</summary>
+    Friend ReadOnly Bilder As New List(Of Tuple(Of String, Integer))
+    ''' <summary>The simple fields: code, start and end of their result.</summary>
+    Friend ReadOnly Felder As New List(Of Tuple(Of String, Integer, Integer))
 
     Friend Sub New(dokument As Document, versatz As Integer)
         Me.Dokument = dokument
@@ -202,12 +204,21 @@ Friend Class Leser
                     Lesen(k, eltern, True)
                 Next
                 Text.Append(vbCr)
+            Case "fldSimple"
+                Dim von = Versatz + Text.Length
+                For Each k In e.Elements()
+                    Lesen(k, eltern, imAbsatz)
+                Next
+                Felder.Add(Tuple.Create(If(e.Attribute(W + "instr")?.Value, ""), von, Versatz + Text.Length))
             Case "customXml"
                 Dim attribute = e.Elements(W + "customXmlPr").Elements(W + "attr").
                     Select(Function(a) New XAttribute(XNamespace.Get(If(a.Attribute(W + "uri")?.Value, "")) + a.Attribute(W + "name").Value, a.Attribute(W + "val").Value))
                 Element(e, e.Attribute(W + "element").Value, If(e.Attribute(W + "uri")?.Value, ""), attribute, eltern, imAbsatz)
             Case Else
-                If e.Name.LocalName = "blip" AndAlso e.Attribute(Beziehungen + "link") IsNot Nothing Then Bilder.Add(e.Attribute(Beziehungen + "link").Value)
+                If e.Name.LocalName = "blip" Then
+                    Bilder.Add(Tuple.Create(If(e.Attribute(Beziehungen + "link"), e.Attribute(Beziehungen + "embed"))?.Value, Versatz + Text.Length))
+                    Text.Append(ChrW(1))
+                End If
                 For Each k In e.Elements()
                     Lesen(k, eltern, imAbsatz)
                 Next
@@ -326,7 +337,9 @@ Friend Module Schreiber
 
     Private Function Lauf(doc As Document, von As Integer, bis As Integer, w As XNamespace) As IEnumerable(Of XElement)
         If von >= bis Then Return {}
-        Dim text = doc.Text.Substring(von, bis - von)
+        ' Pictures, cell marks and breaks are not text.
+        Dim text = Global.System.Text.RegularExpressions.Regex.Replace(doc.Text.Substring(von, bis - von), "[\x00-\x08\x0B\x0C\x0E-\x1F]", "")
+        If text = "" Then Return {}
         Return {New XElement(w + "r", New XElement(w + "t", If(text.Trim() = text, Nothing, New XAttribute(XNamespace.Xml + "space", "preserve")), text))}
     End Function
 End Module
