@@ -162,19 +162,19 @@ Public Class Form1
 
         Dim konto As Microsoft.Office.Interop.Outlook.Account
 
-        Dim KontoTypen(4) As String
+        Dim KontoTypen(5) As String
         KontoTypen(0) = "Exchange"
         KontoTypen(1) = "IMAP"
         KontoTypen(2) = "POP3"
-        KontoTypen(3) = ""
-        KontoTypen(4) = "HTTP"
+        KontoTypen(3) = "HTTP"
+        KontoTypen(4) = "EAS"
+        KontoTypen(5) = "Andere"
 
         For Each konto In OutApp.Session.Accounts
 
             liAusgabe.Items.Add("======================= Konto ================ ")
             liAusgabe.Items.Add("Name: " & konto.DisplayName)
-            ' KontoTypen is indexed by the numeric AccountType value, 0 to 4. Index 3 yields an
-            ' empty label.
+            ' KontoTypen is indexed by the numeric AccountType value, 0 to 5.
             liAusgabe.Items.Add("Kontentyp: " & KontoTypen(konto.AccountType))
             liAusgabe.Items.Add("SMTP-Adresse: " & konto.SmtpAddress)
             liAusgabe.Items.Add("=======================00000000================ ")
@@ -921,6 +921,30 @@ Public Class Form1
 
     End Sub
 
+    Private Sub bnSendMailEvent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        GetOutApp()
+
+        liAusgabe.Items.Clear()
+        liAusgabe.Items.Add("Send Mail mit Event-Beispiel")
+
+        NeueMail = OutApp.CreateItem(OlItemType.olMailItem)
+        ' Send is a method and an event of MailItem; the event is reached through its interface.
+        AddHandler CType(NeueMail, ItemEvents_10_Event).Send, AddressOf Mail_ItemSend
+
+        With NeueMail
+            .To = "info@beispielfirma.example"
+            .Subject = tbBetreff.Text
+            .Body = "Eine Nachricht mit dem Betreff aus dem Formular."
+            .Send()
+        End With
+
+        If NeueMailCancel Then
+            liAusgabe.Items.Add("Die Mail wurde nicht versandt.")
+        Else
+            liAusgabe.Items.Add("Die Mail wurde versandt...")
+        End If
+    End Sub
+
     Private Sub bnAdvancedSearchEvent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnAdvancedSearchEvent.Click
         GetOutApp()
 
@@ -954,7 +978,7 @@ Public Class Form1
     ''' Reports a finished search and saves it as a search folder. With zero results nothing is
     ''' saved.
     ''' </summary>
-    Public Sub AdvanvedSearchFertig(ByVal Suche As Search)
+    Public Sub AdvanvedSearchFertig(ByVal Suche As Search) Handles OutApp.AdvancedSearchComplete
 
         If Suche.Results.Count > 0 Then
             liAusgabe.Items.Add( _

@@ -94,6 +94,11 @@ Public Class Application
     End Sub
 End Class
 
+''' <summary>Word's coclass, as code creates it with New.</summary>
+Public Class ApplicationClass
+    Inherits Application
+End Class
+
 Public Class Documents
     Implements IEnumerable
 

@@ -35,6 +35,12 @@ Partial Public Class Document
         End Get
     End Property
 
+    Public ReadOnly Property Paragraphs As Paragraphs
+        Get
+            Return New Paragraphs(Me)
+        End Get
+    End Property
+
     Public ReadOnly Property Sentences As Sentences
         Get
             Return New Sentences(Me)

@@ -255,6 +255,19 @@ Public Class TabStops
     End Sub
 End Class
 
+''' <summary>A document's paragraphs.</summary>
+Public Class Paragraphs
+    ReadOnly Dokument As Document
+
+    Friend Sub New(dokument As Document)
+        Me.Dokument = dokument
+    End Sub
+
+    Public Function Item(Index As Integer) As Paragraph
+        Return Dokument.Content.Paragraphs(Index)
+    End Function
+End Class
+
 Public Class Paragraph
     Public ReadOnly Property Range As Range
 
@@ -759,6 +772,7 @@ End Enum
 Public Enum WdColorIndex
     wdAuto = 0
     wdBlue = 2
+    wdRed = 6
     wdYellow = 7
     wdNoHighlight = 0
 End Enum
