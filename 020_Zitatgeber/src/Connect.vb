@@ -69,6 +69,23 @@ Partial Public Class Connect
 		End Try
 	End Sub
 
+	''' <summary>
+	''' Builds the temporary command bar "Zitatgeber", the one DeleteCommandBar removes, with the
+	''' button that opens the quotations window. Outlook keeps its command bars with its explorer.
+	''' </summary>
+	Private Sub SetupCommandbar()
+		Dim cb As CommandBar
+		If HostAppName = "Outlook" Then
+			cb = AppOut.ActiveExplorer.CommandBars.Add("Zitatgeber", MsoBarPosition.msoBarTop, False, True)
+		Else
+			cb = applicationObject.CommandBars.Add("Zitatgeber", MsoBarPosition.msoBarTop, False, True)
+		End If
+		CbCn1 = cb.Controls.Add(MsoControlType.msoControlButton, , , , True)
+		CbCn1.Caption = "Zitate"
+		AddHandler CbCn1.Click, AddressOf CbCn1_ClickHandler
+		cb.Visible = True
+	End Sub
+
 	Public Sub CbCn1_ClickHandler(ByVal Btn As CommandBarButton, ByRef CancelDefault As Boolean)
 		' Every click opens a new non-modal form that reloads the quotation file, so several can
 		' be open at once.

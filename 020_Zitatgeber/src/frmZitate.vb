@@ -113,7 +113,7 @@ Public Class frmZitate
         For Each xnode As Xml.XmlNode In xNodes
             Dim Zit As New Zitat
             ' Every Zitat needs an integer Nr attribute and a Spruch child.
-            Dim xNr As Integer = CInt(xnode.Attributes.Item("Nr").InnerText)
+            Dim xNr As Integer = CInt(xnode.Attributes("Nr").InnerText)
             Zit.Spruch = xnode.SelectSingleNode("Spruch").InnerText
             Zit.ZitatNr = xNr
             liZitate.Items.Add(Zit)

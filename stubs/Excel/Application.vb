@@ -6,6 +6,7 @@ Imports System.Runtime.InteropServices
 <ProgId("Excel.Application")>
 Public Class Application
 
+    Public ReadOnly Property Name As String = "Microsoft Excel"
     Public ReadOnly Property Workbooks As New Workbooks(Me)
     Public Property DisplayAlerts As Boolean = True
     Public ReadOnly Property ErrorCheckingOptions As New ErrorCheckingOptions()

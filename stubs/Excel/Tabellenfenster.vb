@@ -25,6 +25,7 @@ Public Class Tabellenfenster
         For z = 0 To 39
             Gitter.Rows(z).HeaderCell.Value = (z + 1).ToString()
         Next
+        app.CommandBars.Leiste = Befehle
         Dim speichern As New ToolStripButton("Speichern")
         AddHandler speichern.Click, Sub() app.ActiveWorkbook?.Save()
         Befehle.Items.Add(speichern)

@@ -16,6 +16,20 @@ Public Class CommandBars
         End Get
     End Property
 
+    ''' <summary>A new bar (the one of the name, if there is one).</summary>
+    Public Function Add(Optional Name As Object = Nothing, Optional Position As Object = Nothing, Optional MenuBar As Object = Nothing, Optional Temporary As Object = Nothing) As CommandBar
+        Return Item(Name)
+    End Function
+
+    ''' <summary>Whether the bar is there (Item makes it when asked for).</summary>
+    Friend Function Hat(name As String) As Boolean
+        Return Leisten.ContainsKey(name)
+    End Function
+
+    Friend Sub Entfernen(leiste As CommandBar)
+        Leisten.Remove(leiste.Name)
+    End Sub
+
     ''' <summary>For the host: a built-in command, its control id, its name (idMso), what it does and when it is enabled.</summary>
     Public Sub Eintragen(id As Integer, idMso As String, ausfuehren As Action, aktiv As Func(Of Boolean))
         Befehle.Add(New CommandBarButton(id, idMso, ausfuehren, aktiv))
@@ -47,6 +61,14 @@ Public Class CommandBar
         Me.Name = name
         Me.Leisten = leisten
         Controls = New CommandBarControls(Me)
+    End Sub
+
+    ''' <summary>Takes the bar and its controls away.</summary>
+    Public Sub Delete()
+        For Each c In Controls.Liste.ToList()
+            c.Delete()
+        Next
+        Leisten.Entfernen(Me)
     End Sub
 
     ''' <summary>The first of the bar's controls with the given id and tag.</summary>

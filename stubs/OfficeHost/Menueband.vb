@@ -36,6 +36,17 @@ Public Class Menueband
                 knopf.DropDownItems.Add(Eintrag(kind))
             Next
             Return knopf
+        ElseIf TypeOf steuerelement Is RibbonDropDown Then
+            Dim liste = CType(steuerelement, RibbonDropDown)
+            Dim knopf As New ToolStripDropDownButton(liste.Label) With {.Name = liste.Name}
+            knopf.DropDownItems.Add("")
+            AddHandler knopf.DropDownOpening, Sub()
+                                                  knopf.DropDownItems.Clear()
+                                                  For Each punkt In liste.Items
+                                                      knopf.DropDownItems.Add(punkt.Label)
+                                                  Next
+                                              End Sub
+            Return knopf
         ElseIf TypeOf steuerelement Is RibbonMenu Then
             Dim menue = CType(steuerelement, RibbonMenu)
             Dim knopf As New ToolStripDropDownButton(menue.Label) With {.Name = menue.Name}

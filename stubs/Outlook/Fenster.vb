@@ -29,10 +29,15 @@ Public Class Explorer
     Friend ReadOnly Liste As New ListBox() With {.Dock = DockStyle.Fill}
     Friend ReadOnly Bereiche As New Dictionary(Of OlPane, Boolean)
     Friend Suchbegriff As String = ""
+    ''' <summary>The explorer's command bars, shown above its list.</summary>
+    Public ReadOnly Property CommandBars As New Microsoft.Office.Core.CommandBars()
 
     Friend Sub New(ordner As Folder)
         CurrentFolder = ordner
+        Dim leiste As New ToolStrip()
         Fenster.Controls.Add(Liste)
+        Fenster.Controls.Add(leiste)
+        CommandBars.Leiste = leiste
         Fenster.Text = Caption
     End Sub
 
@@ -79,6 +84,12 @@ Public Class Inspector
         Fenster.Text = Caption
         Fenster.Controls.Add(New TextBox() With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill, .Text = element.Subject & vbCrLf & vbCrLf & element.Body})
     End Sub
+
+    Public ReadOnly Property CurrentItem As Object
+        Get
+            Return Element
+        End Get
+    End Property
 
     Public ReadOnly Property Caption As String
         Get

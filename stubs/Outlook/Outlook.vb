@@ -10,6 +10,7 @@ Imports System.Text.RegularExpressions
 <ProgId("Outlook.Application")>
 Public Class Application
 
+    Public ReadOnly Property Name As String = "Outlook"
     Public Event ItemSend(Item As Object, ByRef Cancel As Boolean)
     Public Event AdvancedSearchComplete(SearchObject As Search)
 

@@ -1,7 +1,7 @@
 ' Stand-in for the VSTO 3.0 runtime (Microsoft.VisualStudio.Tools.Applications.Runtime and
 ' Microsoft.VisualStudio.Tools.Office): the entry points of a customization, and the runtime that
 ' serves its host items: their Excel objects by cookie and the data cache, which it keeps in the
-' document; for a Word add-in, the Word application.
+' document; for an add-in of another host, its application.
 Imports System.IO
 Imports System.Reflection
 Imports System.Xml.Linq
@@ -18,7 +18,7 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
         Implements IServiceProvider, IHostItemProvider, ICachedDataProvider
 
         Public ReadOnly Property Mappe As Excel.Workbook
-        ReadOnly Word As Global.Microsoft.Office.Interop.Word.Application
+        ReadOnly Anwendung As Object
         ReadOnly Dokument As New Dictionary(Of String, XElement)
         ReadOnly Zwischengespeichert As New HashSet(Of String)
         ReadOnly Elemente As New List(Of Object)
@@ -35,9 +35,9 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
             AddHandler mappe.BeforeSave, AddressOf Speichern
         End Sub
 
-        ''' <summary>The runtime of a Word add-in: it serves the application alone.</summary>
-        Public Sub New(word As Global.Microsoft.Office.Interop.Word.Application)
-            Me.Word = word
+        ''' <summary>The runtime of an add-in of another host (Word, PowerPoint): it serves the application alone.</summary>
+        Public Sub New(anwendung As Object)
+            Me.Anwendung = anwendung
         End Sub
 
         Public Function GetService(serviceType As Type) As Object Implements IServiceProvider.GetService
@@ -47,7 +47,7 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
         End Function
 
         Public Function GetHostObject(primaryType As Type, primaryCookie As String) As Object Implements IHostItemProvider.GetHostObject
-            If Word IsNot Nothing Then Return If(primaryType.IsInstanceOfType(Word), Word, Nothing)
+            If Anwendung IsNot Nothing Then Return If(primaryType.IsInstanceOfType(Anwendung), Anwendung, Nothing)
             Return Hostobjekte.Suchen(Mappe, primaryType, primaryCookie)
         End Function
 

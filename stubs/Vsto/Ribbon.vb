@@ -110,6 +110,16 @@ Namespace Microsoft.Office.Tools.Ribbon
         End Sub
     End Class
 
+    Public Class RibbonDropDown
+        Inherits RibbonControl
+
+        Public ReadOnly Property Items As New RibbonComponentCollection(Of RibbonDropDownItem)
+    End Class
+
+    Public Class RibbonDropDownItem
+        Inherits RibbonComponent
+    End Class
+
     Public Class OfficeRibbon
         Inherits Component
 
@@ -140,6 +150,18 @@ Namespace Microsoft.Office.Tools.Ribbon
     Public Class RibbonReadOnlyCollection
         Public Sub New()
         End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return OfficeRibbon.Geladen.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(index As Integer) As OfficeRibbon
+            Get
+                Return OfficeRibbon.Geladen(index)
+            End Get
+        End Property
 
         Public Function GetRibbon(Of T As OfficeRibbon)() As T
             Return OfficeRibbon.Geladen.OfType(Of T)().FirstOrDefault()

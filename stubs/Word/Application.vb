@@ -6,6 +6,7 @@ Imports System.Runtime.InteropServices
 <ProgId("Word.Application")>
 Public Class Application
 
+    Public ReadOnly Property Name As String = "Microsoft Word"
     Public ReadOnly Property Documents As Documents
     Public ReadOnly Property CommandBars As New Microsoft.Office.Core.CommandBars()
     Public ReadOnly Property Selection As Selection
