@@ -3,6 +3,7 @@
 '   mono OfficeHost.exe Word <add-in.dll> [<document.docx or .xml>]
 '   mono OfficeHost.exe PowerPoint <add-in.dll> [<presentation.pptx>]
 '   mono OfficeHost.exe Outlook <add-in.dll>
+'   mono OfficeHost.exe Excel|Word <document>   (the customization the document names)
 ' opens the document (or a new one), creates the customization's host items (an add-in's ThisAddIn),
 ' runs their entry points, shows an add-in's ribbons, shows the window and on close runs their
 ' shutdown; a COM add-in is connected (IDTExtensibility2) and disconnected on close. Document
@@ -21,6 +22,9 @@ Module OfficeHost
     Sub Main(args As String())
         Application.EnableVisualStyles()
         Dim programm = Path.GetFileNameWithoutExtension(Reflection.Assembly.GetEntryAssembly().Location).ToLowerInvariant()
+        If programm = "officehost" AndAlso args.Length = 2 AndAlso Not args(1).EndsWith(".dll", StringComparison.OrdinalIgnoreCase) Then
+            args = {args(0), Anpassung.AssemblyDesDokuments(args(1)), args(1)}
+        End If
         Select Case If(programm = "officehost", args(0).ToLowerInvariant(), programm)
             Case "excel"
                 Dim app As New Excel.Application()
@@ -90,6 +94,21 @@ Public Class Anpassung
         End If
         Return Starten(bauteil, New Microsoft.VisualStudio.Tools.Applications.Runtime.VstoLaufzeit(mappe), mappe.Application.Fenster.Befehle, "Microsoft.Excel.Workbook",
                        mappe.Application, Function() mappe.Application.ActiveWorkbook)
+    End Function
+
+    ''' <summary>
+    ''' The customization assembly a document of the 2007 formats names: its deployment manifest
+    ''' (ServerDocument.DeploymentManifestUrl, relative to the document) lists it as dependent
+    ''' assembly, named relative to the manifest.
+    ''' </summary>
+    Public Shared Function AssemblyDesDokuments(dokument As String) As String
+        Dim manifest As Uri
+        Using sd As New Microsoft.VisualStudio.Tools.Applications.ServerDocument(dokument)
+            manifest = sd.DeploymentManifestUrl
+        End Using
+        Dim vsto = If(manifest.IsAbsoluteUri, manifest.LocalPath, Path.Combine(Path.GetDirectoryName(Path.GetFullPath(dokument)), manifest.OriginalString))
+        Dim codebase = XDocument.Load(vsto).Descendants().First(Function(e) e.Name.LocalName = "dependentAssembly").@codebase
+        Return Path.Combine(Path.GetDirectoryName(vsto), codebase)
     End Function
 
     ''' <summary>Loads a Word add-in as Word does.</summary>
