@@ -8,6 +8,8 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml
 
+Namespace SPViews
+
 
 <System.Diagnostics.DebuggerStepThroughAttribute(),  _
  System.ComponentModel.DesignerCategoryAttribute("code"),  _
@@ -61,3 +63,4 @@ Public Class GetViewHtmlCompletedEventArgs
         End Get
     End Property
 End Class
+End Namespace

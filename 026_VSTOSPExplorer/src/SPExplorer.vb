@@ -23,7 +23,7 @@ Public Class SPExplorer
             SPVieNode = SPLists.GetListCollection
             Me.liListen.Items.Clear()
             For Each SPListNode In SPVieNode.ChildNodes
-                Me.liListen.Items.Add(SPListNode.Attributes.Item("Title").InnerText)
+                Me.liListen.Items.Add(SPListNode.Attributes("Title").InnerText)
             Next
         Catch SPXmlExep As Xml.XmlException
             MessageBox.Show("Xml-Error:" + SPXmlExep.Message, My.Application.Info.Title)
@@ -53,7 +53,7 @@ Public Class SPExplorer
             Dim SPListNode As Xml.XmlNode
             Me.liViews.Items.Clear()
             For Each SPListNode In SPNode.ChildNodes
-                Me.liViews.Items.Add(SPListNode.Attributes.Item("DisplayName").InnerText)
+                Me.liViews.Items.Add(SPListNode.Attributes("DisplayName").InnerText)
             Next
         Catch SPWebExep As Net.WebException
             MessageBox.Show("Web-Error:" + SPWebExep.Message, My.Application.Info.Title)
@@ -82,7 +82,7 @@ Public Class SPExplorer
                     ' skipped.
                     If SPitRows.ChildNodes.Item(SPiRows).Name = "z:row" Then
                         'nur bei Rows die Titles füllen
-                        SPTitle = SPitRows.ChildNodes.Item(SPiRows).Attributes.Item("ows_LinkTitleNoMenu").Value
+                        SPTitle = SPitRows.ChildNodes.Item(SPiRows).Attributes("ows_LinkTitleNoMenu").Value
                         SPColumn.Add(SPTitle)
                     End If
                 Next

@@ -69,6 +69,7 @@ Class Anfrage
     Inherits SimpleWorkerRequest
 
     ReadOnly Verb As String
+    ReadOnly Seite As String
     ReadOnly Kopf As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     ReadOnly Rumpf As Byte()
     Public ReadOnly Ausgabe As New MemoryStream()
@@ -79,12 +80,30 @@ Class Anfrage
     Sub New(verb As String, seite As String, abfrage As String, kopf As String(), rumpf As Byte())
         MyBase.New(seite, abfrage, TextWriter.Null)
         Me.Verb = verb
+        Me.Seite = seite
         For Each zeile In kopf
             Dim teile = zeile.Split({": "}, 2, StringSplitOptions.None)
             Me.Kopf(teile(0)) = teile(1)
         Next
         Me.Rumpf = rumpf
     End Sub
+
+    ' A page in a subfolder (a site's _vti_bin/lists.asmx) is the whole path, with no path info.
+    Public Overrides Function GetUriPath() As String
+        Return "/" & Seite
+    End Function
+
+    Public Overrides Function GetFilePath() As String
+        Return "/" & Seite
+    End Function
+
+    Public Overrides Function GetPathInfo() As String
+        Return ""
+    End Function
+
+    Public Overrides Function GetFilePathTranslated() As String
+        Return Path.Combine(HttpRuntime.AppDomainAppPath, Seite)
+    End Function
 
     Public Overrides Function GetHttpVerbName() As String
         Return Verb

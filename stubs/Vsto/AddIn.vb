@@ -1,5 +1,5 @@
 ' Stand-in for the VSTO 3.0 application add-in (Microsoft.Office.Tools): the AddIn host item with its
-' entry points and ribbon, and its (empty) custom task pane collection.
+' entry points and ribbon, and its custom task panes, shown in the host window's task pane.
 Imports System.ComponentModel
 Imports Microsoft.VisualStudio.Tools.Applications.Runtime
 
@@ -29,10 +29,12 @@ Namespace Microsoft.Office.Tools
         End Function
     End Class
 
-    ''' <summary>The add-in's task panes; created with the add-in, none added here.</summary>
+    ''' <summary>The add-in's task panes; created with the add-in.</summary>
     Public Class CustomTaskPaneCollection
         Inherits Component
         Implements ISupportInitialize
+
+        ReadOnly Anbieter As IHostItemProvider
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -41,6 +43,39 @@ Namespace Microsoft.Office.Tools
         End Sub
 
         Public Sub New(itemProvider As IHostItemProvider, hostContext As IServiceProvider, primaryCookie As String, container As Object, identifier As String)
+            Anbieter = itemProvider
         End Sub
+
+        ''' <summary>A pane with the control for the application's window, hidden until Visible is set.</summary>
+        Public Function Add(control As UserControl, title As String) As CustomTaskPane
+            Return New CustomTaskPane(control, title, CType(Anbieter.GetHostObject(GetType(Control), "Aufgabenbereich"), Panel))
+        End Function
+    End Class
+
+    Public Class CustomTaskPane
+        Public ReadOnly Property Control As UserControl
+        Public ReadOnly Property Title As String
+        ReadOnly Bereich As Panel
+
+        Friend Sub New(control As UserControl, title As String, bereich As Panel)
+            Me.Control = control
+            Me.Title = title
+            Me.Bereich = bereich
+        End Sub
+
+        Public Property Visible As Boolean
+            Get
+                Return Bereich.Controls.Contains(Control)
+            End Get
+            Set(value As Boolean)
+                If value Then
+                    Control.Dock = DockStyle.Fill
+                    Bereich.Controls.Add(Control)
+                Else
+                    Bereich.Controls.Remove(Control)
+                    Bereich.Visible = Bereich.Controls.Count > 0
+                End If
+            End Set
+        End Property
     End Class
 End Namespace

@@ -57,7 +57,7 @@ Namespace SPSiteData
             MyBase.New
             ' The endpoint comes from application settings. Assigning it through the shadowed
             ' property runs the credential logic before the local check below.
-            Me.Url = Global.VSTO_SPExplorer.My.MySettings.Default.VSTO_SPExplorer_SPSiteData_SiteData
+            Me.Url = Global.VSTO_SPExplorer.MySettings.Default.VSTO_SPExplorer_SPSiteData_SiteData
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 ' This must come after the assignment above, because the UseDefaultCredentials
