@@ -58,9 +58,6 @@ Public Class VSTOSPExplorerTests
         Dim pane = Bereich(mappe)
         Try
             pane.bnVerbinden.PerformClick()
-            ' The views service gets one second: its first call here, not the pane's, starts it.
-            Dim ansichten As New SPViews.Views() With {.Url = Seite & "/_vti_bin/views.asmx"}
-            ansichten.GetViewCollection("Kontakte")
             Assert.Empty(MitMeldungen(Sub() pane.liListen.SelectedIndex = 0))
             Assert.Equal({"Alle Aufgaben", "Meine Aufgaben"}, pane.liViews.Items.Cast(Of String)())
 
