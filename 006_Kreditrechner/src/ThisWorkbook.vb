@@ -1,8 +1,8 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Workbook host item. It holds the actions pane, into which Tabelle1 puts the calculator at
-''' startup.
+''' Workbook host item with its actions pane; the sheet Tabelle1 does the work (006's, 008's and
+''' 014's workbook).
 ''' </summary>
 <Microsoft.VisualStudio.Tools.Applications.Runtime.StartupObjectAttribute(0), _
  System.Security.Permissions.PermissionSet(System.Security.Permissions.SecurityAction.Demand, Name:="FullTrust")> _
@@ -128,7 +128,7 @@ Public NotInheritable Class ThisWorkbook
      System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never), _
      System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "9.0.0.0")> _
     Private Sub InitializeControls()
-        ' ActionsPane must exist before Startup, because Tabelle1_Startup adds a control to it.
+        ' ActionsPane must exist before Startup, because a sheet's Startup may add a control to it.
         Me.ActionsPane = New Microsoft.Office.Tools.ActionsPane(Me.ItemProvider, Me.HostContext, "ActionsPane", Me, "ActionsPane")
     End Sub
 

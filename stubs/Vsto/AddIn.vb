@@ -48,18 +48,16 @@ Namespace Microsoft.Office.Tools
 
         ''' <summary>A pane with the control for the application's window, hidden until Visible is set.</summary>
         Public Function Add(control As UserControl, title As String) As CustomTaskPane
-            Return New CustomTaskPane(control, title, CType(Anbieter.GetHostObject(GetType(Control), "Aufgabenbereich"), Panel))
+            Return New CustomTaskPane(control, CType(Anbieter.GetHostObject(GetType(Control), "Aufgabenbereich"), Panel))
         End Function
     End Class
 
     Public Class CustomTaskPane
-        Public ReadOnly Property Control As UserControl
-        Public ReadOnly Property Title As String
+        ReadOnly Control As UserControl
         ReadOnly Bereich As Panel
 
-        Friend Sub New(control As UserControl, title As String, bereich As Panel)
+        Friend Sub New(control As UserControl, bereich As Panel)
             Me.Control = control
-            Me.Title = title
             Me.Bereich = bereich
         End Sub
 
