@@ -34,6 +34,14 @@ Public Class OutlookAutomatisierungsBeispieleTests
         Return Form.liAusgabe.Items.Cast(Of Object)().Select(Function(z) CStr(z)).ToArray()
     End Function
 
+    ''' <summary>Runs the window loop until the event posted to it has come back through X (the list holds the line), five seconds at most.</summary>
+    Private Sub WartenAuf(zeile As String)
+        Dim bis = Date.Now.AddSeconds(5)
+        Do Until Form.liAusgabe.Items.Contains(zeile) OrElse Date.Now > bis
+            Application.DoEvents()
+        Loop
+    End Sub
+
     Private Shared Function Ordner(art As Outlook.OlDefaultFolders) As Outlook.Folder
         Return Outlook.Postfach.Aktuell.Standardordner(art)
     End Function
@@ -125,10 +133,10 @@ Public Class OutlookAutomatisierungsBeispieleTests
 
         Assert.Equal({"1 Ergebnisse", "Suche wurde gespeichert."}, Klick(Form.bnAdvancedSearchBeispiel).Skip(1))
         ' Its AdvancedSearchComplete comes too, and saving the search again fails there.
-        Application.DoEvents()
+        WartenAuf("1 Ergebnisse.")
         Outlook.Postfach.Aktuell.Suchordner.Clear()
         Assert.Equal({"Suche läuft..."}, Klick(Form.bnAdvancedSearchEvent))
-        Application.DoEvents()
+        WartenAuf("Suche wurde gespeichert.")
         Assert.Equal({"Suche läuft...", "1 Ergebnisse.", "Suche wurde gespeichert."}, Form.liAusgabe.Items.Cast(Of String)())
 
         Assert.Equal({"2 Einträge gefunden.", "Betreff: Neues zu .NET 3.5", "Betreff: VSTO-Schulung"}, Klick(Form.bnAnhaengeSuchen).Skip(1))

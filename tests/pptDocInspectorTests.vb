@@ -11,6 +11,8 @@ Public Class pptDocInspectorTests
 
     <Fact>
     Public Sub Inspektor_FindetAusgeblendetUndListetFolien()
+        ' A host of its own: no other test's ribbons.
+        Microsoft.Office.Tools.Ribbon.OfficeRibbon.Geladen.Clear()
         Dim app As New PowerPoint.Application()
         Dim vortrag = app.Presentations.Open(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Beispiele", "Vortrag.pptx"))
         app.Visible = Microsoft.Office.Core.MsoTriState.msoTrue
