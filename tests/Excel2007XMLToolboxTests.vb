@@ -83,16 +83,23 @@ Public Class Excel2007XMLToolboxTests
         Dim mappe = Laden()
         Dim daten = Path.Combine(Beispiele, "Bestellung.xml")
         Try
+            mappe.Worksheets(1).Range("C5").Select()
             MitDialogen(Sub() Klick(mappe, "loadImportToList"), Datei(daten))
             Dim liste = Aktiv().Worksheets(1)
             Assert.Equal({"Nr", "Artikel", "Menge", "Preis", 1.0, "Schraube", 100.0, 0.05, 2.0, "Mutter", 200.0, 0.03},
                          CType(liste.Range("A1:D3").Value, Array).Cast(Of Object)())
             Assert.Equal("/ns1:Bestellung/ns1:Positionen/ns1:Position/ns1:Artikel", liste.Range("B3").XPath.Value)
             Assert.True(liste.Range("B3").XPath.Repeating)
+            ' The new list's sheet has its own active cell (A1, mapped), not the old workbook's C5.
+            Dim gespeichert = Neu(".xml")
+            MitDialogen(Sub() Klick(mappe, "saveAsXmlData"), Datei(gespeichert))
+            Assert.Equal(2, XDocument.Load(gespeichert).Descendants(XNamespace.Get(Ns) + "Position").Count())
 
+            ' Flat rows: the values that do not repeat (Kunde, Datum) stand on each row.
             MitDialogen(Sub() Klick(mappe, "loadOpenXml"), Datei(daten))
-            Assert.Equal({"/Bestellung/Positionen/Position/@Nr", "/Bestellung/Positionen/Position/Artikel", "1", "Schraube"},
-                         CType(Aktiv().Worksheets(1).Range("A1:B2").Value, Array).Cast(Of Object)().Select(Function(w) Convert.ToString(w)))
+            Assert.Equal({"/Bestellung/Kunde", "/Bestellung/Datum", "/Bestellung/Positionen/Position/@Nr", "/Bestellung/Positionen/Position/Artikel",
+                          "Muster GmbH", "2026-12-01", "1", "Schraube", "Muster GmbH", "2026-12-01", "2", "Mutter"},
+                         CType(Aktiv().Worksheets(1).Range("A1:D3").Value, Array).Cast(Of Object)().Select(Function(w) Convert.ToString(w)))
 
             MitDialogen(Sub() Klick(mappe, "loadMapXml"), Datei(daten))
             Assert.Equal("Bestellung_Map", Aktiv().XmlMaps(1).Name)
@@ -104,7 +111,7 @@ Public Class Excel2007XMLToolboxTests
                             f.Controls(0).Controls.OfType(Of RadioButton)().ElementAt(1).Checked = True
                             f.AcceptButton.PerformClick()
                         End Sub)
-            Assert.Equal("/Bestellung/Positionen/Position/@Nr", Aktiv().Worksheets(1).Range("A1").Value)
+            Assert.Equal("/Bestellung/Kunde", Aktiv().Worksheets(1).Range("A1").Value)
         Finally
             mappe.Application.Quit()
         End Try
@@ -119,6 +126,12 @@ Public Class Excel2007XMLToolboxTests
                         Sub(f) CType(f, reloadSchema).btnLoad.PerformClick(), Datei(schema))
             Dim karte = mappe.XmlMaps("Bestellung_Map")
             Assert.Equal(schema & "|" & Ns, mappe.CustomDocumentProperties("Bestellung_Map").Value)
+
+            ' Saved and opened again, the map comes back with the workbook, so the form lists it.
+            Dim gesichert = Neu(".xlsx")
+            mappe.SaveAs(gesichert)
+            mappe = mappe.Application.Workbooks.Open(gesichert)
+            karte = mappe.XmlMaps("Bestellung_Map")
 
             Dim liste As String() = Nothing
             Dim raum As String = Nothing
@@ -137,7 +150,7 @@ Public Class Excel2007XMLToolboxTests
             ' A property whose map is gone is removed when the form lists them.
             mappe.XmlMaps(1).Delete()
             MitDialogen(Sub() Klick(mappe, "reloadSchema"), Sub(f) f.Close())
-            Assert.Empty(CType(mappe.CustomDocumentProperties, IEnumerable))
+            Assert.DoesNotContain("Bestellung_Map", CType(mappe.CustomDocumentProperties, IEnumerable).Cast(Of Microsoft.Office.Core.DocumentProperty)().Select(Function(p) p.Name))
         Finally
             mappe.Application.Quit()
         End Try
@@ -168,12 +181,14 @@ Public Class Excel2007XMLToolboxTests
 
             Dim meldungen As New List(Of String)
             MitDialogen(Sub() Klick(mappe, "validateData"), MeldungLesen(meldungen))
+            ' Invalid data: Excel shows the schema's message itself, the add-in nothing more.
             mappe.Worksheets(1).Range("B2").Value = "morgen"
-            Klick(mappe, "validateData")
+            MitDialogen(Sub() Klick(mappe, "validateData"), MeldungLesen(meldungen))
             mappe.Worksheets(1).Range("A5").Select()
             MitDialogen(Sub() Klick(mappe, "validateData"), MeldungLesen(meldungen))
             MitDialogen(Sub() Klick(mappe, "saveAsXmlData"), MeldungLesen(meldungen))
-            Assert.Equal({"Alles OK.", "Nichts zu zeigen.", "Bitte eine Zelle mit XML-Zuordnung auswählen."}, meldungen)
+            Assert.Contains("morgen", meldungen(1))
+            Assert.Equal({"Alles OK.", "Nichts zu zeigen.", "Bitte eine Zelle mit XML-Zuordnung auswählen."}, meldungen.Where(Function(m, i) i <> 1))
 
             ' The switch was enabled at the start (B1 is mapped) and sets the map's validation.
             Dim schalter = CType(mappe.Application.Fenster.Befehle.Items("validationOnOff"), ToolStripButton)
@@ -201,10 +216,12 @@ Public Class Excel2007XMLToolboxTests
             Assert.Equal({"Die Daten wurden erfolgreich exportiert."}, meldungen)
             Assert.Equal("2026-12-01", XDocument.Load(ziel).Root.Element(XNamespace.Get(Ns) + "Datum").Value)
 
-            ' Data the schema refuses: the export is cancelled and writes nothing.
+            ' Data the schema refuses: its error is shown, the export is cancelled and writes nothing.
             mappe.Worksheets(1).Range("B2").Value = "morgen"
             Dim abgelehnt = Neu(".xml")
-            MitDialogen(Sub() Klick(mappe, "exportData"), Datei(abgelehnt))
+            meldungen.Clear()
+            MitDialogen(Sub() Klick(mappe, "exportData"), Datei(abgelehnt), MeldungLesen(meldungen))
+            Assert.Contains("morgen", Assert.Single(meldungen))
             Assert.False(File.Exists(abgelehnt))
 
             Dim daten = Neu(".xml")

@@ -91,7 +91,10 @@ Public Class KreditrechnerTests
             Globals.Tabelle1.Belastung.Select()
 
             Globals.Tabelle1.Laufzeit.Value2 = "zehn"
-            Assert.Equal({"Validierung fehlgeschlagen."}, MitMeldungen(Sub() Rechner.btnExport.PerformClick()))
+            ' Excel shows the schema's message, then the pane its own.
+            Dim meldungen = MitMeldungen(Sub() Rechner.btnExport.PerformClick())
+            Assert.Contains("zehn", meldungen(0))
+            Assert.Equal("Validierung fehlgeschlagen.", meldungen(1))
             Assert.False(File.Exists(datei))
 
             Globals.Tabelle1.Laufzeit.Value2 = "12"

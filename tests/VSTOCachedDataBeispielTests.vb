@@ -27,12 +27,15 @@ Public Class VSTOCachedDataBeispielTests
             Assert.Equal({"BuchNr", "Titel", "Autor", 1000.0, "Alles über VSTO", "Mustermann", 1001.0, "XML gekonnt und clever", "Dr. Schmidt"},
                          CType(blatt.Range("A10:C12").Value, Array).Cast(Of Object)())
 
-            ' Saved and opened again, the DataSet comes back from the document: no message.
+            ' A name typed into the list goes into the DataSet; saved and opened again, the DataSet
+            ' comes back from the document with it: no message.
+            blatt.Range("C2").Value = "Musterfrau"
             mappe.Save()
             mappe.Application.Quit()
             wieder = Laden(datei, meldungen)
             Assert.Empty(meldungen)
-            Assert.Equal("Mustermann", Globals.Tabelle1.DsBuecher.Tables("Buecher").Rows(0)("Autor"))
+            Assert.Equal("Musterfrau", Globals.Tabelle1.DsBuecher.Tables("Buecher").Rows(0)("Autor"))
+            Assert.Equal("Musterfrau", wieder.Worksheets("Tabelle1").Range("C2").Value)
             Assert.Equal("Dr. Schmidt", wieder.Worksheets("Tabelle1").Range("C3").Value)
         Finally
             mappe.Application.Quit()

@@ -45,6 +45,10 @@ Public Class linkToXmlTests
         Assert.Equal("4", tabelle.Attribute(ss + "ExpandedRowCount").Value)
         Dim zeilen = tabelle.Elements(ss + "Row").Select(Function(r) String.Join("|", r.Descendants(ss + "Data").Select(Function(d) d.Value)))
         Assert.Equal({"Level|Tag|Thema|Trainer|Uhrzeit", "1|Montag|XML-Grundlagen|Max|09:00", "2|Dienstag|LINQ to XML|Moritz|11:00", "3|Mittwoch|SpreadsheetML|Max|14:00"}, zeilen)
+
+        ' Excel (excel.exe c:\data.xml) opens the file as a workbook.
+        Dim blatt = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Path.Combine(c, "data.xml")).Worksheets(1)
+        Assert.Equal({"Level", "Mittwoch"}, {blatt.Range("A1").Value, blatt.Range("B4").Value})
     End Sub
 
 End Class

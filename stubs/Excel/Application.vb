@@ -60,10 +60,10 @@ Public Class Application
         Return If(TypeOf text Is String, CStr(text).Replace(",", "|"), "Alle Dateien|*.*")
     End Function
 
-    ''' <summary>The active cell: the first of the selection.</summary>
+    ''' <summary>The active cell: the first of the selection on the active sheet, else the sheet's A1.</summary>
     Public ReadOnly Property ActiveCell As Range
         Get
-            If Auswahl IsNot Nothing Then Return Auswahl.Cells(1, 1)
+            If Auswahl IsNot Nothing AndAlso Auswahl.Worksheet Is ActiveSheet Then Return Auswahl.Cells(1, 1)
             Return ActiveSheet?.Range("A1")
         End Get
     End Property

@@ -1,5 +1,5 @@
-' Stand-in for Excel's window: the active sheet's cells as a grid. Selecting a cell selects its
-' Range, typing into one sets its value; the tool strip and task pane come from the Hostfenster.
+' Stand-in for Excel's window: the active sheet's cells as a grid. Selecting cells selects their
+' rectangle's Range, typing into one sets its value; the tool strip and task pane come from the Hostfenster.
 Imports System.Globalization
 Imports Microsoft.Office.Core
 Imports NPOI.SS.UserModel
@@ -10,7 +10,7 @@ Public Class Tabellenfenster
 
     Friend ReadOnly App As Application
     ReadOnly Gitter As New DataGridView() With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
-                                                 .SelectionMode = DataGridViewSelectionMode.CellSelect, .MultiSelect = False}
+                                                 .SelectionMode = DataGridViewSelectionMode.CellSelect, .MultiSelect = True}
     Dim Blatt As Worksheet
     Dim Intern As Boolean
 
@@ -29,7 +29,7 @@ Public Class Tabellenfenster
         Dim speichern As New ToolStripButton("Speichern")
         AddHandler speichern.Click, Sub() app.ActiveWorkbook?.Save()
         Befehle.Items.Add(speichern)
-        AddHandler Gitter.CurrentCellChanged, AddressOf ZelleGewaehlt
+        AddHandler Gitter.SelectionChanged, AddressOf ZelleGewaehlt
         AddHandler Gitter.CellEndEdit, AddressOf ZelleGeschrieben
         AddHandler Gitter.CellBeginEdit, Sub(s, e) Gitter.CurrentCell.Value = Blatt?.Range(Adresse(e.RowIndex, e.ColumnIndex)).Formula
     End Sub
@@ -62,17 +62,38 @@ Public Class Tabellenfenster
                 Gitter(s, z).Value = If(c Is Nothing, "", format.FormatCellValue(c, Blatt.Parent.Rechner))
             Next
         Next
-        Dim auswahl = App.Auswahl
-        If auswahl IsNot Nothing AndAlso auswahl.Worksheet Is Blatt AndAlso auswahl.Zeile1 < Gitter.RowCount AndAlso auswahl.Spalte1 < Gitter.ColumnCount Then
+        ' The sheet's selection (A1 where it has none), unless the grid shows it already.
+        Dim auswahl = If(App.Auswahl IsNot Nothing AndAlso App.Auswahl.Worksheet Is Blatt, App.Auswahl, Blatt.Range("A1"))
+        Dim zeile2 = Math.Min(auswahl.Zeile2, Gitter.RowCount - 1), spalte2 = Math.Min(auswahl.Spalte2, Gitter.ColumnCount - 1)
+        Dim gewaehlt = Gitter.SelectedCells.Cast(Of DataGridViewCell)().ToList()
+        If auswahl.Zeile1 < Gitter.RowCount AndAlso auswahl.Spalte1 < Gitter.ColumnCount AndAlso
+            (gewaehlt.Count <> (zeile2 - auswahl.Zeile1 + 1) * (spalte2 - auswahl.Spalte1 + 1) OrElse
+             gewaehlt.Any(Function(c) c.RowIndex < auswahl.Zeile1 OrElse c.RowIndex > zeile2 OrElse c.ColumnIndex < auswahl.Spalte1 OrElse c.ColumnIndex > spalte2)) Then
+            Gitter.ClearSelection()
             Gitter.CurrentCell = Gitter(auswahl.Spalte1, auswahl.Zeile1)
+            For z = auswahl.Zeile1 To zeile2
+                For s = auswahl.Spalte1 To spalte2
+                    Gitter(s, z).Selected = True
+                Next
+            Next
         End If
         Intern = False
     End Sub
 
+    ''' <summary>Selects the rectangle of the selected cells, once the grid has changed its selection.</summary>
     Private Sub ZelleGewaehlt(sender As Object, e As EventArgs)
-        If Intern OrElse Blatt Is Nothing OrElse Gitter.CurrentCell Is Nothing Then Return
-        Blatt.Range(Adresse(Gitter.CurrentCell.RowIndex, Gitter.CurrentCell.ColumnIndex)).Select()
+        If Intern OrElse Blatt Is Nothing OrElse Wartet Then Return
+        Wartet = True
+        BeginInvoke(New Action(Sub()
+                                   Wartet = False
+                                   Dim zellen = Gitter.SelectedCells.Cast(Of DataGridViewCell)().ToList()
+                                   If zellen.Count = 0 Then Return
+                                   Blatt.Range(Adresse(zellen.Min(Function(c) c.RowIndex), zellen.Min(Function(c) c.ColumnIndex)),
+                                               Adresse(zellen.Max(Function(c) c.RowIndex), zellen.Max(Function(c) c.ColumnIndex))).Select()
+                               End Sub))
     End Sub
+
+    Dim Wartet As Boolean
 
     Private Sub ZelleGeschrieben(sender As Object, e As DataGridViewCellEventArgs)
         If Blatt Is Nothing Then Return

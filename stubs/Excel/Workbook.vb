@@ -30,14 +30,18 @@ Public Class Workbooks
         Return Aufnehmen(New Workbook(App, npoi, Nothing))
     End Function
 
+    ''' <summary>Opens a workbook package; a file that is none (no zip header) is XML, opened as OpenXML opens it.</summary>
     Public Function Open(Filename As String) As Workbook
         Dim voll = Path.GetFullPath(Filename)
-        Return Aufnehmen(New Workbook(App, New XSSFWorkbook(New MemoryStream(File.ReadAllBytes(voll))), voll))
+        Dim inhalt = File.ReadAllBytes(voll)
+        If inhalt.Length < 2 OrElse inhalt(0) <> AscW("P"c) OrElse inhalt(1) <> AscW("K"c) Then Return OpenXML(voll)
+        Return Aufnehmen(New Workbook(App, New XSSFWorkbook(New MemoryStream(inhalt)), voll))
     End Function
 
     ''' <summary>
     ''' Opens an XML file: an XML Spreadsheet 2003 file as a workbook; other XML as a table mapped to
-    ''' its inferred schema (xlXmlLoadImportToList), as flat rows under their paths (xlXmlLoadOpenXml),
+    ''' its inferred schema (xlXmlLoadImportToList), as flat rows under their paths, the values that do
+    ''' not repeat on each row (xlXmlLoadOpenXml),
     ''' or as the map alone (xlXmlLoadMapXml); xlXmlLoadPromptUser asks which. Style sheets are not
     ''' applied: asked for, the open fails.
     ''' </summary>
@@ -59,12 +63,17 @@ Public Class Workbooks
             Dim blatt = mappe.Worksheets(1)
             Dim zeilenPfad = Wiederholt(dokument.Root)
             Dim zeilen = dokument.Root.DescendantsAndSelf().Where(Function(e) Pfad(e) = zeilenPfad).ToList()
-            Dim spalten = zeilen.SelectMany(AddressOf Blaetter).Select(Function(b) b.Key).Distinct().ToList()
+            ' The values outside the repeating element come first and repeat on each row.
+            Dim wurzelPfad = Pfad(dokument.Root)
+            Dim fest = Blaetter(dokument.Root).Select(Function(b) New KeyValuePair(Of String, String)(If(b.Key = "", wurzelPfad, wurzelPfad & "/" & b.Key), b.Value)).
+                Where(Function(b) Not (b.Key & "/").StartsWith(zeilenPfad & "/")).GroupBy(Function(b) b.Key).Select(Function(g) g.First()).ToList()
+            Dim werte = Function(zeile As XElement) fest.Concat(Blaetter(zeile).Select(Function(b) New KeyValuePair(Of String, String)(zeilenPfad & "/" & b.Key, b.Value)))
+            Dim spalten = zeilen.SelectMany(werte).Select(Function(b) b.Key).Distinct().ToList()
             For s = 0 To spalten.Count - 1
-                blatt.Cells(1, s + 1).Value = zeilenPfad & "/" & spalten(s)
+                blatt.Cells(1, s + 1).Value = spalten(s)
             Next
             For z = 0 To zeilen.Count - 1
-                For Each blattwert In Blaetter(zeilen(z))
+                For Each blattwert In werte(zeilen(z))
                     blatt.Cells(z + 2, spalten.IndexOf(blattwert.Key) + 1).Value = blattwert.Value
                 Next
             Next
@@ -339,6 +348,7 @@ Public Class Workbook
                 schreiber.Write(DatenCache)
             End Using
         End If
+        XmlMaps.Schreiben()
         Dim puffer As New MemoryStream()
         Mappe.Write(puffer, True)
         File.WriteAllBytes(Datei, puffer.ToArray())

@@ -1,8 +1,9 @@
 ' Stand-in for Microsoft.Office.Interop.Excel: the workbook's XML maps. Those in the file
 ' (xl/xmlMaps.xml) come from NPOI with their mapped cells and tables; maps added at run time (from a
-' schema, or one inferred from XML data) live in the stand-in and are not written into the file.
+' schema, or one inferred from XML data) are written there with their schemas, not their cells.
 ' Cells are mapped singly or as a table's columns (Range.XPath); export writes the mapped values as
-' XML in the schema's order, validated against the schema when ShowImportExportValidationErrors is on;
+' XML in the schema's order, validated against the schema when ShowImportExportValidationErrors is on
+' (the errors shown in a message box);
 ' import writes an XML file's values into the mapped cells.
 Imports System.IO
 Imports System.Runtime.InteropServices
@@ -10,7 +11,9 @@ Imports System.Text.RegularExpressions
 Imports System.Xml
 Imports System.Xml.Linq
 Imports System.Xml.XPath
+Imports NPOI.OpenXmlFormats.Spreadsheet
 Imports NPOI.SS.UserModel
+Imports NPOI.XSSF.Model
 Imports NPOI.XSSF.UserModel
 
 Public Class XmlMaps
@@ -82,6 +85,35 @@ Public Class XmlMaps
         End Using
     End Function
 
+    ''' <summary>Writes the maps with their schemas into the package (xl/xmlMaps.xml).</summary>
+    Friend Sub Schreiben()
+        Dim info = Mappe.Mappe.GetRelations().OfType(Of MapInfo)().FirstOrDefault()
+        If info Is Nothing Then
+            If Liste.Count = 0 Then Return
+            info = CType(Mappe.Mappe.CreateRelationship(XSSFRelation.CUSTOM_XML_MAPPINGS, XSSFFactory.GetInstance()), MapInfo)
+        End If
+        Dim ct = info.GetCTMapInfo()
+        Dim alt = Liste.Where(Function(x) x.Karte IsNot Nothing).ToList()
+        Dim schemas = alt.Select(Function(k) k.Karte.GetCTSchema()).Distinct().ToList()
+        ct.Map.Clear()
+        ct.Schema.Clear()
+        ct.Schema.AddRange(schemas)
+        For Each k In alt
+            k.Karte.GetCTMap().Name = k.Name
+            ct.Map.Add(k.Karte.GetCTMap())
+        Next
+        Dim nummer = If(ct.Map.Count = 0, 0UI, ct.Map.Max(Function(m) m.ID))
+        For Each k In Liste.Where(Function(x) x.Karte Is Nothing)
+            nummer += 1UI
+            Dim schema As New XmlDocument()
+            schema.LoadXml(k.SchemaText)
+            ct.Schema.Add(New CT_Schema With {.ID = "Schema" & nummer, .Any = schema.DocumentElement})
+            ct.Map.Add(New CT_Map With {.ID = nummer, .Name = k.Name, .RootElement = k.Wurzel, .SchemaID = "Schema" & nummer,
+                                        .ShowImportExportValidationErrors = k.ShowImportExportValidationErrors, .AutoFit = True, .PreserveFormat = True})
+        Next
+        ct.SelectionNamespaces = String.Join(" ", Liste.SelectMany(Function(k) k.Namensraeume).Select(Function(n) "xmlns:" & n.Key & "='" & n.Value & "'").Distinct())
+    End Sub
+
     Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
         Return Liste.ToList().GetEnumerator()
     End Function
@@ -105,9 +137,9 @@ Public Class XmlMap
     Friend Shared ReadOnly Xs As XNamespace = "http://www.w3.org/2001/XMLSchema"
 
     Friend ReadOnly Mappe As Workbook
-    ReadOnly Karte As XSSFMap
-    ReadOnly SchemaText As String
-    ReadOnly Wurzel As String
+    Friend ReadOnly Karte As XSSFMap
+    Friend ReadOnly SchemaText As String
+    Friend ReadOnly Wurzel As String
     Private _Zeigen As Boolean
     ''' <summary>The prefixes the XPaths use, and their namespaces.</summary>
     Friend ReadOnly Namensraeume As New Dictionary(Of String, String)
@@ -317,13 +349,15 @@ Public Class XmlMap
         If Not ShowImportExportValidationErrors Then Return True
         Dim einstellungen As New XmlReaderSettings() With {.ValidationType = System.Xml.ValidationType.Schema}
         einstellungen.Schemas.Add(Schema.XmlSchema.Read(New StringReader(SchemaText), Nothing))
-        Dim fehlerfrei = True
-        AddHandler einstellungen.ValidationEventHandler, Sub(s, e) fehlerfrei = False
+        Dim fehler As New List(Of String)
+        AddHandler einstellungen.ValidationEventHandler, Sub(s, e) fehler.Add(e.Message)
         Using leser = XmlReader.Create(New StringReader(xml), einstellungen)
             While leser.Read()
             End While
         End Using
-        Return fehlerfrei
+        ' Excel reports the schema's messages itself.
+        If fehler.Count > 0 Then MessageBox.Show(String.Join(Environment.NewLine, fehler), Mappe.Application.Name)
+        Return fehler.Count = 0
     End Function
 
     ''' <summary>The connection of an imported map: its mapped cells and tables; Nothing before an import.</summary>

@@ -10,9 +10,10 @@ Friend Class XmlOeffnenDialog
         Text = "XML öffnen"
         FormBorderStyle = FormBorderStyle.FixedDialog
         AutoSize = True
+        AutoSizeMode = AutoSizeMode.GrowAndShrink
         Dim ok As New Button() With {.Text = "OK", .DialogResult = DialogResult.OK}
         Dim abbrechen As New Button() With {.Text = "Abbrechen", .DialogResult = DialogResult.Cancel}
-        Dim fluss As New FlowLayoutPanel() With {.FlowDirection = FlowDirection.TopDown, .AutoSize = True, .Dock = DockStyle.Fill}
+        Dim fluss As New FlowLayoutPanel() With {.FlowDirection = FlowDirection.TopDown, .AutoSize = True, .WrapContents = False}
         fluss.Controls.AddRange({Liste, Flach, Quelle, ok, abbrechen})
         Controls.Add(fluss)
         AcceptButton = ok

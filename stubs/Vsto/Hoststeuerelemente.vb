@@ -161,7 +161,7 @@ Namespace Microsoft.Office.Tools.Excel
         End Sub
 
         ''' <summary>A DataTable: its rows go into the table's cells below the header row, which takes
-        ''' the column names when AutoSetDataBoundColumnHeaders is set.</summary>
+        ''' the column names when AutoSetDataBoundColumnHeaders is set; a cell typed later goes back.</summary>
         Public Property DataSource As Object
             Get
                 Return _DataSource
@@ -178,8 +178,20 @@ Namespace Microsoft.Office.Tools.Excel
                     Next
                 Next
                 Liste.Resize(neu)
+                RemoveHandler kopf.Worksheet.Change, AddressOf Aenderung
+                AddHandler kopf.Worksheet.Change, AddressOf Aenderung
             End Set
         End Property
+
+        ''' <summary>A changed cell of the list's rows goes into its row of the bound DataTable.</summary>
+        Private Sub Aenderung(Target As ExcelInterop.Range)
+            Dim tabelle = CType(_DataSource, DataTable)
+            Dim kopf = Liste.HeaderRowRange
+            For Each zelle As ExcelInterop.Range In Target
+                Dim z = zelle.Row - kopf.Row - 1, s = zelle.Column - kopf.Column
+                If z >= 0 AndAlso z < tabelle.Rows.Count AndAlso s >= 0 AndAlso s < tabelle.Columns.Count Then tabelle.Rows(z)(s) = If(zelle.Value, DBNull.Value)
+            Next
+        End Sub
 
         Public ReadOnly Property ListRows As ExcelInterop.ListRows
             Get
