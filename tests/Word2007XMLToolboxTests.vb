@@ -125,9 +125,11 @@ Public Class Word2007XMLToolboxTests
             Klick(app, "toggleXmlTagView")
             Assert.StartsWith("XML in Word" & vbCrLf, app.Fenster.Textfeld.Text)
 
-            ' The schema changed on disk counts once it is reloaded: trainer is now a number.
+            ' The schema changed on disk counts once it is reloaded: trainer is now a number, nr a
+            ' truth value, which the second workshop's 2 is not: an error of that workshop.
             Dim schema = Path.Combine(Laufwerk, "Beispiele", "Workshops.xsd")
-            File.WriteAllText(schema, File.ReadAllText(schema).Replace("name=""trainer"" type=""xs:string""", "name=""trainer"" type=""xs:int"""))
+            File.WriteAllText(schema, File.ReadAllText(schema).Replace("name=""trainer"" type=""xs:string""", "name=""trainer"" type=""xs:int""").
+                              Replace("name=""nr"" type=""xs:int""", "name=""nr"" type=""xs:boolean"""))
             MitDialogen(Sub() Klick(app, "reloadSchema"),
                         Sub(f)
                             Dim form = CType(f, schemaReferences)
@@ -137,7 +139,10 @@ Public Class Word2007XMLToolboxTests
                             form.btnReload.PerformClick()
                         End Sub)
             Dim verletzungen = Meldung(app, "validate")
-            Assert.Equal(2, verletzungen.Split({vbNewLine}, StringSplitOptions.RemoveEmptyEntries).Count(Function(z) z.StartsWith("trainer - ")))
+            Dim zeilen = verletzungen.Split({vbNewLine}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal(2, zeilen.Count(Function(z) z.StartsWith("trainer - ")))
+            Assert.Contains("'nr'", Assert.Single(zeilen, Function(z) z.StartsWith("workshop - ")))
+            Assert.DoesNotContain(zeilen, Function(z) z.StartsWith("workshops - "))
             Assert.False(doc.XMLSchemaReferences.AutomaticValidation)
         Finally
             app.Beenden()

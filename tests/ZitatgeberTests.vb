@@ -95,12 +95,15 @@ Public Class ZitatgeberTests
         Dim app As New Outlook.Application()
         Dim explorer = app.ActiveExplorer()
         Try
+            explorer.Display()
             Dim elemente = OfficeHost.Anpassung.Laden(app, Zusatz)
-            Dim mail = CType(app.CreateItem(Outlook.OlItemType.olMailItem), Outlook.MailItem)
-            mail.Body = "Hallo. "
-            mail.Display()
+            ' The last mail of the inbox, opened from the explorer's list with a double-click.
+            explorer.Liste.SelectedIndex = 4
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(explorer.Liste, {EventArgs.Empty})
+            Dim mail = CType(app.ActiveInspector().CurrentItem, Outlook.MailItem)
+            Assert.Equal("Leserbrief zu Kapitel 8", mail.Subject)
             Einfuegen(explorer.CommandBars.Leiste)
-            Assert.Equal("Hallo. Ohne Fleiß kein Preis." & vbCrLf & "Sprichwort", mail.Body)
+            Assert.Equal("Eine Frage zu Outlook.Ohne Fleiß kein Preis." & vbCrLf & "Sprichwort", mail.Body)
             ' Outlook's bars are the explorer's, which the delete routine does not look at.
             OfficeHost.Anpassung.Beenden(elemente)
             Assert.True(explorer.CommandBars.Hat("Zitatgeber"))

@@ -7,8 +7,9 @@
 ' opens the document (or a new one), creates the customization's host items (an add-in's ThisAddIn),
 ' runs their entry points, shows an add-in's ribbons, shows the window and on close runs their
 ' shutdown; a COM add-in is connected (IDTExtensibility2) and disconnected on close. Document
-' Inspector modules are offered as the command "Dokument prüfen". Started under an Office program's
-' name (excel.exe, winword.exe, powerpnt.exe <file>), it shows that file in the stand-in's window.
+' Inspector modules are offered as the command "Dokument prüfen". An exception that leaves a handler
+' shows in a message box. Started under an Office program's name (excel.exe, winword.exe,
+' powerpnt.exe <file>), it shows that file in the stand-in's window.
 Imports System.IO
 Imports Microsoft.Office.Core
 Imports Excel = Microsoft.Office.Interop.Excel
@@ -22,6 +23,8 @@ Module OfficeHost
     Sub Main(args As String())
         Application.EnableVisualStyles()
         Dim programm = Path.GetFileNameWithoutExtension(Reflection.Assembly.GetEntryAssembly().Location).ToLowerInvariant()
+        ' Office reports an exception that leaves a customization's or add-in's handler and stays open.
+        AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.GetType().Name & ": " & e.Exception.Message, If(programm = "officehost", args(0), programm))
         If programm = "officehost" AndAlso args.Length = 2 AndAlso Not args(1).EndsWith(".dll", StringComparison.OrdinalIgnoreCase) Then
             args = {args(0), Anpassung.AssemblyDesDokuments(args(1)), args(1)}
         End If

@@ -22,13 +22,14 @@ Public Class Explorers
     End Function
 End Class
 
-''' <summary>A window on a folder: its items' subjects, or those an instant search finds.</summary>
+''' <summary>A window on a folder: its items' subjects, or those an instant search finds; an item opened from the list shows in its inspector.</summary>
 Public Class Explorer
     Public ReadOnly Property CurrentFolder As Folder
     Friend ReadOnly Fenster As New Form() With {.Size = New Drawing.Size(600, 400)}
     Friend ReadOnly Liste As New ListBox() With {.Dock = DockStyle.Fill}
     Friend ReadOnly Bereiche As New Dictionary(Of OlPane, Boolean)
     Friend Suchbegriff As String = ""
+    Dim Gezeigt As New List(Of Element)
     ''' <summary>The explorer's command bars, shown above its list.</summary>
     Public ReadOnly Property CommandBars As New Microsoft.Office.Core.CommandBars()
 
@@ -39,6 +40,12 @@ Public Class Explorer
         Fenster.Controls.Add(leiste)
         CommandBars.Leiste = leiste
         Fenster.Text = Caption
+        AddHandler Liste.DoubleClick, Sub() Oeffnen()
+        AddHandler Liste.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then Oeffnen()
+    End Sub
+
+    Private Sub Oeffnen()
+        If Liste.SelectedIndex >= 0 Then Gezeigt(Liste.SelectedIndex).Display()
     End Sub
 
     Public ReadOnly Property Caption As String
@@ -67,8 +74,9 @@ Public Class Explorer
         Dim feld = If(teile.Length = 2, teile(0), "")
         Dim text = teile.Last()
         Liste.Items.Clear()
-        For Each e In CurrentFolder.Elemente.Where(Function(x) text = "" OrElse
-                                                       If(feld.Equals("subject", StringComparison.OrdinalIgnoreCase), x.Subject, x.Subject & " " & x.Body).IndexOf(text, StringComparison.OrdinalIgnoreCase) >= 0)
+        Gezeigt = CurrentFolder.Elemente.Where(Function(x) text = "" OrElse
+                                                   If(feld.Equals("subject", StringComparison.OrdinalIgnoreCase), x.Subject, x.Subject & " " & x.Body).IndexOf(text, StringComparison.OrdinalIgnoreCase) >= 0).ToList()
+        For Each e In Gezeigt
             Liste.Items.Add(e.Subject)
         Next
     End Sub

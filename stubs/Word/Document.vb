@@ -200,17 +200,20 @@ Partial Public Class Document
             einstellungen.Schemas.Add(schema.Schema)
         Next
         Dim offen As New Stack(Of Integer)
+        Dim gelesen = 0
         Dim fehlerhaft As New List(Of XMLNode)
         AddHandler einstellungen.ValidationEventHandler,
             Sub(s, e)
-                If offen.Count = 0 Then Return
-                Dim k = reihe(offen.Peek())
+                ' An attribute's error comes while its element is read, before the element is open.
+                Dim nummer = If(CType(s, XmlReader).NodeType = XmlNodeType.Attribute, gelesen, If(offen.Count = 0, -1, offen.Peek()))
+                If nummer < 0 Then Return
+                Dim k = reihe(nummer)
                 If k.ValidationStatus = WdXMLValidationStatus.wdXMLValidationStatusCustom Then Return
                 k.SetValidationError(Schemafehler, e.Message, False)
                 If Not fehlerhaft.Contains(k) Then fehlerhaft.Add(k)
             End Sub
         For Each wurzel In Knoten.Where(Function(k) k.Eltern Is Nothing).ToList()
-            Dim gelesen = reihe.Count
+            gelesen = reihe.Count
             Dim daten As New XDocument(wurzel.Daten(reihe))
             Using pruefer = XmlReader.Create(daten.CreateReader(), einstellungen)
                 While pruefer.Read()
