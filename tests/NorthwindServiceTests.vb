@@ -22,6 +22,17 @@ Public Class NorthwindServiceTests
     End Sub
 
     <Fact>
+    Public Sub Testformular_RuftDieMethodeAufUndZeigtDieProdukte()
+        Using browser As New Net.WebClient()
+            ' The test form of the service's browser page calls the method at the URL it names.
+            Dim seite = browser.DownloadString("http://127.0.0.1:8028/Products.asmx?page=op&tab=test&op=GetActualData&bnd=ProductsSoap&ext=testform")
+            Dim adresse = Text.RegularExpressions.Regex.Match(seite, "getXML \(""GET"", ""([^""]+)""").Groups(1).Value
+            Assert.Equal("http://127.0.0.1:8028/Products.asmx/GetActualData", adresse)
+            Assert.Contains("<intRecords>5</intRecords>", browser.DownloadString(adresse))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GetActualDataAsync_MeldetDasErgebnisMitDemEreignis()
         Dim proxy = Dienst()
         Dim fertig As New Threading.ManualResetEvent(False)

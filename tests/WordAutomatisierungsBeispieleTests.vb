@@ -85,12 +85,9 @@ Public Class WordAutomatisierungsBeispieleTests
 
     <Fact>
     Public Sub Formate_ZeichenformateTastaturHervorhebungUndSchrift()
-        Klick(Form.bnTastaturBelegungAnzeigen)
-        Assert.Contains("Es gibt keine Tastaturzuordnungen.", Text)
-        Klick(Form.bnAlleZeilenHervorheben)
-        Assert.Equal(Global.Microsoft.Office.Interop.Word.WdColorIndex.wdYellow, Word.ActiveDocument.Content.HighlightColorIndex)
-
+        ' The font dialog as the first click starts Word, whose window shows first.
         MitDialogen(Sub() Form.bnFontDialogAnzeigen.PerformClick(),
+                    Sub(f) Assert.IsType(Of Word.Textfenster)(f),
                     Sub(f)
                         Assert.Equal("Courier", f.Controls.OfType(Of TextBox)().Single().Text)
                         Assert.True(f.Controls.OfType(Of CheckBox)().All(Function(c) c.Checked))
@@ -98,6 +95,11 @@ Public Class WordAutomatisierungsBeispieleTests
                     End Sub)
         Dim schrift = Word.Selection.Range.Font
         Assert.Equal({"Courier", "24", "-1", "3"}, {schrift.Name, CStr(schrift.Size), CStr(schrift.Italic), CStr(CInt(schrift.ColorIndex))})
+
+        Klick(Form.bnTastaturBelegungAnzeigen)
+        Assert.Contains("Es gibt keine Tastaturzuordnungen.", Text)
+        Klick(Form.bnAlleZeilenHervorheben)
+        Assert.Equal(Global.Microsoft.Office.Interop.Word.WdColorIndex.wdYellow, Word.ActiveDocument.Content.HighlightColorIndex)
 
         Dim erstes = Word.ActiveDocument
         Klick(Form.ZeichenFormateAuflisten)

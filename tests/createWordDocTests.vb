@@ -1,5 +1,4 @@
 Imports System.IO.Packaging
-Imports System.Xml.Linq
 
 Public Class createWordDocTests
 
@@ -15,10 +14,10 @@ Public Class createWordDocTests
         Using paket = Package.Open(Path.Combine(c, "myDoc.docx.zip"), FileMode.Open, FileAccess.ReadWrite)
             Dim teil = paket.GetPart(paket.GetRelationship("rId1").TargetUri)
             Assert.Equal("application/vnd.openxmlformats-officedocument.wordprocessingml.document.main+xml", teil.ContentType)
-            Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"
-            Dim absaetze = XDocument.Load(teil.GetStream(FileMode.Open, FileAccess.Read)).Descendants(w + "p").Select(Function(p) p.Value)
-            Assert.Equal({"Erste Zeile", "Zweite Zeile"}, absaetze)
         End Using
+        ' Word (Winword.exe with the file) reads the main part through the Open XML SDK, whose root is w:document.
+        Dim doc = New Microsoft.Office.Interop.Word.Application().Documents.Open(Path.Combine(c, "myDoc.docx.zip"))
+        Assert.Equal("Erste Zeile" & vbCr & "Zweite Zeile" & vbCr, doc.Content.Text)
     End Sub
 
 End Class

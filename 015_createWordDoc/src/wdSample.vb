@@ -19,7 +19,7 @@ Public Class wdSample
 
         Dim xmlDoc As XmlDocument
         xmlDoc = New XmlDocument()
-        Dim wordDoc As XmlElement = xmlDoc.CreateElement("w:wordDocument", wordmlNameSpace)
+        Dim wordDoc As XmlElement = xmlDoc.CreateElement("w:document", wordmlNameSpace)
         xmlDoc.AppendChild(wordDoc)
 
         Dim body As XmlNode = xmlDoc.CreateElement("w:body", wordmlNameSpace)

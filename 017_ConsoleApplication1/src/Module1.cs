@@ -239,7 +239,7 @@ namespace ConsoleApplication1
                     rdr = cmd.ExecuteReader();
                     // OverwriteChanges sets both current and original values from the reader and
                     // marks loaded rows Unchanged.
-                    ds.Load(rdr, LoadOption.OverwriteChanges, dt);
+                    ds.Load(rdr, LoadOption.OverwriteChanges, FillErrorProc, dt);
                     return ds;
                 }
             }

@@ -86,6 +86,7 @@ Public Class Form1
     End Sub
 
     Private Sub bnFontDialogAnzeigen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnFontDialogAnzeigen.Click
+        SetupWord()
         With WdApp.Dialogs(Word.WdWordDialog.wdDialogFormatFont)
             .Bold = 1
             .Italic = 1

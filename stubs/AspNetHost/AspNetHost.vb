@@ -70,6 +70,7 @@ Class Anfrage
 
     ReadOnly Verb As String
     ReadOnly Seite As String
+    ReadOnly Info As String
     ReadOnly Kopf As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     ReadOnly Rumpf As Byte()
     Public ReadOnly Ausgabe As New MemoryStream()
@@ -80,7 +81,10 @@ Class Anfrage
     Sub New(verb As String, seite As String, abfrage As String, kopf As String(), rumpf As Byte())
         MyBase.New(seite, abfrage, TextWriter.Null)
         Me.Verb = verb
-        Me.Seite = seite
+        ' What follows a service page (Products.asmx/GetActualData, where its test form posts) is path info.
+        Dim ende = seite.IndexOf(".asmx/", StringComparison.OrdinalIgnoreCase) + 5
+        Me.Seite = If(ende > 4, seite.Substring(0, ende), seite)
+        Info = If(ende > 4, seite.Substring(ende), "")
         For Each zeile In kopf
             Dim teile = zeile.Split({": "}, 2, StringSplitOptions.None)
             Me.Kopf(teile(0)) = teile(1)
@@ -88,9 +92,9 @@ Class Anfrage
         Me.Rumpf = rumpf
     End Sub
 
-    ' A page in a subfolder (a site's _vti_bin/lists.asmx) is the whole path, with no path info.
+    ' A page in a subfolder (a site's _vti_bin/lists.asmx) is the whole path up to the page.
     Public Overrides Function GetUriPath() As String
-        Return "/" & Seite
+        Return "/" & Seite & Info
     End Function
 
     Public Overrides Function GetFilePath() As String
@@ -98,11 +102,17 @@ Class Anfrage
     End Function
 
     Public Overrides Function GetPathInfo() As String
-        Return ""
+        Return Info
     End Function
 
     Public Overrides Function GetFilePathTranslated() As String
         Return Path.Combine(HttpRuntime.AppDomainAppPath, Seite)
+    End Function
+
+    ' The port the request came to, from its Host header: the service page builds its test form's URL with it.
+    Public Overrides Function GetLocalPort() As Integer
+        Dim host As String = Nothing
+        Return If(Kopf.TryGetValue("Host", host) AndAlso host.Contains(":"), CInt(host.Split(":"c).Last()), 80)
     End Function
 
     Public Overrides Function GetHttpVerbName() As String
