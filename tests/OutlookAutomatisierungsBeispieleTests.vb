@@ -34,13 +34,26 @@ Public Class OutlookAutomatisierungsBeispieleTests
         Return Form.liAusgabe.Items.Cast(Of Object)().Select(Function(z) CStr(z)).ToArray()
     End Function
 
-    ''' <summary>Runs the window loop until the event posted to it has come back through X (the list holds the line), five seconds at most.</summary>
-    Private Sub WartenAuf(zeile As String)
-        Dim bis = Date.Now.AddSeconds(5)
-        Do Until Form.liAusgabe.Items.Contains(zeile) OrElse Date.Now > bis
-            Application.DoEvents()
-        Loop
-    End Sub
+    ''' <summary>
+    ''' The program's window loop, for what is posted to it (AdvancedSearchComplete): the test runs it.
+    ''' Mono's WinForms runs posted callbacks on the process's first thread only, and xunit may run a
+    ''' test on another.
+    ''' </summary>
+    Private Class Fensterschleife
+        Inherits Threading.SynchronizationContext
+
+        ReadOnly Gepostet As New Queue(Of Action)
+
+        Public Overrides Sub Post(d As Threading.SendOrPostCallback, state As Object)
+            Gepostet.Enqueue(Sub() d(state))
+        End Sub
+
+        Public Sub Abarbeiten()
+            While Gepostet.Count > 0
+                Gepostet.Dequeue()()
+            End While
+        End Sub
+    End Class
 
     Private Shared Function Ordner(art As Outlook.OlDefaultFolders) As Outlook.Folder
         Return Outlook.Postfach.Aktuell.Standardordner(art)
@@ -131,12 +144,14 @@ Public Class OutlookAutomatisierungsBeispieleTests
         Assert.Equal({"2  Ergebnisse...", "Betreff: Autorentreffen am 20.03.2008 14:00:00", "Betreff: Projektbesprechung am 14.02.2008 10:00:00"}, Klick(Form.bnTableBeispiel))
         Assert.Equal("2 Ergebnisse...", Klick(Form.bnFindBetreff).Last())
 
+        Dim schleife As New Fensterschleife()
+        Threading.SynchronizationContext.SetSynchronizationContext(schleife)
         Assert.Equal({"1 Ergebnisse", "Suche wurde gespeichert."}, Klick(Form.bnAdvancedSearchBeispiel).Skip(1))
         ' Its AdvancedSearchComplete comes too, and saving the search again fails there.
-        WartenAuf("1 Ergebnisse.")
+        schleife.Abarbeiten()
         Outlook.Postfach.Aktuell.Suchordner.Clear()
         Assert.Equal({"Suche läuft..."}, Klick(Form.bnAdvancedSearchEvent))
-        WartenAuf("Suche wurde gespeichert.")
+        schleife.Abarbeiten()
         Assert.Equal({"Suche läuft...", "1 Ergebnisse.", "Suche wurde gespeichert."}, Form.liAusgabe.Items.Cast(Of String)())
 
         Assert.Equal({"2 Einträge gefunden.", "Betreff: Neues zu .NET 3.5", "Betreff: VSTO-Schulung"}, Klick(Form.bnAnhaengeSuchen).Skip(1))
