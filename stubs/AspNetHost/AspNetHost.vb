@@ -82,9 +82,9 @@ Class Anfrage
         MyBase.New(seite, abfrage, TextWriter.Null)
         Me.Verb = verb
         ' What follows a service page (Products.asmx/GetActualData, where its test form posts) is path info.
-        Dim ende = seite.IndexOf(".asmx/", StringComparison.OrdinalIgnoreCase) + 5
-        Me.Seite = If(ende > 4, seite.Substring(0, ende), seite)
-        Info = If(ende > 4, seite.Substring(ende), "")
+        Dim ende = seite.IndexOf(".asmx/", StringComparison.OrdinalIgnoreCase)
+        Me.Seite = If(ende < 0, seite, seite.Substring(0, ende + 5))
+        Info = If(ende < 0, "", seite.Substring(ende + 5))
         For Each zeile In kopf
             Dim teile = zeile.Split({": "}, 2, StringSplitOptions.None)
             Me.Kopf(teile(0)) = teile(1)

@@ -115,19 +115,14 @@ Public Class Presentation
     Friend Sub New(app As Application, name As String)
         Me.App = app
         Me.Name = name
-        Slides = New Slides(Me)
+        Slides = New Slides()
     End Sub
 End Class
 
 Public Class Slides
     Implements IEnumerable
 
-    ReadOnly Praesentation As Presentation
     Friend ReadOnly Liste As New List(Of Slide)
-
-    Friend Sub New(praesentation As Presentation)
-        Me.Praesentation = praesentation
-    End Sub
 
     Public ReadOnly Property Count As Integer
         Get
