@@ -63,11 +63,11 @@ Public Class Tabellenfenster
             Next
         Next
         ' The sheet's selection (A1 where it has none), unless the grid shows it already, or the grid's own
-        ' selection waits to be taken and the sheet's is still the one shown before.
+        ' selection waits to be taken and the application's is still the one shown before.
         Dim auswahl = If(App.Auswahl IsNot Nothing AndAlso App.Auswahl.Worksheet Is Blatt, App.Auswahl, Blatt.Range("A1"))
         Dim zeile2 = Math.Min(auswahl.Zeile2, Gitter.RowCount - 1), spalte2 = Math.Min(auswahl.Spalte2, Gitter.ColumnCount - 1)
         Dim gewaehlt = Gitter.SelectedCells.Cast(Of DataGridViewCell)().ToList()
-        If (Not Wartet OrElse auswahl IsNot Gezeigt) AndAlso auswahl.Zeile1 < Gitter.RowCount AndAlso auswahl.Spalte1 < Gitter.ColumnCount AndAlso
+        If (Not Wartet OrElse App.Auswahl IsNot Gezeigt) AndAlso auswahl.Zeile1 < Gitter.RowCount AndAlso auswahl.Spalte1 < Gitter.ColumnCount AndAlso
             (gewaehlt.Count <> (zeile2 - auswahl.Zeile1 + 1) * (spalte2 - auswahl.Spalte1 + 1) OrElse
              gewaehlt.Any(Function(c) c.RowIndex < auswahl.Zeile1 OrElse c.RowIndex > zeile2 OrElse c.ColumnIndex < auswahl.Spalte1 OrElse c.ColumnIndex > spalte2)) Then
             Gitter.ClearSelection()
@@ -78,7 +78,7 @@ Public Class Tabellenfenster
                 Next
             Next
         End If
-        Gezeigt = auswahl
+        Gezeigt = App.Auswahl
         Intern = False
     End Sub
 
