@@ -73,6 +73,7 @@ Public Class Kreditrechner
             ' Turns off Excel prompts, such as the overwrite question, during the export; they are
             ' turned back on after it.
             .Application.DisplayAlerts = False
+            Try
             .XmlMaps(1).ShowImportExportValidationErrors = True
             res = .XmlMaps(1).ExportXml(sFile)
             If res = Microsoft.Office.Interop.Excel.XlXmlExportResult.xlXmlExportSuccess Then
@@ -82,7 +83,9 @@ Public Class Kreditrechner
             Else
                 MsgBox("Validierung fehlgeschlagen.")
             End If
+            Finally
             .Application.DisplayAlerts = True
+            End Try
         End With
 
     End Sub
