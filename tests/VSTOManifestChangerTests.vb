@@ -32,7 +32,7 @@ Public Class VSTOManifestChangerTests
             Waehlen(form, Path.Combine(ordner, "Angepasst.xlsx"))
             Assert.Equal({"True", "Beispiel.vsto"}, {form.lbIsCustomized.Text, form.tbAssPfad.Text})
             Waehlen(form, Path.Combine(ordner, "Brief.docx"), MeldungLesen(meldungen))
-            Assert.Equal("", form.tbAssPfad.Text)
+            Assert.Equal({"False", ""}, {form.lbIsCustomized.Text, form.tbAssPfad.Text})
             Waehlen(form, Path.Combine(ordner, "Angepasst.xls"))
             Assert.Equal({"True", "Kreditrechner2005.dll"}, {form.lbIsCustomized.Text, form.tbAssPfad.Text})
             Waehlen(form, Path.Combine(ordner, "Brief.doc"), MeldungLesen(meldungen))
@@ -53,6 +53,11 @@ Public Class VSTOManifestChangerTests
         Using form As New fmHaupt()
             form.Show()
             Waehlen(form, dokument)
+            ' Without a new assembly path the document keeps its own.
+            form.bnAnpassen.PerformClick()
+            Using sd As New Sd2005(dokument)
+                Assert.Equal("Kreditrechner2005.dll", sd.AppManifest.Dependency.AssemblyPath)
+            End Using
             MitDialogen(Sub() form.bnChooseAssPfad.PerformClick(), Hilfen.Datei(neu))
             Assert.Equal(neu, form.tbAssNeuPfad.Text)
             form.bnAnpassen.PerformClick()

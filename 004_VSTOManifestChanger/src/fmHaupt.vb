@@ -28,14 +28,14 @@ Public Class fmHaupt
 
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     tbDocPfad.Text = .FileName
-                    ' The comparison is case-sensitive, so only lower-case .docx, .dotx and .xlsx
+                    ' The comparison ignores case, so .docx, .dotx and .xlsx in any case
                     ' use the VSTO 3 API; every other file, including .doc and .xls, goes to the
                     ' VSTO 2005 API.
-                    If Path.GetExtension(.FileName) = ".docx" OrElse Path.GetExtension(.FileName) = ".dotx" Or Path.GetExtension(.FileName) = ".xlsx" Then
+                    If Path.GetExtension(.FileName).ToLowerInvariant() = ".docx" OrElse Path.GetExtension(.FileName).ToLowerInvariant() = ".dotx" Or Path.GetExtension(.FileName).ToLowerInvariant() = ".xlsx" Then
                         UseSd3 = True
 
+                        lbIsCustomized.Text = Microsoft.VisualStudio.Tools.Applications.ServerDocument.IsCustomized(.FileName).ToString
                         If Microsoft.VisualStudio.Tools.Applications.ServerDocument.IsCustomized(.FileName) Then
-                            lbIsCustomized.Text = Microsoft.VisualStudio.Tools.Applications.ServerDocument.IsCustomized(.FileName)
                             Try
                                 Using sd3Doc As New Microsoft.VisualStudio.Tools.Applications.ServerDocument(.FileName)
                                     ' For VSTO 3 documents this box shows the deployment manifest
@@ -106,6 +106,9 @@ Public Class fmHaupt
 
         If Not UseSd3 Then
             'Use VSTO 2005 API if it appears to be a VSTO 2005 document
+            If tbAssNeuPfad.Text = "" Then
+                Exit Sub
+            End If
             Try
                 Using sd As New Microsoft.VisualStudio.Tools.Applications.Runtime.ServerDocument(tbDocPfad.Text)
                     'Correct the assembly path
