@@ -33,7 +33,7 @@ Public Class usrKreditrechner
     Private Sub grpKreditsumme_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grpKreditsumme.VisibleChanged
         ' Setting Text raises TextChanged, which re-checks the value loaded from the cell and sets
         ' btnNext1 to match.
-        Me.txtKreditsumme.Text = Me.tb.Kreditsumme.Value.ToString()
+        Me.txtKreditsumme.Text = Convert.ToString(Me.tb.Kreditsumme.Value)
     End Sub
 
     Private Sub btnNext2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext2.Click
@@ -65,6 +65,7 @@ Public Class usrKreditrechner
         Dim s As String = ""
 
         Globals.ThisWorkbook.Application.DisplayAlerts = False
+        Try
         map.ShowImportExportValidationErrors = True
 
         ' Exporting to a string first runs the schema validation without writing anything, so
@@ -78,7 +79,9 @@ Public Class usrKreditrechner
         Else
             MsgBox("Validierung fehlgeschlagen.")
         End If
+        Finally
         Globals.ThisWorkbook.Application.DisplayAlerts = True
+        End Try
 
     End Sub
 
