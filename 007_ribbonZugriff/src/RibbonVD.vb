@@ -14,7 +14,9 @@ Public Class RibbonVD
     ''' </summary>
     Private Sub Menu1_ItemsLoading(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Menu1.ItemsLoading
         btn.Label = "Button"
-        Menu1.Items.Add(btn)
+        If Not Menu1.Items.Contains(btn) Then
+            Menu1.Items.Add(btn)
+        End If
     End Sub
 
     Private Sub SplitButton1_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles SplitButton1.Click
