@@ -23,8 +23,8 @@ Public Class fmMain
     Dim i As Integer
     Dim ZielPfad As String
 
-    ' The list path is derived only while empty; once set, later clicks reuse it whatever document
-    ' is selected.
+    ' The list path is derived anew on every click from the document selected now.
+    BildDateiPfad = ""
     If BildDateiPfad = "" Then
       If liAktiveDokumente.SelectedIndex >= 0 Then
         ' For a selected "C:\Texte\Kap1.docx" this gives "C:\Bildliste_Kap1.docx.txt".
