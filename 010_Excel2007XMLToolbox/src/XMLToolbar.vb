@@ -281,12 +281,18 @@ Public Class XMLToolbar
     Public Sub importData(ByVal c As IRibbonControl)
         wbActive = Globals.ThisAddIn.Application.ActiveWorkbook
         If Not wbActive Is Nothing Then
-            blnCheckDataForImport = True
-            ' Same pattern as exportData: the flag is set only while the built-in command runs, so
-            ' only imports started here are validated.
-            Dim cmdbtn As Microsoft.Office.Core.CommandBarButton = Globals.ThisAddIn.Application.CommandBars.FindControl(Id:=7433)
-            cmdbtn.Execute()
-            blnCheckDataForImport = False
+            Try
+                blnCheckDataForImport = True
+                ' Same pattern as exportData: the flag is set only while the built-in command runs, so
+                ' only imports started here are validated.
+                Dim cmdbtn As Microsoft.Office.Core.CommandBarButton = Globals.ThisAddIn.Application.CommandBars.FindControl(Id:=7433)
+                cmdbtn.Execute()
+            Catch comEx As System.Runtime.InteropServices.COMException
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                blnCheckDataForImport = False
+            End Try
         End If
     End Sub
 
@@ -312,9 +318,10 @@ Public Class XMLToolbar
                 ' Adds warnings to the default flags, so warnings also mark the data as invalid.
                 settings.ValidationFlags = Schema.XmlSchemaValidationFlags.ReportValidationWarnings Or settings.ValidationFlags
                 settings.Schemas.Add(xmlSConSet)
-                Dim reader As XmlReader = XmlReader.Create(Url, settings)
-                xmlDoc.Load(reader)
-                reader.Close()
+                Using reader As XmlReader = XmlReader.Create(Url, settings)
+                    xmlDoc.Load(reader)
+                    reader.Close()
+                End Using
                 Cancel = blnInvalidImportData
             Catch ex As Exception
             Finally
