@@ -27,10 +27,16 @@ Public Class changeCustomXml
                 nd.Text = docProps.InnerText
 
             Else
+                Dim prev As Microsoft.Office.Core.CustomXMLNode = nd.PreviousSibling
                 custom.DocumentElement.ReplaceChildSubtree(txtXML.Text, nd)
-                ' The old node is replaced, so it is found again by its listed XPath before its
-                ' XML is shown.
-                nd = custom.DocumentElement.SelectSingleNode(ListBox1.SelectedItem.ToString)
+                ' The old node is replaced, so the new one is found by its position and its listed
+                ' XPath is updated before its XML is shown.
+                If prev Is Nothing Then
+                    nd = custom.DocumentElement.FirstChild
+                Else
+                    nd = prev.NextSibling
+                End If
+                ListBox1.Items(ListBox1.SelectedIndex) = nd.XPath
             End If
             txtXML.Text = nd.XML
         Catch ex As Exception
@@ -59,6 +65,7 @@ Public Class changeCustomXml
             ' CustomXMLParts is 1-based and was listed in this same order, so combo index 0 is
             ' part 1.
             custom = mActiveWorkbook.CustomXMLParts.Item(ComboBox1.SelectedIndex + 1)
+            Me.nd = Nothing
             ListBox1.Items.Clear()
             ' This local shadows the field, so listing children leaves the selected node
             ' unchanged.

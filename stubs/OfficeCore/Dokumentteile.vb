@@ -203,6 +203,24 @@ Public Class CustomXMLNode
         End Get
     End Property
 
+    Public ReadOnly Property FirstChild As CustomXMLNode
+        Get
+            Return If(Knoten.FirstChild Is Nothing, Nothing, New CustomXMLNode(Teil, Knoten.FirstChild))
+        End Get
+    End Property
+
+    Public ReadOnly Property PreviousSibling As CustomXMLNode
+        Get
+            Return If(Knoten.PreviousSibling Is Nothing, Nothing, New CustomXMLNode(Teil, Knoten.PreviousSibling))
+        End Get
+    End Property
+
+    Public ReadOnly Property NextSibling As CustomXMLNode
+        Get
+            Return If(Knoten.NextSibling Is Nothing, Nothing, New CustomXMLNode(Teil, Knoten.NextSibling))
+        End Get
+    End Property
+
     Public Function SelectSingleNode(XPath As String) As CustomXMLNode
         Dim k = Knoten.SelectSingleNode(XPath, Teil.Praefixe)
         Return If(k Is Nothing, Nothing, New CustomXMLNode(Teil, k))
