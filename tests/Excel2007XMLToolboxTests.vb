@@ -120,7 +120,8 @@ Public Class Excel2007XMLToolboxTests
     <Fact>
     Public Sub SchemaLaden_MerktDenPfadUndLaedtDieZuordnungNeu()
         Dim mappe = Laden()
-        Dim schema = Path.Combine(Beispiele, "Bestellung.xsd")
+        Dim schema = Neu(".xsd")
+        File.Copy(Path.Combine(Beispiele, "Bestellung.xsd"), schema)
         Try
             MitDialogen(Sub() Klick(mappe, "reloadSchema"),
                         Sub(f) CType(f, reloadSchema).btnLoad.PerformClick(), Datei(schema))
@@ -146,6 +147,13 @@ Public Class Excel2007XMLToolboxTests
             Assert.Equal(Ns, raum)
             Assert.Equal(1, mappe.XmlMaps.Count)
             Assert.NotSame(karte, mappe.XmlMaps("Bestellung_Map"))
+
+            ' A schema moved away is reported, and the map stays.
+            File.Delete(schema)
+            Dim meldungen As New List(Of String)
+            MitDialogen(Sub() Klick(mappe, "reloadSchema"), Sub(f) CType(f, reloadSchema).btnReload.PerformClick(), MeldungLesen(meldungen))
+            Assert.Single(meldungen)
+            Assert.Equal(1, mappe.XmlMaps.Count)
 
             ' A property whose map is gone is removed when the form lists them.
             mappe.XmlMaps(1).Delete()

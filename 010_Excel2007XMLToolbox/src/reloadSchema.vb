@@ -26,15 +26,19 @@ Public Class reloadSchema
         ofd.Filter = "XML-Schema (*.xsd)|*.xsd|XML-Data (*.xml)|*.xml"
         ofd.ShowDialog()
         If ofd.FileName <> "" Then
+            Dim xmlMapNew As XmlMap = Nothing
             Try
-                Dim xmlMapNew As XmlMap = mActiveWorkbook.XmlMaps.Add(ofd.FileName)
+                xmlMapNew = mActiveWorkbook.XmlMaps.Add(ofd.FileName)
                 ' The property is stored under the map's name as "path|namespace", e.g.
                 ' "orders.xsd|urn:orders"; Reload later uses the part before the bar
                 ' ("orders.xsd") to load the file again.
                 Dim docProp As Microsoft.Office.Core.DocumentProperty = CType(mActiveWorkbook.CustomDocumentProperties, Microsoft.Office.Core.DocumentProperties).Add(xmlMapNew.Name, False, Microsoft.Office.Core.MsoDocProperties.msoPropertyTypeString, ofd.FileName & "|" & xmlMapNew.RootElementNamespace.Uri)
                 Close()
             Catch ex As Exception
-
+                If xmlMapNew IsNot Nothing Then
+                    xmlMapNew.Delete()
+                End If
+                MessageBox.Show(ex.Message)
             Finally
                 actualizeProps()
                 ' Selects the newest entry; on an empty list this sets -1, which leaves nothing
@@ -84,6 +88,7 @@ Public Class reloadSchema
 
     Private Sub btnReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReload.Click
         ' Acts only when exactly one entry is selected; the form closes either way.
+        Try
         If (ListBox1.SelectedItems.Count = 1) Then
 
             Dim selection As String = CType(ListBox1.SelectedItem, String)
@@ -93,8 +98,14 @@ Public Class reloadSchema
             Dim fileExists As Boolean = False
             For Each objSheet As Excel.Worksheet In mActiveWorkbook.Worksheets
                 For Each objList As Excel.ListObject In objSheet.ListObjects
-                    If (objList.XmlMap.Name = selection) Then
+                    If (objList.XmlMap IsNot Nothing AndAlso objList.XmlMap.Name = selection) Then
                         ' Map ist aktiv
+                        ' neue Map wieder in Workbook einfügen
+                        Dim props As Microsoft.Office.Core.DocumentProperties = mActiveWorkbook.CustomDocumentProperties
+                        Dim prop As Microsoft.Office.Core.DocumentProperty = props.Item(selection)
+                        Dim pfad As String = CType(prop.Value, String)
+                        pfad = pfad.Substring(0, pfad.IndexOf("|"))
+                        Dim xmlMapNew As XmlMap = mActiveWorkbook.XmlMaps.Add(pfad)
                         ' zulöschende Variablen aufsammeln upd XPaths aktualieren
                         Dim hRange As Excel.Range = objList.HeaderRowRange
                         Dim nameXPath As New Collection
@@ -108,13 +119,6 @@ Public Class reloadSchema
                         Next
                         '  aktuelllen Map aus Workbook entfernen
                         mapSingle.Delete()
-
-                        ' neue Map wieder in Workbook einfügen
-                        Dim props As Microsoft.Office.Core.DocumentProperties = mActiveWorkbook.CustomDocumentProperties
-                        Dim prop As Microsoft.Office.Core.DocumentProperty = props.Item(selection)
-                        Dim pfad As String = CType(prop.Value, String)
-                        pfad = pfad.Substring(0, pfad.IndexOf("|"))
-                        Dim xmlMapNew As XmlMap = mActiveWorkbook.XmlMaps.Add(pfad)
                         ' Keeps the old name so the list entry and the property lookup by name
                         ' still match.
                         xmlMapNew.Name = selection
@@ -137,7 +141,6 @@ Public Class reloadSchema
             ' No list uses the map, so it is only deleted and loaded again from the stored path.
             If (fileExists = False) Then
                 ' kein ListObject vorhanden
-                mapSingle.Delete()
                 Dim props As Microsoft.Office.Core.DocumentProperties = mActiveWorkbook.CustomDocumentProperties
                 Dim prop As Microsoft.Office.Core.DocumentProperty = props.Item(selection)
                 Dim pfad As String = CType(prop.Value, String)
@@ -145,10 +148,14 @@ Public Class reloadSchema
 
                 ' neues schema laden 
                 Dim xmlMapNew As XmlMap = mActiveWorkbook.XmlMaps.Add(pfad)
+                mapSingle.Delete()
                 xmlMapNew.Name = selection
             End If
 
         End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
         Close()
         ' beenden
     End Sub
