@@ -35,6 +35,8 @@ Public Class showCustomXml
 
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        ' Removing the shown part raises this event with nothing selected.
+        If ComboBox1.SelectedIndex = -1 Then Exit Sub
         Try
             Dim custXml As Microsoft.Office.Core.CustomXMLPart = CType(mActiveWorkbook.CustomXMLParts, Microsoft.Office.Core.CustomXMLParts).Item(ComboBox1.SelectedIndex + 1)
             ' XML als temporäre Datei speichern wegen web.browser 
@@ -45,7 +47,7 @@ Public Class showCustomXml
             ' temp.xml laden
             WebBrowser1.Navigate(tempPfad)
         Catch ex As Exception
-
+            MsgBox(Err.Description)
         End Try
     End Sub
 
