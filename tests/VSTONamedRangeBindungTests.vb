@@ -58,7 +58,8 @@ Public Class VSTONamedRangeBindungTests
 
             Assert.False(blatt.Application.ErrorCheckingOptions.NumberAsText)
             sheet.ImportOrders()
-            Assert.Equal("Max", blatt.Range("A1").Value)
+            Assert.Equal("Davolio", blatt.Range("A1").Value)
+            Assert.Equal("Max", blatt.Range("A" & (New NwDsTableAdapters.EmployeesTableAdapter().GetData().Count + 1)).Value)
             Assert.Equal("Fuller", blatt.Range("A2").Value)
             Assert.Equal("Andrew", blatt.Range("B2").Value)
         Finally

@@ -42,9 +42,9 @@ Public Class Sheet1
         Next
 
 
-        ' Runs after the loop, so these values replace the first employee's names in A1 and B1.
-        Me.Range("A1").Value = "Max"
-        Me.Range("B1").Value = "Mustermann"
+        ' Runs after the loop, so these values go in the row after the last employee.
+        Me.Range("A" & (intRow + 1)).Value = "Max"
+        Me.Range("B" & (intRow + 1)).Value = "Mustermann"
 
     End Sub
 End Class
