@@ -100,11 +100,12 @@ Public Class XMLToolbox
     ''' </summary>
     Public Sub bodyOnly(ByVal c As IRibbonControl)
         Dim tempFile As String = "c:\dummyWordML.xml"
-        ' Created outside Try so the catch can close it; the file is created or truncated even if
+        ' Declared outside Try so the catch can close it; the file is created or truncated even if
         ' extraction then fails.
-        Dim fileWriter As New StreamWriter(tempFile)
+        Dim fileWriter As StreamWriter = Nothing
 
         Try
+            fileWriter = New StreamWriter(tempFile)
             Dim doc As Word.Document = Globals.ThisAddIn.Application.ActiveDocument
 
             Dim xmlDoc As New XmlDocument
@@ -125,7 +126,9 @@ Public Class XMLToolbox
             dlg.ShowDialog()
 
         Catch ex As Exception
-            fileWriter.Close()
+            If fileWriter IsNot Nothing Then
+                fileWriter.Close()
+            End If
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -232,9 +235,10 @@ Public Class XMLToolbox
     ''' </summary>
     Public Sub bodyOpenXML(ByVal c As IRibbonControl)
         Dim tempFile As String = "c:\dummyWordML.xml"
-        Dim fileWriter As New StreamWriter(tempFile)
+        Dim fileWriter As StreamWriter = Nothing
 
         Try
+            fileWriter = New StreamWriter(tempFile)
             Dim doc As Word.Document = Globals.ThisAddIn.Application.ActiveDocument
 
             Dim xmlDoc As New XmlDocument
@@ -252,7 +256,9 @@ Public Class XMLToolbox
             dlg.ShowDialog()
 
         Catch ex As Exception
-            fileWriter.Close()
+            If fileWriter IsNot Nothing Then
+                fileWriter.Close()
+            End If
             MsgBox(ex.Message)
         End Try
     End Sub
