@@ -56,6 +56,7 @@ Public Class changeCustomXml
         Try
             ' CustomXMLParts is 1-based and SelectedIndex is 0-based, so index 0 reads part 1.
             custom = mActivedocument.CustomXMLParts(Me.ComboBox1.SelectedIndex + 1)
+            nd = Nothing
 
             Me.ListBox1.Items.Clear()
             For Each item As Microsoft.Office.Core.CustomXMLNode In custom.DocumentElement.ChildNodes
