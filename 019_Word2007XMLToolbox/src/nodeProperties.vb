@@ -52,6 +52,8 @@ Public Class nodeProperties
                 Me.lblValidationStatus.Text = "wdXMLValidationStatusCustom"
             Case WdXMLValidationStatus.wdXMLValidationStatusOK
                 Me.lblValidationStatus.Text = "wdXMLValidationStatusOK"
+            Case Else
+                Me.lblValidationStatus.Text = ndActual.ValidationStatus.ToString()
         End Select
 
         Select Case ndActual.Level
