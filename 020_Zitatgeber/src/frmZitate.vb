@@ -54,7 +54,8 @@ Public Class frmZitate
         ' Nr was parsed with CInt, so it is matched in plain integer form, for example "7" but not
         ' "07". With duplicate numbers the first Zitat wins.
         Dim XPath As String = "//Zitate/Zitat[@Nr='" & CType(liZitate.SelectedItem, Zitat).ZitatNr & "']"
-        Dim xQuelle As String = XDoc.SelectSingleNode(XPath).SelectSingleNode("Quelle").InnerText
+        Dim xQuelleNode As Xml.XmlNode = XDoc.SelectSingleNode(XPath).SelectSingleNode("Quelle")
+        Dim xQuelle As String = If(xQuelleNode Is Nothing, "", xQuelleNode.InnerText)
 
         Select Case AppName
             Case "Excel"
@@ -99,7 +100,7 @@ Public Class frmZitate
         ' Liste gewählter Kategorien erstellen und abfragen
         Dim XPath As String = "//Zitate/Zitat["
         For Each item As String In cbKategorien.CheckedItems
-            XPath &= "@Kategorie='" & item & "' or "
+            XPath &= "@Kategorie=" & XPathLiteral(item) & " or "
         Next
         ' Drops the trailing " or ", so checked A and B give //Zitate/Zitat[@Kategorie='A' or
         ' @Kategorie='B'].
@@ -120,6 +121,12 @@ Public Class frmZitate
         Next
 
     End Sub
+
+    Private Function XPathLiteral(ByVal s As String) As String
+        If Not s.Contains("'") Then Return "'" & s & "'"
+        If Not s.Contains("""") Then Return """" & s & """"
+        Return "concat('" & s.Replace("'", "', ""'"", '") & "')"
+    End Function
 
 
 End Class
