@@ -20,6 +20,7 @@ Public Class WindowsApplication1Tests
             Assert.Equal({"Sample Text", "Another Sample Text"}, texte)
             Dim blaetter = XDocument.Load(mappe.GetStream(FileMode.Open, FileAccess.Read)).Descendants().Where(Function(e) e.Name.LocalName = "sheet")
             Assert.Equal({"mySheet1", "mySheet2"}, blaetter.Select(Function(e) e.Attributes().Single(Function(a) a.Name.LocalName = "id").Value))
+            Assert.Equal("http://schemas.openxmlformats.org/spreadsheetml/2006/main", blaetter.First().Name.NamespaceName)
         End Using
     End Sub
 

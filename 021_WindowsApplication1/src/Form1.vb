@@ -11,7 +11,7 @@ Public Class Form1
 
     Private Sub CreateExcelDoc(ByVal filepath As String)
 
-        Dim docNamespace As String = "http://schemas.openxmlformats.org/spreadsheetml/2006/7/main"
+        Dim docNamespace As String = "http://schemas.openxmlformats.org/spreadsheetml/2006/main"
         Dim contentTypeWorkbook As String = "application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml"
         Dim contentTypeWorksheet As String = "application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml"
         Dim packageRelationshipsNamespace As String = "http://schemas.openxmlformats.org/officeDocument/2006/relationships"
