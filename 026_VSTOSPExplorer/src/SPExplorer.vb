@@ -66,8 +66,13 @@ Public Class SPExplorer
         Dim SPListItems As Xml.XmlNode
         Dim SPColumn As List(Of String)
 
-        ' This call sits outside the Try, so its exceptions leave the handler.
-        SPListItems = GetListItems()
+        ' Errors from this call are reported here and end the handler.
+        Try
+            SPListItems = GetListItems()
+        Catch SPSystemExep As SystemException
+            MessageBox.Show("System-Error:" + SPSystemExep.Message, My.Application.Info.Title)
+            Exit Sub
+        End Try
 
         SPColumn = New List(Of String)
         'alle Items in Einzelbestandteile zerhacken und ausgeben
@@ -88,7 +93,8 @@ Public Class SPExplorer
                 Next
             Next
         Catch SPSystemExep As SystemException
-
+            MessageBox.Show("System-Error:" + SPSystemExep.Message, My.Application.Info.Title)
+            Exit Sub
         End Try
 
         Dim SPRange As Microsoft.Office.Interop.Excel.Range
