@@ -60,6 +60,7 @@ Module Module1
 
         ' Hole Security-Policy-Level
         Dim lvl As System.Security.Policy.PolicyLevel = GetPolLevelUser()
+        If lvl Is Nothing Then Exit Sub
         ' CType throws InvalidCastException if the root group is not a UnionCodeGroup.
         Dim ucg As UnionCodeGroup = CType(lvl.RootCodeGroup, UnionCodeGroup)
 
@@ -77,13 +78,14 @@ Module Module1
                     Exit Sub
                 Catch ex As PolicyException
                     Console.ForegroundColor = ConsoleColor.Yellow
-                    Console.WriteLine("Policy-Error: Codegruppe " & cdgrpName & " konnte nicht entfernt werden.", ex.Message)
+                    Console.WriteLine("Policy-Error: Codegruppe " & cdgrpName & " konnte nicht entfernt werden. {0}", ex.Message)
                     Console.ForegroundColor = ConsoleColor.White
                 Catch ex As SystemException
                     Console.ForegroundColor = ConsoleColor.Yellow
-                    Console.WriteLine("System-Error: Codegruppe " & cdgrpName & " konnte nicht entfernt werden.", ex.Message)
+                    Console.WriteLine("System-Error: Codegruppe " & cdgrpName & " konnte nicht entfernt werden. {0}", ex.Message)
                     Console.ForegroundColor = ConsoleColor.White
                 End Try
+                Exit Sub
             End If
         Next
         Console.WriteLine("Codegruppe " & cdgrpName & " wurde nicht gefunden!")
@@ -167,7 +169,7 @@ Module Module1
             strMC = New StrongNameMembershipCondition(strPK, name, asmVersion)
 
             ' Permissions
-            Dim cpms As New NamedPermissionSet("FullTrust")
+            Dim cpms As New NamedPermissionSet("FullTrust", PermissionState.Unrestricted)
 
 
             ' Codegruppe
@@ -285,8 +287,8 @@ Module Module1
             Return obj
         Catch ex As SystemException
             Console.WriteLine("Error: " & ex.Message)
-            ' Nothing is returned only when walking the hierarchy itself throws. Callers then fail
-            ' on lvl.RootCodeGroup with a NullReferenceException.
+            ' Nothing is returned only when walking the hierarchy itself throws. RemoveUrlPolicy checks
+            ' for it; other callers fail on lvl.RootCodeGroup with a NullReferenceException.
             Return Nothing
         End Try
     End Function
