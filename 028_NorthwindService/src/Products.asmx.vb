@@ -32,6 +32,8 @@ Public Class Products
             ' A failure gives zero and Nothing; an empty read gives zero with a data set.
             DA.intRecords = 0
             DA.xmlInfo = Nothing
+        Finally
+            SqlConnection1.Close()
         End Try
         Return DA
     End Function
