@@ -137,22 +137,12 @@ Public Class Kap6AutomatisierungsBeispieleTests
         liste = Blatt(app).ListObjects(1)
         Assert.Equal({"Durchschnitt", "13"}, {CStr(liste.TotalsRowRange.Cells(, 1).Value2), CStr(liste.ListColumns("AnzahlLogins").Total.Value)})
 
-        ' The CSV import gives its dialog the window of a running process named Excel: Mono names a
-        ' process after its program file, so the Excel stand-in runs under a copy of mono named Excel.
-        Dim ordner = Path.Combine(Path.GetTempPath(), "Enterprise.Tests", Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(ordner)
-        File.Copy(Process.GetCurrentProcess().MainModule.FileName, Path.Combine(ordner, "Excel"))
-        Using excelProzess = Process.Start(Path.Combine(ordner, "Excel"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "run", "excel.exe"))
-            Try
-                MitDialogen(Sub() Form.bnCSVImport.PerformClick(), AddressOf NeuesExcel, Datei(Path.Combine(Beispiele, "Umsatz.csv")))
-                app = Application.OpenForms.OfType(Of Excel.Tabellenfenster)().Last().App
-                Dim umsatz = app.ActiveSheet
-                Assert.Equal("Umsatz.csv", app.ActiveWorkbook.Name)
-                Assert.Equal({"Summe", "550", "590", "630"}, CType(umsatz.Range("A6:D6").Value, Array).Cast(Of Object)().Select(Function(w) CStr(w)))
-                Assert.Equal("$A$1:$E$5", umsatz.ListObjects(1).Range.Address())
-            Finally
-                excelProzess.Kill()
-            End Try
-        End Using
+        ' The CSV import's dialog belongs to the window of the Excel it started; no other process named Excel runs.
+        MitDialogen(Sub() Form.bnCSVImport.PerformClick(), AddressOf NeuesExcel, Datei(Path.Combine(Beispiele, "Umsatz.csv")))
+        app = Application.OpenForms.OfType(Of Excel.Tabellenfenster)().Last().App
+        Dim umsatz = app.ActiveSheet
+        Assert.Equal("Umsatz.csv", app.ActiveWorkbook.Name)
+        Assert.Equal({"Summe", "550", "590", "630"}, CType(umsatz.Range("A6:D6").Value, Array).Cast(Of Object)().Select(Function(w) CStr(w)))
+        Assert.Equal("$A$1:$E$5", umsatz.ListObjects(1).Range.Address())
     End Sub
 End Class

@@ -71,10 +71,11 @@ Public Class Form1
         Dim R As Excel.Range = ExApp.Range("A1:J1")
         Dim i As Int16
         'Zufallszahlen für Zellen holen
+        Dim Zufall As New Random()
         For i = 1 To 10
             ' Next(100, 105) excludes the upper bound, so values run from 100 to 104 and 104 is
             ' the highest one that can appear.
-            R.Cells(, i).Value2 = New Random().Next(100, 105)
+            R.Cells(, i).Value2 = Zufall.Next(100, 105)
         Next i
         Dim iSumme As Int16 = 0
         Dim sAdresse As String
@@ -154,15 +155,16 @@ Public Class Form1
             Dim ws As Excel.Worksheet = CType(ExApp.ActiveSheet, Excel.Worksheet)
             Dim i As Int16
             'Zufallszahlen
+            Dim Zufall As New Random()
             For i = 1 To 12
                 ' Next(1, 50) yields 1 to 49, so each cell gets 51 to 99.
-                ws.Cells(1, i).Value = New Random(Now.Millisecond).Next(1, 50) + 50
+                ws.Cells(1, i).Value = Zufall.Next(1, 50) + 50
             Next i
             ' Charts.Add creates a chart sheet and makes it active, so ws has to be read from
             ' ActiveSheet before this line.
             Dim ch As Excel.Chart = CType(ExApp.Charts.Add, Excel.Chart)
             ch.ChartType = Excel.XlChartType.xl3DColumn
-            Dim R As Excel.Range = ws.Range("A1:L12")
+            Dim R As Excel.Range = ws.Range("A1:L1")
             ch.ChartWizard(R, , , , , , , "Umsatz 2008")
             ' SeriesCollection is 1-based; item 1 is the first series from the source range.
             With CType(ch.SeriesCollection(1), Excel.Series).Fill
@@ -184,8 +186,9 @@ Public Class Form1
             Dim ws As Excel.Worksheet = CType(ExApp.ActiveSheet, Excel.Worksheet)
             Dim i As Int16
             'Zufallszahlen
+            Dim Zufall As New Random()
             For i = 1 To 12
-                ws.Cells(1, i).Value = New Random(Now.Millisecond).Next(1, 50) + 50
+                ws.Cells(1, i).Value = Zufall.Next(1, 50) + 50
             Next i
             ' ChartObject einfügen
             Dim cho As Excel.ChartObject = ws.ChartObjects.Add(10, 30, 500, 300)
@@ -228,8 +231,9 @@ Public Class Form1
         Dim Wb As Excel.Workbook = ExApp.ActiveWorkbook
         Dim i As Int16
         'Zufallszahlen
+        Dim Zufall As New Random()
         For i = 1 To 12
-            ws.Cells(1, i).Value = New Random(Now.Millisecond).Next(1, 50) + 50
+            ws.Cells(1, i).Value = Zufall.Next(1, 50) + 50
         Next i
         Try
             Dim R As Excel.Range = ws.Range(ws.Cells(1, 1), ws.Cells(1, 12))
@@ -307,7 +311,7 @@ Public Class Form1
             tbx.Fill.ForeColor.RGB = RGB(234, 234, 234)
             ' Textformat
             With tbx.TextFrame.Characters( _
-                    tbx.TextFrame.Characters().Text.IndexOf(sSearch, 0), _
+                    tbx.TextFrame.Characters().Text.IndexOf(sSearch, 0) + 1, _
                     sSearch.Length()).Font
                 .ColorIndex = 3
                 .Bold = True
@@ -438,7 +442,8 @@ Public Class Form1
             ' The bitmap has to be on the clipboard before the loop below, because each
             ' Point.Paste inserts whatever the clipboard holds at that moment as that point's
             ' marker, so all ten points get a copy.
-            Clipboard.SetDataObject(bmChart)
+            Clipboard.SetDataObject(bmChart, True)
+            bmChart.Dispose()
             Dim chts As Excel.ChartTitle
             Dim lgn As Excel.Legend
             With ch
@@ -481,11 +486,13 @@ Public Class Form1
                 With ofd
                     .Filter = "Csv-Dateien (*.Csv)|*.csv|Alle Dateien|*.*"
                     .InitialDirectory = My.Application.Info.DirectoryPath
-                    ' The main window of the first process named Excel becomes the dialog's owner,
+                    ' The window of this Excel instance becomes the dialog's owner,
                     ' so the dialog shows in front of it.
                     Dim oNW As New NativeWindow
-                    oNW.AssignHandle(Diagnostics.Process.GetProcessesByName("Excel")(0).MainWindowHandle)
-                    If .ShowDialog(oNW) = DialogResult.OK Then
+                    oNW.AssignHandle(New IntPtr(ExApp.Hwnd))
+                    Dim Ergebnis As DialogResult = .ShowDialog(oNW)
+                    oNW.ReleaseHandle()
+                    If Ergebnis = DialogResult.OK Then
                         Dim colType As Excel.XlColumnDataType = Excel.XlColumnDataType.xlTextFormat
                         Dim columnInfo(,) As Object = {{1, colType}, _
                                 {1, colType}, {1, colType}, {1, colType}, {1, colType}}
@@ -534,7 +541,9 @@ Public Class Form1
                     ' Making the window of this Excel instance the owner keeps the dialog in front
                     ' of it.
                     oNW.AssignHandle(New IntPtr(ExApp.Hwnd))
-                    If .ShowDialog(oNW) = DialogResult.OK Then
+                    Dim Ergebnis As DialogResult = .ShowDialog(oNW)
+                    oNW.ReleaseHandle()
+                    If Ergebnis = DialogResult.OK Then
                         Dim oBook As Excel.Workbook = ExApp.ActiveWorkbook
 
                         ' Suppresses Excel's prompts during the import; the setting is never
@@ -554,8 +563,6 @@ Public Class Form1
                         oList.ListColumns("AnzahlLogins").TotalsCalculation = _
                            Excel.XlTotalsCalculation.xlTotalsCalculationAverage
                     End If
-                    ' Reached only when nothing above throws.
-                    oNW.ReleaseHandle()
                 End With
             End Using
         Catch Cx As COMException
@@ -606,8 +613,9 @@ Public Class Form1
         Dim ws As Excel.Worksheet = CType(ExApp.ActiveSheet, Excel.Worksheet)
         Dim i As Int16
         ' Zufallszahlen
+        Dim Zufall As New Random()
         For i = 1 To 12
-            ws.Cells(1, i).Value = New Random(Now.Millisecond).Next(1, 50) + 50
+            ws.Cells(1, i).Value = Zufall.Next(1, 50) + 50
         Next i
         Try
             Dim R As Excel.Range = ws.Range(ws.Cells(1, 1), ws.Cells(1, 12))
