@@ -104,6 +104,7 @@ Public Class OutlookAutomatisierungsBeispieleTests
                         f.AcceptButton.PerformClick()
                     End Sub)
         Assert.Equal("Mail wurde versendet.", liste.Last())
+        Assert.Equal("Mal wieder so ein Test!", gesendet.Last().Subject)
 
         Dim guard = Klick(Form.bnObjectGuardBeispiel)
         Assert.Equal({"Anwendung wird nicht vertraut...", "To-Feld: benutzer@beispielfirma.example"}, guard.Skip(guard.Length - 2))
@@ -113,7 +114,7 @@ Public Class OutlookAutomatisierungsBeispieleTests
         Assert.Equal({"Nachricht besitzt keinen Betreff - Versand abgebrochen!", "Die Mail wurde nicht versandt."}, Klick(Form.bnSendMailEvent).Skip(1))
         Form.tbBetreff.Text = "Mit Betreff"
         Assert.Equal("Die Mail wurde versandt...", Klick(Form.bnSendMailEvent).Last())
-        Assert.Equal(3, gesendet.Count())
+        Assert.Equal(4, gesendet.Count())
     End Sub
 
     <Fact>
@@ -140,7 +141,7 @@ Public Class OutlookAutomatisierungsBeispieleTests
     <Fact>
     Public Sub Suchen_TermineBetreffAdvancedSearchAnhaengeUndInhalt()
         Assert.Equal({"Betreff: Projektbesprechung am 14.02.2008 10:00:00", "Betreff: Autorentreffen am 20.03.2008 14:00:00", "2 Ergebnisse..."}, Klick(Form.bnFindTermine))
-        Assert.Equal(2, Klick(Form.bnTermineResctrict).Length)
+        Assert.Equal("2 Ergebnisse...", Klick(Form.bnTermineResctrict).First())
         Assert.Equal({"2  Ergebnisse...", "Betreff: Autorentreffen am 20.03.2008 14:00:00", "Betreff: Projektbesprechung am 14.02.2008 10:00:00"}, Klick(Form.bnTableBeispiel))
         Assert.Equal("2 Ergebnisse...", Klick(Form.bnFindBetreff).Last())
 

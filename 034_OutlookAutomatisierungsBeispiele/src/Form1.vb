@@ -95,6 +95,7 @@ Public Class Form1
                 Next
             End If
 
+            .Send()
             liAusgabe.Items.Add("Mail wurde versendet.")
         End With
 
@@ -234,10 +235,10 @@ Public Class Form1
 
         If ((Expl Is Nothing) = False) Then
             OutApp.Explorers(1).ShowPane(OlPane.olFolderList, True)
-        End If
 
-        liAusgabe.Items.Add("Der Explorer heißt: " & Expl.Caption)
-        liAusgabe.Items.Add("Anzahl Elemente: " & Expl.CurrentFolder.Items.Count)
+            liAusgabe.Items.Add("Der Explorer heißt: " & Expl.Caption)
+            liAusgabe.Items.Add("Anzahl Elemente: " & Expl.CurrentFolder.Items.Count)
+        End If
 
     End Sub
 
@@ -842,7 +843,7 @@ Public Class Form1
         AnzahlAppointments = FilteredOrdner.Count
 
         If AnzahlAppointments > 0 Then
-            Console.WriteLine("{0} Ergebnisse...", AnzahlAppointments)
+            liAusgabe.Items.Add(AnzahlAppointments & " Ergebnisse...")
 
             For Each A In FilteredOrdner
 
