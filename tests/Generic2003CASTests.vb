@@ -23,8 +23,13 @@ Public Class Generic2003CASTests
         Dim installer As New Generic2003CAS.Installer() With {.Context = New InstallContext(Nothing, {"AssInstallPfad=C:\VSTO\Loesung.dll"})}
         Dim zustand As New Hashtable()
 
-        ' Mono's InstallContext takes the parameters in lower case.
-        Assert.Equal({"InstallDirectory=c:\vsto"}, MitMeldungen(Sub() installer.Install(zustand)))
+        ' Without the parameter the install fails, so the installer tool reports it, and adds no group.
+        Dim ohneParameter As New Generic2003CAS.Installer() With {.Context = New InstallContext(Nothing, {})}
+        Assert.Throws(Of InstallException)(Sub() ohneParameter.Install(New Hashtable()))
+        Assert.Null(Gruppe())
+
+        ' Mono's InstallContext takes the parameters in lower case; the install shows no message.
+        Assert.Empty(MitMeldungen(Sub() installer.Install(zustand)))
         Assert.Equal(New UrlMembershipCondition("c:\vsto\*").Url, CType(Gruppe().MembershipCondition, UrlMembershipCondition).Url)
         MitMeldungen(Sub() installer.Install(zustand))
         Assert.NotNull(Gruppe())

@@ -63,7 +63,7 @@ Imports System.Windows.Forms
       MyBase.Install(stateSaver)
     Catch Ex As SystemException
       LogError("Install", Ex)
-      Rollback(stateSaver)
+      Throw New InstallException(Ex.Message, Ex)
     End Try
   End Sub
 
@@ -72,8 +72,8 @@ Imports System.Windows.Forms
       RemoveCAS()
     Catch Ex As SystemException
       LogError("UnInstall", Ex)
-      MyBase.Uninstall(savedState)
     End Try
+    MyBase.Uninstall(savedState)
   End Sub
 
 
@@ -85,7 +85,7 @@ Imports System.Windows.Forms
       ' Keeps everything before the last backslash, so only the folder of the passed file path is
       ' used.
       Dim mInstallDirectory As String = InstallPfad.Substring(0, InstallPfad.LastIndexOf("\"))
-      MessageBox.Show("InstallDirectory=" & mInstallDirectory)
+      EventLog.WriteEntry(AppName, "InstallDirectory=" & mInstallDirectory, EventLogEntryType.Information)
       EventLog.WriteEntry(AppName, "Install-Directory: " & InstallPfad, EventLogEntryType.Information)
       If Not mInstallDirectory.EndsWith("\") Then mInstallDirectory &= "\"
       ' The trailing "*" makes the condition match every file under the folder. For example,
@@ -119,7 +119,7 @@ Imports System.Windows.Forms
       ' A group is added only when none with this name exists, so running the install twice
       ' creates no duplicate.
       If GetCodeGroup(PolLevel) Is Nothing Then
-        Dim PS As PermissionSet = New NamedPermissionSet(Permset_Install)
+        Dim PS As PermissionSet = New NamedPermissionSet(Permset_Install, PermissionState.Unrestricted)
         Dim MeC As IMembershipCondition = New UrlMembershipCondition(InstallDirectory)
         Dim PState As PolicyStatement = New PolicyStatement(PS)
         Dim PCode As CodeGroup = New UnionCodeGroup(MeC, PState)
@@ -132,6 +132,7 @@ Imports System.Windows.Forms
       End If
     Catch Ex As SystemException
       LogError("SetupCAS", Ex)
+      Throw
     End Try
   End Sub
 
