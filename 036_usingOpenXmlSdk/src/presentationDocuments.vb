@@ -12,6 +12,7 @@ Public Class presentationDocuments
         Dim pptxPackage As PresentationDocument
 
         pptxPackage = PresentationDocument.Create("c:\pres.pptx", PresentationDocumentType.Presentation)
+        Try
 
         ' needs a presentation part
         Dim ppPart As PresentationPart = pptxPackage.AddPresentationPart
@@ -211,7 +212,9 @@ Public Class presentationDocuments
 
         ' Close writes the parts into the file on disk. The presentation program can only open a
         ' complete file, so this has to run before Process.Start.
+        Finally
         pptxPackage.Close()
+        End Try
         Process.Start("powerpnt.exe", "c:\pres.pptx")
     End Sub
 End Class
