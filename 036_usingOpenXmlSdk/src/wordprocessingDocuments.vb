@@ -57,7 +57,7 @@ Public Class wordprocessingDocuments
 
   Private Sub btnGetProps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetProps.Click
     ' open a docX package 
-    Dim myDoc As WordprocessingDocument = WordprocessingDocument.Open("docs\testDokument.docx", True)
+    Using myDoc As WordprocessingDocument = WordprocessingDocument.Open("docs\testDokument.docx", True)
     ' The package must contain a core properties part, otherwise corePropsPart is Nothing and
     ' GetStream fails.
     Dim corePropsPart As CoreFilePropertiesPart = myDoc.CoreFilePropertiesPart
@@ -95,8 +95,8 @@ Public Class wordprocessingDocuments
     Next
 
 
-    ' there must not be any changes in the document structure after Close()
-    myDoc.Close()
+    ' there must not be any changes in the document structure after End Using, which closes it
+    End Using
 
   End Sub
 
@@ -173,7 +173,7 @@ Public Class wordprocessingDocuments
 
     ' The document type is given explicitly, so the .zip extension does not change what gets
     ' created. The same path is passed to Word below.
-    Dim myDoc As WordprocessingDocument = WordprocessingDocument.Create("c:\test.docx.zip", WordprocessingDocumentType.Document)
+    Using myDoc As WordprocessingDocument = WordprocessingDocument.Create("c:\test.docx.zip", WordprocessingDocumentType.Document)
 
     ' As all document parts contain at least one main document part 
     ' we create the MainDocumentPart ( document.xml ) first
@@ -183,7 +183,7 @@ Public Class wordprocessingDocuments
     createComplexMainPartContent(mainPart, "pictures\winter.jpg")
 
     ' now save and show the result
-    myDoc.Close()
+    End Using
     Process.Start("winword.exe", "c:\test.docx.zip")
 
   End Sub
@@ -291,7 +291,7 @@ Public Class wordprocessingDocuments
 
   Private Sub btnChangePicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangePicture.Click
 
-    Dim myDoc As WordprocessingDocument = WordprocessingDocument.Open("docs\mitBild.docx", True)
+    Using myDoc As WordprocessingDocument = WordprocessingDocument.Open("docs\mitBild.docx", True)
     Dim mainPart As MainDocumentPart = myDoc.MainDocumentPart
 
     ' we search for a certain image part
@@ -313,8 +313,8 @@ Public Class wordprocessingDocuments
       End If
     Next
 
-    ' Close writes the new image data before Word opens the file.
-    myDoc.Close()
+    ' End Using closes the package and writes the new image data before Word opens the file.
+    End Using
 
     Process.Start("winword.exe", "docs\mitBild.docx")
 
@@ -326,7 +326,7 @@ Public Class wordprocessingDocuments
   ''' </summary>
   Private Sub btnCustomXml_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCustomXml.Click
 
-    Dim myDoc As WordprocessingDocument = WordprocessingDocument.Create("c:\customXml.docx", WordprocessingDocumentType.Document)
+    Using myDoc As WordprocessingDocument = WordprocessingDocument.Create("c:\customXml.docx", WordprocessingDocumentType.Document)
     Dim mainPart As MainDocumentPart = myDoc.AddMainDocumentPart()
 
     ' load an existing custom xml part from disk to avoid messing with the namespace
@@ -438,8 +438,8 @@ Public Class wordprocessingDocuments
     Dim stringArray() As Byte = utf.GetBytes(xDoc.ToString())
     partStream.Write(stringArray, 0, stringArray.Length)
 
-    ' Close writes the main part and the custom XML part before Word opens the file.
-    myDoc.Close()
+    ' End Using closes the package and writes the main part and the custom XML part before Word opens the file.
+    End Using
 
     ' finished so take a look at the complete structure
     Process.Start("winword.exe", "c:\customXml.docx")
