@@ -24,15 +24,12 @@ Public Class fmMain
     Dim ZielPfad As String
 
     ' The list path is derived anew on every click from the document selected now.
-    BildDateiPfad = ""
-    If BildDateiPfad = "" Then
-      If liAktiveDokumente.SelectedIndex >= 0 Then
-        ' For a selected "C:\Texte\Kap1.docx" this gives "C:\Bildliste_Kap1.docx.txt".
-        BildDateiPfad = "C:\Bildliste_" & IO.Path.GetFileName(liAktiveDokumente.Text) & ".txt"
-      Else
-        MessageBox.Show("Kein Dokument in der Liste selektiert!")
-        Exit Sub
-      End If
+    If liAktiveDokumente.SelectedIndex >= 0 Then
+      ' For a selected "C:\Texte\Kap1.docx" this gives "C:\Bildliste_Kap1.docx.txt".
+      BildDateiPfad = "C:\Bildliste_" & IO.Path.GetFileName(liAktiveDokumente.Text) & ".txt"
+    Else
+      MessageBox.Show("Kein Dokument in der Liste selektiert!")
+      Exit Sub
     End If
 
     Try
