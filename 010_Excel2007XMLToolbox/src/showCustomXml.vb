@@ -17,10 +17,10 @@ Public Class showCustomXml
         Try
 
             ComboBox1.Items.Clear()
-            For Each customXml As Microsoft.Office.Core.CustomXMLPart In CType(mActiveWorkbook.CustomXMLParts, Microsoft.Office.Core.CustomXMLParts)
+            For Each customXml As Microsoft.Office.Core.CustomXMLPart In mActiveWorkbook.CustomXMLParts
                 ' Items are added in collection order, so a combo index plus one is the 1-based
                 ' index of its part.
-                ComboBox1.Items.Add(CType(customXml, Microsoft.Office.Core.CustomXMLPart).NamespaceURI)
+                ComboBox1.Items.Add(customXml.NamespaceURI)
             Next
             If ComboBox1.Items.Count > 0 Then
                 ' Selecting the last part raises SelectedIndexChanged, which shows it.
@@ -38,7 +38,7 @@ Public Class showCustomXml
         ' Removing the shown part raises this event with nothing selected.
         If ComboBox1.SelectedIndex = -1 Then Exit Sub
         Try
-            Dim custXml As Microsoft.Office.Core.CustomXMLPart = CType(mActiveWorkbook.CustomXMLParts, Microsoft.Office.Core.CustomXMLParts).Item(ComboBox1.SelectedIndex + 1)
+            Dim custXml As Microsoft.Office.Core.CustomXMLPart = mActiveWorkbook.CustomXMLParts.Item(ComboBox1.SelectedIndex + 1)
             ' XML als temporäre Datei speichern wegen web.browser 
             Dim tempPfad As String = IO.Path.Combine(IO.Path.GetTempPath(), "temp.xml")
             Dim objTexWrit As IO.StreamWriter = New IO.StreamWriter(tempPfad)
@@ -54,7 +54,7 @@ Public Class showCustomXml
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         If ComboBox1.SelectedIndex > -1 Then
             Try
-                Dim custXml As Microsoft.Office.Core.CustomXMLPart = CType(mActiveWorkbook.CustomXMLParts, Microsoft.Office.Core.CustomXMLParts).Item(ComboBox1.SelectedIndex + 1)
+                Dim custXml As Microsoft.Office.Core.CustomXMLPart = mActiveWorkbook.CustomXMLParts.Item(ComboBox1.SelectedIndex + 1)
                 CType(custXml, Microsoft.Office.Core._CustomXMLPart).Delete()
                 ' combobox aktualisieren
                 ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
