@@ -320,7 +320,6 @@ Public Class XMLToolbar
                 settings.Schemas.Add(xmlSConSet)
                 Using reader As XmlReader = XmlReader.Create(Url, settings)
                     xmlDoc.Load(reader)
-                    reader.Close()
                 End Using
                 Cancel = blnInvalidImportData
             Catch ex As Exception

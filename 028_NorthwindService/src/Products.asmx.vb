@@ -23,7 +23,6 @@ Public Class Products
             ' The mapping is keyed on "Table", so rows land in MyProducts, which the count below
             ' reads.
             SqlDataAdapter1.Fill(dsProducts1, "MyProducts")
-            SqlConnection1.Close()
 
             DA.intRecords = dsProducts1.MyProducts.Rows.Count
 
