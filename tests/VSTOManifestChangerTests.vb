@@ -82,17 +82,19 @@ Public Class VSTOManifestChangerTests
         Using form As New fmHaupt()
             form.Show()
             Waehlen(form, dokument)
-            MitDialogen(Sub() form.bnAnpassen.PerformClick(), MeldungLesen(meldungen), Hilfen.Datei(manifest))
+            MitDialogen(Sub() form.bnAnpassen.PerformClick(), Hilfen.Datei(manifest), MeldungLesen(meldungen))
             Assert.Equal({"Anpassung wurde vorgenommen.", "OK."}, {form.TsStatusFeld.Text, form.tbStatus.Text})
             Using sd As New Sd3(dokument)
                 Assert.Equal(manifest, sd.DeploymentManifestUrl.OriginalString)
             End Using
 
-            ' Cancelling the manifest dialog leaves the document without a customization.
-            MitDialogen(Sub() form.bnAnpassen.PerformClick(), MeldungLesen(meldungen), Sub(f) f.Close())
-            Assert.False(Sd3.IsCustomized(dokument))
+            ' Cancelling the manifest dialog leaves the document's customization as it was.
+            MitDialogen(Sub() form.bnAnpassen.PerformClick(), Sub(f) f.Close())
+            Using sd As New Sd3(dokument)
+                Assert.Equal(manifest, sd.DeploymentManifestUrl.OriginalString)
+            End Using
         End Using
-        Assert.Equal({"Anpassung wurde entfernt!", "Anpassung wurde entfernt!"}, meldungen)
+        Assert.Equal({"Anpassung wurde entfernt!"}, meldungen)
     End Sub
 
     <Fact>

@@ -126,14 +126,6 @@ Public Class fmHaupt
         Else
             'Use VSTO 3 API if it appears to be a VSTO 3 document
             Try
-                ' AddCustomization below expects a document without a customization, so any
-                ' existing one is removed first. If the manifest dialog is then cancelled, the
-                ' document stays without a customization.
-                If Microsoft.VisualStudio.Tools.Applications.ServerDocument.IsCustomized(tbDocPfad.Text) Then
-                    Microsoft.VisualStudio.Tools.Applications.ServerDocument.RemoveCustomization(tbDocPfad.Text)
-                    MessageBox.Show("Anpassung wurde entfernt!")
-                End If
-
                 Dim vstoFilePath As String
                 Using ofd As New OpenFileDialog
                     ofd.Filter = ".vsto|*.vsto|" & _
@@ -143,6 +135,14 @@ Public Class fmHaupt
                         vstoFilePath = ofd.FileName
                     Else
                         Exit Sub
+                    End If
+
+                    ' AddCustomization below expects a document without a customization, so any
+                    ' existing one is removed once a manifest is chosen; a cancelled dialog leaves
+                    ' the document as it was.
+                    If Microsoft.VisualStudio.Tools.Applications.ServerDocument.IsCustomized(tbDocPfad.Text) Then
+                        Microsoft.VisualStudio.Tools.Applications.ServerDocument.RemoveCustomization(tbDocPfad.Text)
+                        MessageBox.Show("Anpassung wurde entfernt!")
                     End If
 
                     ' In this branch the new assembly path in tbAssNeuPfad is not used; the
