@@ -165,6 +165,30 @@ Public Class Excel2007XMLToolboxTests
     End Sub
 
     <Fact>
+    Public Sub SchemaNeuLaden_BindetAlleListenUndZellenDerZuordnungNeu()
+        Dim mappe = Laden(zuordnen:=True)
+        Try
+            CType(mappe.CustomDocumentProperties, Microsoft.Office.Core.DocumentProperties).Add("Bestellung_Map", False,
+                Microsoft.Office.Core.MsoDocProperties.msoPropertyTypeString, Path.Combine(Beispiele, "Bestellung.xsd") & "|" & Ns)
+            Dim blatt = mappe.Worksheets(1)
+            Dim karte = mappe.XmlMaps("Bestellung_Map")
+            For Each kopf In {"D1", "G1"}
+                blatt.ListObjects.Add(Excel.XlListObjectSourceType.xlSrcRange, blatt.Range(kopf, blatt.Range(kopf).Offset(1, 1)))
+                blatt.Range(kopf).XPath.SetValue(karte, "/ns1:Bestellung/ns1:Positionen/ns1:Position/@Nr")
+                blatt.Range(kopf).Offset(0, 1).XPath.SetValue(karte, "/ns1:Bestellung/ns1:Positionen/ns1:Position/ns1:Artikel")
+            Next
+            MitDialogen(Sub() Klick(mappe, "reloadSchema"), Sub(f) CType(f, reloadSchema).btnReload.PerformClick())
+            Dim neu = mappe.XmlMaps("Bestellung_Map")
+            Assert.NotSame(karte, neu)
+            Assert.All({"B1", "B2", "D1", "E1", "G1", "H1"}, Sub(a) Assert.Same(neu, blatt.Range(a).XPath.Map))
+            Assert.Equal({"/ns1:Bestellung/ns1:Kunde", "/ns1:Bestellung/ns1:Positionen/ns1:Position/@Nr", "/ns1:Bestellung/ns1:Positionen/ns1:Position/ns1:Artikel"},
+                         {blatt.Range("B1").XPath.Value, blatt.Range("G1").XPath.Value, blatt.Range("H1").XPath.Value})
+        Finally
+            mappe.Application.Quit()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ZugeordneteZelle_EigenschaftenSchemaPruefenUndSchalter()
         Dim mappe = Laden(zuordnen:=True)
         Try

@@ -96,49 +96,52 @@ Public Class reloadSchema
 
             ' suchen ob eine XML Map aktiv ist
             Dim fileExists As Boolean = False
+            ' zulöschende Variablen aufsammeln upd XPaths aktualieren
+            ' The header cells of each list bound to the map, and the cells mapped to it singly.
+            Dim hRange As New List(Of Excel.Range)
             For Each objSheet As Excel.Worksheet In mActiveWorkbook.Worksheets
                 For Each objList As Excel.ListObject In objSheet.ListObjects
                     If (objList.XmlMap IsNot Nothing AndAlso objList.XmlMap.Name = selection) Then
-                        ' Map ist aktiv
-                        ' neue Map wieder in Workbook einfügen
-                        Dim props As Microsoft.Office.Core.DocumentProperties = mActiveWorkbook.CustomDocumentProperties
-                        Dim prop As Microsoft.Office.Core.DocumentProperty = props.Item(selection)
-                        Dim pfad As String = CType(prop.Value, String)
-                        pfad = pfad.Substring(0, pfad.IndexOf("|"))
-                        Dim xmlMapNew As XmlMap = mActiveWorkbook.XmlMaps.Add(pfad)
-                        ' zulöschende Variablen aufsammeln upd XPaths aktualieren
-                        Dim hRange As Excel.Range = objList.HeaderRowRange
-                        Dim nameXPath As New Collection
-                        ' aktuelle XPaths merken und entfernen
-                        For Each objCell As Excel.Range In hRange
-                            ' Keyed by cell address, which is unique within the header row, so
-                            ' every column gets its own XPath back after the map is replaced.
-                            nameXPath.Add(objCell.XPath.Value, objCell.Address)
-                            ' The value must be saved first, because clearing it loses it.
-                            objCell.XPath.Clear()
-                        Next
-                        '  aktuelllen Map aus Workbook entfernen
-                        mapSingle.Delete()
-                        ' Keeps the old name so the list entry and the property lookup by name
-                        ' still match.
-                        xmlMapNew.Name = selection
-                        ' XPaths zu den Spalten hinzufügen
-                        For Each objCell As Excel.Range In hRange
-                            objCell.XPath.SetValue(xmlMapNew, nameXPath(objCell.Address).ToString)
-                        Next
-                        ' Map gefunden
-                        fileExists = True
-                        ' Only the first list bound to this map is rebuilt, because the old map is
-                        ' deleted once; both loops end here.
-                        Exit For
+                        hRange.AddRange(objList.HeaderRowRange.Cast(Of Excel.Range)())
                     End If
                 Next
-                If (fileExists = True) Then
-                    Exit For
-                End If
+                For Each objCell As Excel.Range In objSheet.UsedRange
+                    If objCell.XPath.Value <> "" AndAlso Not objCell.XPath.Repeating AndAlso objCell.XPath.Map.Name = selection Then
+                        hRange.Add(objCell)
+                    End If
+                Next
             Next
+            If hRange.Count > 0 Then
+                ' Map ist aktiv
+                ' neue Map wieder in Workbook einfügen
+                Dim props As Microsoft.Office.Core.DocumentProperties = mActiveWorkbook.CustomDocumentProperties
+                Dim prop As Microsoft.Office.Core.DocumentProperty = props.Item(selection)
+                Dim pfad As String = CType(prop.Value, String)
+                pfad = pfad.Substring(0, pfad.IndexOf("|"))
+                Dim xmlMapNew As XmlMap = mActiveWorkbook.XmlMaps.Add(pfad)
+                Dim nameXPath As New Collection
+                ' aktuelle XPaths merken und entfernen
+                For Each objCell As Excel.Range In hRange
+                    ' Keyed by cell address with workbook and sheet, which is unique, so
+                    ' every cell gets its own XPath back after the map is replaced.
+                    nameXPath.Add(objCell.XPath.Value, objCell.Address(External:=True))
+                    ' The value must be saved first, because clearing it loses it.
+                    objCell.XPath.Clear()
+                Next
+                '  aktuelllen Map aus Workbook entfernen
+                mapSingle.Delete()
+                ' Keeps the old name so the list entry and the property lookup by name
+                ' still match.
+                xmlMapNew.Name = selection
+                ' XPaths zu den Spalten hinzufügen
+                For Each objCell As Excel.Range In hRange
+                    objCell.XPath.SetValue(xmlMapNew, nameXPath(objCell.Address(External:=True)).ToString)
+                Next
+                ' Map gefunden
+                fileExists = True
+            End If
 
-            ' No list uses the map, so it is only deleted and loaded again from the stored path.
+            ' No cell uses the map, so it is only deleted and loaded again from the stored path.
             If (fileExists = False) Then
                 ' kein ListObject vorhanden
                 Dim props As Microsoft.Office.Core.DocumentProperties = mActiveWorkbook.CustomDocumentProperties

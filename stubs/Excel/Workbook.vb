@@ -323,7 +323,7 @@ Public Class Workbook
         Datei = Global.System.IO.Path.GetFullPath(CStr(Filename))
         If FileFormat IsNot Nothing AndAlso Not TypeOf FileFormat Is Global.System.Reflection.Missing Then Format = CType(FileFormat, XlFileFormat)
         If Format = XlFileFormat.xlXMLSpreadsheet Then
-            File.WriteAllText(Datei, Tabelle2003.Schreiben(Worksheets.Cast(Of Worksheet)().Select(Function(b) b.Genutzt)))
+            File.WriteAllText(Datei, Tabelle2003.Schreiben(Worksheets.Cast(Of Worksheet)().Select(Function(b) b.UsedRange)))
             Return
         End If
         For Each teil In Mappe.Package.GetParts().Where(Function(t) Regex.IsMatch(t.PartName.Name, "^/customXml/item\d+\.xml$", RegexOptions.IgnoreCase)).ToList()

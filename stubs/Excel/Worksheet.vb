@@ -85,7 +85,7 @@ Public Class Worksheet
     End Function
 
     ''' <summary>The cells from A1 to the last row and column that hold anything.</summary>
-    Friend ReadOnly Property Genutzt As Range
+    Public ReadOnly Property UsedRange As Range
         Get
             Dim zeilen = Enumerable.Range(0, Blatt.LastRowNum + 1).Select(Function(z) Blatt.GetRow(z)).Where(Function(z) z IsNot Nothing).ToList()
             Return New Range(Me, 0, 0, Blatt.LastRowNum, Math.Max(0, If(zeilen.Count = 0, 0, zeilen.Max(Function(z) CInt(z.LastCellNum)) - 1)))
